@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuEditColorControls As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuEditTintingControlsHeading As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem69 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem85 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDrawStaticHeading1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDrawStaticHeading2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDrawTaperHeading1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDrawTaperHeading2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCscreenHeading As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCcolorHeading As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCwidthHeading As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCescapeHeading As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCeraseHeading As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCerasersHeading As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptiongif As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptionjpg As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptionbmp As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem44 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptionsFadeSlow As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptionsFadeMedium As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptionsFadeFast As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem58 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptionsFadeOFF As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuBrozer As System.Windows.Forms.MenuItem
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents MenuItem90 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem92 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem98 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem100 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuEditRetrievePath As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuEditSavePath As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptionsCursorOFF As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptionsCursorON As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem68 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem77 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem99 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuEditPathCopy As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDrawEdges As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDrawBlendTaper2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDrawBlendTaper1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDrawBlendTaper3 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuPaintBrush1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuPaintBrush2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuShapesEllipse As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuLineShapes As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuFileOpenTransparent As System.Windows.Forms.MenuItem
+End Class
