@@ -14,6 +14,11 @@ Partial Public Class Form1
 
 #Region " Windows Form Designer generated code "
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         ' Managed members are released only when disposing is True; on the finalizer path they may
         ' already have been collected.

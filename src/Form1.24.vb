@@ -8,18 +8,8 @@ Partial Public Class Form1
 #Region "Windows Form Designer generated code "
 #End Region 
 	
-    Private Sub Form1_(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		
-        Dim RecentCount As Integer
-        Dim RecentLine As String
-        Dim MyLoop As Integer
-		Dim FetchPath As String
-		Dim FetchColorIndex As String
-        Dim MyImage As System.Drawing.Image
-		Dim MyIntroFileFolder As String
-		Dim MyOrigin As Point
-        Dim ResponseLine As String
-        Dim NextAngle As Single
         Dim AppPath As String = System.IO.Directory.GetCurrentDirectory
         Dim TransferMsg As String
 		
@@ -27,7 +17,6 @@ Partial Public Class Form1
         TransferMsg = LockIt1.GetUserName
         Button1.Text = LockIt1.GetUserName
 		LockIt1.Visible = False
-		Dim TempValue As String
 
 		' below code must be used with every program
 		LockIt1.SetPath(AppPath)
@@ -54,6 +43,24 @@ Partial Public Class Form1
 			Case 4
 				'restricted trial users keep going
 		End Select
+		LoadBehindLicense(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' The rest of Load, run once the licence check above lets the program go on.
+    ''' </summary>
+    Private Sub LoadBehindLicense(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim RecentCount As Integer
+        Dim RecentLine As String
+        Dim MyLoop As Integer
+		Dim FetchPath As String
+		Dim FetchColorIndex As String
+        Dim MyImage As System.Drawing.Image
+		Dim MyIntroFileFolder As String
+		Dim MyOrigin As Point
+        Dim ResponseLine As String
+        Dim NextAngle As Single
+		Dim TempValue As String
 		
         ' Shared copies of the controls so shared code can reach this form's canvas, hold boxes
         ' and button.

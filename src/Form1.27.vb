@@ -5,7 +5,6 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Math
 Imports System
-Imports Interop
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

@@ -576,10 +576,10 @@ SkipConfusion:
         CopyHold.Height = System.Drawing.Image.FromFile(OpenFileDialog1.FileName).Height
         CopyHold.Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
 
-        If MyClipBoard = True Then System.Windows.Forms.Clipboard.SetDataObject(CopyHold.Image) : FromFileRead = True : Fcopy = False : GoTo ContinueFromClipBoard
+        If MyClipBoard = True Then Clipboard.SetDataObject(CopyHold.Image) : FromFileRead = True : Fcopy = False : GoTo ContinueFromClipBoard
 
         ' The canvas goes to the clipboard before the new file is drawn over it.
-        System.Windows.Forms.Clipboard.SetDataObject(picDrawOn.Image)
+        Clipboard.SetDataObject(picDrawOn.Image)
 
 
 SkipClipBoard:

@@ -107,7 +107,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         On Error Resume Next
         Dim myPos As New Drawing.Point(XResOriginal / 2 - 40, YResOriginal / 2 + 110)
         Cursor.Position = myPos

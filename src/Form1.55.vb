@@ -430,7 +430,7 @@ Partial Public Class Form1
     ''' KeyCodes 96 to 105 are the numeric keypad keys 0 to 9, and they build MyStringWidth digit by
     ''' digit.
     ''' </summary>
-    Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
 
         If e.KeyCode = 96 Then
             MyStringWidth = MyStringWidth & CStr("0")

@@ -45,7 +45,7 @@ Partial Public Class Form1
         setMenuWhiteTrue()
         menuRedraw()
     End Sub
-    Private Sub Form1_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Enter
         setMenuWhiteTrue()
         menuRedraw()
     End Sub

@@ -4,7 +4,6 @@ Option Explicit On
 Imports System
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
-Imports System.Drawing.Graphics
 Imports System.Drawing.Imaging
 Imports System.Windows.Forms
 Imports Microsoft

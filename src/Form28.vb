@@ -22,6 +22,7 @@ Public Class Form28
     Dim FromOpen As Boolean
     Dim FromNewStart As Boolean
     Dim FromLoad As Boolean
+    Dim resizer As Boolean
     Dim FirstTiff As Boolean = True
     Dim newheight As Integer
     Dim newwidth As Integer
