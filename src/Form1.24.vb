@@ -112,6 +112,7 @@ Partial Public Class Form1
 		
 		FetchPath = System.IO.Directory.GetCurrentDirectory
 		WheelPath = FetchPath
+		BlankSwapAndUndoAreas(sender, e)
 
 	' Get a pseudo-random number.
         Randomize()
@@ -121,75 +122,75 @@ Partial Public Class Form1
         MyLoop = CInt(Rnd() * 28)
 		
 		If MyLoop = 0 Then
-            MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro.jpg"
+            MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro.jpg"
         ElseIf MyLoop = 1 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro2.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro2.jpg"
 		ElseIf MyLoop = 2 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro3.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro3.jpg"
 		ElseIf MyLoop = 3 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro4.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro4.jpg"
 		ElseIf MyLoop = 4 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro5.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro5.jpg"
 		ElseIf MyLoop = 5 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro6.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro6.jpg"
 		ElseIf MyLoop = 6 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro7.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro7.jpg"
 		ElseIf MyLoop = 7 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro8.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro8.jpg"
 		ElseIf MyLoop = 8 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro9.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro9.jpg"
 		ElseIf MyLoop = 9 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro10.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro10.jpg"
 		ElseIf MyLoop = 10 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro11.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro11.jpg"
 		ElseIf MyLoop = 11 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro12.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro12.jpg"
 		ElseIf MyLoop = 12 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro13.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro13.jpg"
 		ElseIf MyLoop = 13 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro14.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro14.jpg"
 		ElseIf MyLoop = 14 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro15.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro15.jpg"
 		ElseIf MyLoop = 15 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro16.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro16.jpg"
 		ElseIf MyLoop = 16 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro17.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro17.jpg"
 		ElseIf MyLoop = 17 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro18.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro18.jpg"
 		ElseIf MyLoop = 18 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro19.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro19.jpg"
 		ElseIf MyLoop = 19 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro20.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro20.jpg"
 		ElseIf MyLoop = 20 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro21.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro21.jpg"
 		ElseIf MyLoop = 21 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro22.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro22.jpg"
 		ElseIf MyLoop = 22 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro23.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro23.jpg"
 		ElseIf MyLoop = 23 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro24.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro24.jpg"
 		ElseIf MyLoop = 24 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro25.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro25.jpg"
 		ElseIf MyLoop = 25 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro26.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro26.jpg"
 		ElseIf MyLoop = 26 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro27.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro27.jpg"
 		ElseIf MyLoop = 27 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro28.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro28.jpg"
 		ElseIf MyLoop = 28 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro29.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro29.jpg"
 		ElseIf MyLoop = 29 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro30.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro30.jpg"
 		ElseIf MyLoop = 30 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro31.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro31.jpg"
 		ElseIf MyLoop = 31 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro32.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro32.jpg"
 		ElseIf MyLoop = 32 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro33.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro33.jpg"
 		ElseIf MyLoop = 33 Then 
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro34.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro34.jpg"
 		Else
-			MyIntroFileFolder = FetchPath & "\NetDrawWorkFiles\screenintro.jpg"
+			MyIntroFileFolder = FetchPath & "/NetDrawWorkFiles/screenintro.jpg"
 		End If
 		
         ' FromFile throws if the chosen picture is missing, and GDI+ keeps the file open for as
@@ -540,16 +541,16 @@ End Sub
             ' Writes Temp1 to Temp10; TempName is a form field, so it keeps the last name used
             ' ("Swapit4") once this sub ends.
             TempName = "Temp" & I
-            SaveName = SavePath & "\TempUndo\" & TempName & ".bmp"
+            SaveName = SavePath & "/TempUndo/" & TempName & ".bmp"
             SaveImage.Save(SaveName, System.Drawing.Imaging.ImageFormat.Bmp)
         Next
-        SaveName = SavePath & "\TempUndo\TempRes.bmp"
+        SaveName = SavePath & "/TempUndo/TempRes.bmp"
         SaveImage.Save(SaveName, System.Drawing.Imaging.ImageFormat.Bmp)
 
         'BLANK THE SWAP AREAS
         For I = 1 To 4
             TempName = "Swapit" & I
-            SaveName = SavePath & "\netdrawworkfiles\" & TempName & ".bmp"
+            SaveName = SavePath & "/NetDrawWorkFiles/" & TempName & ".bmp"
             SaveImage.Save(SaveName, System.Drawing.Imaging.ImageFormat.Bmp)
         Next
 

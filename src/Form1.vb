@@ -1095,7 +1095,7 @@ Partial Public Class Form1
     ''' </summary>
     Private dtheta As Single
     Private theta As Single
-    Private CropAngle() As Single
+    Private CropAngle(120) As Single
     Dim Rbot As Single
     Dim inRbot As Boolean
     Dim Rtop As Single

@@ -33,7 +33,7 @@ Partial Class Form24
         '
         'butAccept
         '
-        Me.butAccept.Location = New System.Drawing.Point(96, 96)
+        Me.butAccept.Location = New System.Drawing.Point(96, 90)
         Me.butAccept.Name = "butAccept"
         Me.butAccept.Size = New System.Drawing.Size(100, 28)
         Me.butAccept.TabIndex = 1
@@ -41,7 +41,7 @@ Partial Class Form24
         '
         'butDecline
         '
-        Me.butDecline.Location = New System.Drawing.Point(228, 96)
+        Me.butDecline.Location = New System.Drawing.Point(228, 90)
         Me.butDecline.Name = "butDecline"
         Me.butDecline.Size = New System.Drawing.Size(100, 28)
         Me.butDecline.TabIndex = 2
@@ -50,7 +50,7 @@ Partial Class Form24
         'Form24
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(424, 140)
+        Me.ClientSize = New System.Drawing.Size(424, 150)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblAgreement)
         Me.Controls.Add(Me.butAccept)

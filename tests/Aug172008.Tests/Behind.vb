@@ -1,0 +1,75 @@
+Imports System.IO
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Begins the program behind its licence check, as NOTES.md says: a new Form1 without Form1_ on
+''' Load, the rest of Load run by hand, in a fresh copy of the work files.
+''' </summary>
+Public Module Behind
+
+    Private ReadOnly Shipped As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ''' <summary>
+    ''' A fresh folder holding a copy of the shipped work files, made current; unless told
+    ''' otherwise the licence agreement is already accepted in it.
+    ''' </summary>
+    Public Function NewWorkFolder(Optional ByVal Accepted As Boolean = True) As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "netdraw-" & Guid.NewGuid().ToString("N"))
+        For Each Name In {"NetDrawWorkFiles", "LicenseFile", "TempUndo", "HelpFiles", "TexturePictures"}
+            If Directory.Exists(Path.Combine(Shipped, Name)) Then
+                Directory.CreateDirectory(Path.Combine(Folder, Name))
+                For Each F In Directory.GetFiles(Path.Combine(Shipped, Name))
+                    File.Copy(F, Path.Combine(Folder, Name, Path.GetFileName(F)))
+                Next
+            End If
+        Next
+        If Accepted Then File.WriteAllText(Path.Combine(Folder, "LicenseFile", "Response.txt"), "ACCEPT" & vbCrLf)
+        Directory.SetCurrentDirectory(Folder)
+        Return Folder
+    End Function
+
+    Public Function StartBehindLicense() As Form1
+        Dim f As New Form1()
+        ' The pointer waits below the window, so no mouse move reaches the canvas before the test.
+        Cursor.Position = New Point(Screen.PrimaryScreen.Bounds.Width - 1, Screen.PrimaryScreen.Bounds.Height - 1)
+        RemoveHandler f.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), f, "Form1_"), EventHandler)
+        f.Show()
+        GetType(Form1).GetMethod("LoadBehindLicense", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Runs act on the first modal window whose title holds titlePart once it opens, from a
+    ''' WinForms timer, so a ShowDialog or MsgBox that blocks the test is answered.
+    ''' </summary>
+    Public Function Answer(ByVal titlePart As String, ByVal act As Action(Of Form)) As Timer
+        Dim T As New Timer With {.Interval = 100}
+        AddHandler T.Tick, Sub()
+                               For Each Open As Form In Application.OpenForms
+                                   If Open.Visible AndAlso Open.Text.Contains(titlePart) Then
+                                       T.Stop()
+                                       act(Open)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        T.Start()
+        Return T
+    End Function
+
+    ''' <summary>Clicks the button with this text on a window.</summary>
+    Public Sub ClickButton(ByVal Window As Form, ByVal Text As String)
+        For Each C As Control In Window.Controls
+            If TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Text Then DirectCast(C, Button).PerformClick() : Return
+        Next
+        Throw New InvalidOperationException("no button " & Text & " on " & Window.Text)
+    End Sub
+
+    ''' <summary>Raises a mouse event on a control as the pointer would.</summary>
+    Public Sub Mouse(ByVal Target As Control, ByVal EventName As String, ByVal X As Integer, ByVal Y As Integer, Optional ByVal Button As MouseButtons = MouseButtons.None)
+        GetType(Control).GetMethod("On" & EventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {New MouseEventArgs(Button, 1, X, Y, 0)})
+    End Sub
+End Module
