@@ -61,7 +61,7 @@ Public Class Form25
         labDim.BackColor = Color.MistyRose
 
         Dim i2 As Image
-        Dim FullPath As String = WheelPath + "\NetDrawWorkFiles\colorwheel6.jpg"
+        Dim FullPath As String = WheelPath + "/NetDrawWorkFiles/colorwheel6.jpg"
         i2 = Image.FromFile(FullPath)
         PictureBox1.Image = i2
         PictureBox1.Refresh()
@@ -110,7 +110,7 @@ Public Class Form25
         labDim.Text = "B R I G H T"
         labDim.BackColor = Color.MistyRose
         Dim i2 As Image
-        Dim FullPath As String = WheelPath + "\NetDrawWorkFiles\colorwheel1.jpg"
+        Dim FullPath As String = WheelPath + "/NetDrawWorkFiles/colorwheel1.jpg"
         i2 = Image.FromFile(FullPath)
         PictureBox1.Image = i2
         PictureBox1.Refresh()
@@ -268,7 +268,7 @@ Public Class Form25
             b1 = 0
         End If
         Dim i2 As Image
-        Dim FullPath As String = WheelPath + "\NetDrawWorkFiles\colorwheel1.jpg"
+        Dim FullPath As String = WheelPath + "/NetDrawWorkFiles/colorwheel1.jpg"
         i2 = Image.FromFile(FullPath)
         PictureBox1.Image = i2
         PictureBox1.Refresh()

@@ -76,7 +76,7 @@ Public Class form31
         lblLarge.BackColor = Color.MistyRose
         Dim iMap As Image = PictureBox1.Image
         '''''' Change the JPEG the wheel is loading.  Load the Small version (6) 
-        iMap = Image.FromFile(WheelPath & "\NetDrawWorkFiles\colorwheel6.jpg")
+        iMap = Image.FromFile(WheelPath & "/NetDrawWorkFiles/colorwheel6.jpg")
         PictureBox1.Image = iMap
         PictureBox1.Refresh()
         picColorBar.Location = New Point(0, 94)
@@ -94,7 +94,7 @@ Public Class form31
 
         Dim iMap As Image = PictureBox1.Image
         '''' Change the JPEG the wheel is loading.  Load the large version (1)
-        iMap = Image.FromFile(WheelPath & "\NetDrawWorkFiles\colorwheel1.jpg")
+        iMap = Image.FromFile(WheelPath & "/NetDrawWorkFiles/colorwheel1.jpg")
         PictureBox1.Image = iMap
         PictureBox1.Refresh()
         picColorBar.Location = New Point(8, 224)
@@ -183,7 +183,7 @@ Public Class form31
         End If
 
         Dim iMap As Image = PictureBox1.Image
-        iMap = Image.FromFile(WheelPath & "\NetDrawWorkFiles\colorwheel1.jpg")
+        iMap = Image.FromFile(WheelPath & "/NetDrawWorkFiles/colorwheel1.jpg")
         PictureBox1.Image = iMap
         PictureBox1.Refresh()
         picColorBar.Location = New Point(8, 224)

@@ -31,6 +31,8 @@ Public Module Behind
     End Function
 
     Public Function StartBehindLicense() As Form1
+        ' A new process starts with the picture counted as saved; earlier tests may have drawn.
+        IsSaved = True
         Dim f As New Form1()
         ' The pointer waits below the window, so no mouse move reaches the canvas before the test.
         Cursor.Position = New Point(Screen.PrimaryScreen.Bounds.Width - 1, Screen.PrimaryScreen.Bounds.Height - 1)
@@ -49,7 +51,7 @@ Public Module Behind
         Dim T As New Timer With {.Interval = 100}
         AddHandler T.Tick, Sub()
                                For Each Open As Form In Application.OpenForms
-                                   If Open.Visible AndAlso Open.Text.Contains(titlePart) Then
+                                   If Open.Visible AndAlso Open.Modal AndAlso Open.Text.Contains(titlePart) Then
                                        T.Stop()
                                        act(Open)
                                        Exit For
