@@ -1261,7 +1261,7 @@ Partial Public Class Form1
     Dim someColor As Integer
     Dim TpenWidth As Integer
 
-    Dim P As Pen
+    Dim P As Pen = New Pen(PenColor, PenWidth)
     ''' <summary>
     ''' SolidBrush is disposable. A brush created with New should be disposed once replaced. The
     ''' shared Brushes.* instances should not be disposed.
@@ -1427,13 +1427,13 @@ Partial Public Class Form1
     ''' default time-based seed can repeat a sequence. Next(1, 6) returns 1 to 5, never 6. Random is
     ''' not thread-safe.
     ''' </summary>
-    Dim rndd As System.Random
+    Dim rndd As System.Random = New System.Random
     ''' <summary>
     ''' Nothing until sized. After ReDim, each element is Color.Empty until filled in.
     ''' </summary>
-    Dim RockColor() As Color
-    Dim FallColor() As Color
-    Dim BrightColor() As Color
+    Dim RockColor() As Color = {Color.Gray, Color.DarkGray, Color.DimGray, Color.SlateGray, Color.LightSlateGray, Color.Silver, Color.RosyBrown, Color.Tan, Color.DarkKhaki, Color.Gainsboro}
+    Dim FallColor() As Color = {Color.OrangeRed, Color.DarkOrange, Color.Goldenrod, Color.Firebrick, Color.SaddleBrown, Color.Peru, Color.Chocolate, Color.DarkRed, Color.Olive, Color.Sienna}
+    Dim BrightColor() As Color = {Color.Red, Color.Orange, Color.Yellow, Color.Lime, Color.Cyan, Color.Blue, Color.Magenta, Color.HotPink, Color.DeepSkyBlue, Color.Gold}
     ''' <summary>
     ''' Swap and Swapping are separate flags; setting one does not change the other.
     ''' </summary>
