@@ -36,6 +36,9 @@ Public Class OptionsTests
             Assert.True(f.mnuOptionCurPrev.Checked)
             Assert.True(f.mnuDrawRainBowOn.Checked And MyRainBow)
             Assert.True(f.mnuOptionsFadeFast.Checked And ColorFade)
+            f.mnuOptionsForm.PerformClick()
+            frmGlobalOptions.Close()
+            Assert.False(frmGlobalOptions.IsDisposed Or frmGlobalOptions.Visible Or SeeForm15)
         Finally
             f.mnuDrawRainBowOFF.PerformClick()
             f.mnuOptionsFadeOFF.PerformClick()
