@@ -19,7 +19,7 @@ Public Class Clipboard
     End Sub
 
     Public Shared Function GetDataObject() As IDataObject
-        If HeldData Is Nothing Then Return System.Windows.Forms.Clipboard.GetDataObject()
+        If HeldData Is Nothing Then Return If(System.Windows.Forms.Clipboard.GetDataObject(), New DataObject())
         Return HeldData
     End Function
 End Class

@@ -145,7 +145,7 @@ Public Class EditTests
     <Fact>
     Public Sub WithNothingCopiedTheMovesSayNoBitmap()
         NewWorkFolder()
-        Aug_17_2008.Clipboard.SetDataObject(New DataObject())
+        GetType(Aug_17_2008.Clipboard).GetField("HeldData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         Dim f = StartBehindLicense()
         MyMoveNow = False
         Try
