@@ -69,6 +69,37 @@ Public Class EditTests
         End Try
     End Sub
 
+    ''' <summary>Clicks a button or menu item of the curves window by its field name.</summary>
+    Private Sub Click32(ByVal Name As String, ByVal f As Form1)
+        Dim Item = GetType(Form32).GetProperty(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmClosedCurves)
+        If TypeOf Item Is Button Then DirectCast(Item, Button).PerformClick() Else DirectCast(Item, MenuItem).PerformClick()
+        Mouse(f.picDrawOn, "MouseMove", 700, 600)
+    End Sub
+
+    <Fact>
+    Public Sub AdjustableCopyTakesThePartInsideTheCurve()
+        Dim f = StartWithCanvas()
+        Try
+            f.mnuEditAdjustableCopy.PerformClick()
+            Click32("butStartNew", f)
+            For Each Pt In {New Point(150, 120), New Point(250, 120), New Point(280, 150), New Point(250, 180), New Point(150, 180), New Point(120, 150)}
+                Mouse(f.picDrawOn, "MouseDown", Pt.X, Pt.Y, MouseButtons.Left)
+                Mouse(f.picDrawOn, "MouseUp", Pt.X, Pt.Y, MouseButtons.Left)
+            Next
+            Click32("butEnough", f)
+            Click32("mnuFile32CopyPath", f)
+            Dim Copy = Held()
+            Assert.InRange(Copy.Width, 150, 175)
+            Assert.Equal(0, Copy.GetPixel(1, 1).A)
+            Assert.Equal(Color.Red.ToArgb(), Copy.GetPixel(Copy.Width \ 2, Copy.Height \ 2).ToArgb())
+        Finally
+            ' The curves window and its mode flag are module state that outlives this window.
+            frmClosedCurves.Hide()
+            MyAdjustableCopy = False
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub WholeScreenCopiesTakeTheCanvasOrTheClipboard()
         Dim f = StartWithCanvas()
