@@ -1,6 +1,6 @@
 ' Stand-in for the desktop clipboard: Mono's X11 clipboard holds no bitmap, so this keeps the
-' data object in memory and also hands it on to System.Windows.Forms.Clipboard. Only the members
-' the program calls.
+' data object in memory and also hands it on to System.Windows.Forms.Clipboard. With nothing
+' held anywhere it answers an empty data object. Only the members the program calls.
 Public Class Clipboard
 
     Private Shared HeldData As DataObject
