@@ -251,7 +251,7 @@ Partial Public Class Form1
 		End If
 		Button1.Text = CStr(SwapArea)
 		fnamesave = "Swapit" & CStr(SwapArea)
-		startupPath = mypath & "\netdrawworkfiles\" & fnamesave & ".bmp"
+		startupPath = mypath & "/NetDrawWorkFiles/" & fnamesave & ".bmp"
 		Me.Text = startupPath
 		MyImage.Save(startupPath)
 		' Swapping is True only for the duration of this call.
@@ -262,7 +262,7 @@ Partial Public Class Form1
 		' reads Swapit2.bmp; after the wrap to 1 it reads Swapit4.bmp.
 		fnameread = "Swapit" & CStr(SwapArea - 1)
 		If SwapArea = 1 And notfirst = True Then fnameread = "Swapit4"
-		startupPath = mypath & "\netdrawworkfiles\" & fnameread & ".bmp"
+		startupPath = mypath & "/NetDrawWorkFiles/" & fnameread & ".bmp"
 		If Swap = True Then
 			Swap = False
 		Else
