@@ -609,7 +609,7 @@ SkipClipBoard:
             fillerInteger = Math.Abs(ColorSoftValue - 255)
             If fillerInteger = 0 Then fillerInteger = 1
             If fillerInteger = 255 Then fillerInteger = 250
-            ColorMatrixSelect.Matrix33 = fillerInteger
+            ColorMatrixSelect.Matrix33 = fillerInteger / 255
             'imageAttributes As New ImageAttributes creates the VB default situation of nonChangeing image coloring
             'instead of doing it manually
             imageAttributes.SetColorMatrix(colorMatrix)

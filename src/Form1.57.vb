@@ -336,6 +336,7 @@ Partial Public Class Form1
 		FileOpen(1, LastFilePath & "\NetDrawWorkFiles\LastFileSaved.txt", OpenMode.Input)
 		Dim C As String
 		C = LineInput(1)
+		C = LineInput(1)
 		FileClose(1)
 		Dim Result As Boolean
 		Result = File.Exists(C)
