@@ -29,20 +29,28 @@ Public Class FileMenuTests
                               For Each C In All(w)
                                   If TypeOf C Is TextBox Then C.Text = Text
                               Next
-                              ClickButton(w, "OK")
+                              DirectCast(All(w).First(Function(C) C.Text = "OK"), Button).PerformClick()
                           End Sub)
     End Sub
 
-    ''' <summary>Presses OK on the message box titled titlePart, passing over the main window, whose title holds it too.</summary>
-    Private Shared Sub PressOK(ByVal titlePart As String, ByVal Main As Form)
+    ''' <summary>
+    ''' Presses the button on the window titled titlePart, passing over the main window, whose title
+    ''' may hold it too; with Keep it goes on answering each such window until the test ends.
+    ''' </summary>
+    Private Shared Function Press(ByVal titlePart As String, ByVal Text As String, ByVal Main As Form, Optional ByVal Keep As Boolean = False) As Timer
         Dim T As New Timer With {.Interval = 100}
         AddHandler T.Tick, Sub()
                                For Each Open As Form In Application.OpenForms
-                                   If Open IsNot Main AndAlso Open.Visible AndAlso Open.Text.Contains(titlePart) Then T.Stop() : ClickButton(Open, "OK") : Exit For
+                                   If Open IsNot Main AndAlso Open.Visible AndAlso Open.Text.Contains(titlePart) Then
+                                       If Not Keep Then T.Stop()
+                                       DirectCast(All(Open).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Text), Button).PerformClick()
+                                       Exit For
+                                   End If
                                Next
                            End Sub
         T.Start()
-    End Sub
+        Return T
+    End Function
 
     Private Shared Function Picture(ByVal Folder As String, ByVal Name As String, ByVal Back As Color, ByVal W As Integer, ByVal H As Integer) As String
         Dim Bmp As New Bitmap(W, H)
@@ -112,12 +120,14 @@ Public Class FileMenuTests
         Dim Red = Picture(Folder, "red.bmp", Color.Red, 300, 200)
         Dim Green = Picture(Folder, "green.bmp", Color.Lime, 120, 80)
         Dim Saved = Path.Combine(Folder, "saved.bmp")
+        NumberRecents = 0
+        frmRecents = Nothing
         Dim f = StartBehindLicense()
         Try
             Open(f.mnuFileOpenNoClipboard, Red)
             f.mnuOptionbmp.PerformClick()
             PickFile("Save As", Saved)
-            PressOK("saved.bmp", f)
+            Press("saved.bmp", "OK", f)
             f.mnuFileSaveAs.PerformClick()
             Open(f.mnuFileOpenNoClipboard, Green)
             Assert.Equal(Saved, File.ReadAllLines(Path.Combine(Folder, "NetDrawWorkFiles", "LastFileSaved.txt"))(1))
@@ -135,6 +145,121 @@ Public Class FileMenuTests
             Mouse(f.picDrawOn, "MouseMove", 10, 10)
             Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
             Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheCanvasInTheDefaultTypeAndAtTheWidthAsked()
+        Dim Folder = NewWorkFolder()
+        Dim Red = Picture(Folder, "red.bmp", Color.Red, 300, 200)
+        Dim Small = Path.Combine(Folder, "small.jpg")
+        Dim f = StartBehindLicense()
+        Try
+            Open(f.mnuFileOpenNoClipboard, Red)
+            f.mnuOptionjpg.PerformClick()
+            Answer("Enter Desired Width", Sub(w)
+                                              Press("INPUT DATA ERROR", "OK", f)
+                                              TypeInto("Enter Desired Width", "150")
+                                              DirectCast(All(w).First(Function(C) TypeOf C Is TextBox), TextBox).Text = "abc"
+                                              DirectCast(All(w).First(Function(C) C.Text = "OK"), Button).PerformClick()
+                                          End Sub)
+            PickFile("Save As", Small)
+            Press("small.jpg", "OK", f)
+            f.mnuFileSaveNewSize.PerformClick()
+            Dim Bytes = File.ReadAllBytes(Small)
+            Assert.Equal(&HFF, CInt(Bytes(0)))
+            Assert.Equal(&HD8, CInt(Bytes(1)))
+            Using Written As New Bitmap(Small)
+                Assert.Equal(New Size(150, 100), Written.Size)
+                Assert.True(Written.GetPixel(125, 75).R > 200 And Written.GetPixel(125, 75).B < 60)
+                Assert.True(Written.GetPixel(10, 10).B > 200 And Written.GetPixel(10, 10).R < 60)
+            End Using
+            Assert.True(f.mnuFileSaveNewSize.Checked)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SwapTradesTheScreenWithTheTempScreen()
+        Dim Folder = NewWorkFolder()
+        Dim Red = Picture(Folder, "red.bmp", Color.Red, 300, 200)
+        Dim f = StartBehindLicense()
+        Dim No = Press("SCREEN WILL BE ERASED", "No", f, Keep:=True)
+        Try
+            Open(f.mnuFileOpenNoClipboard, Red)
+            f.mnuFileHoldSwapping2.PerformClick()
+            Assert.Equal(Screen.PrimaryScreen.Bounds.Width, f.picDrawOn.Width)
+            Assert.NotEqual(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            f.mnuFileHoldSwapping2.PerformClick()
+            Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            Assert.True(f.mnuFileHoldSwapping2.Checked)
+            f.mnuFileHoldSwapping.PerformClick()
+            Assert.NotEqual(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            f.mnuFileHoldSwapping.PerformClick()
+            Assert.Equal(Screen.PrimaryScreen.Bounds.Width, f.picDrawOn.Width)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            Assert.NotEqual(Color.Red.ToArgb, Pixel(f.picDrawOn, 350, 150).ToArgb)
+            Assert.True(f.mnuFileHoldSwapping.Checked)
+        Finally
+            No.Dispose()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BrowseShowsTheFolderWindow()
+        NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Dim Shown = Press("Browse", "Cancel", f)
+        Try
+            f.mnuBrozer.PerformClick()
+            Assert.False(Shown.Enabled)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TiffWindowReadsShowsExtractsInsertsRemovesAndSavesPages()
+        Dim Folder = NewWorkFolder()
+        Dim Tiff = Path.Combine(Folder, "pages.tif")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Pages.tif"), Tiff)
+        Dim f = StartBehindLicense()
+        Try
+            f.mnuViewLayersON.PerformClick()
+            Dim Find = Function(Name As String) frmLayers.Controls.Find(Name, True)(0)
+            Dim Pages = DirectCast(Find("listBox1"), ListBox)
+            PickFile("Open", Tiff)
+            DirectCast(Find("butShowFrame1"), Button).PerformClick()
+            Assert.Equal(3, Pages.Items.Count)
+            Mouse(f.picDrawOn, "MouseMove", 10, 10)
+            Assert.Equal(Color.Yellow.ToArgb, Pixel(f.picDrawOn, 100, 100).ToArgb)
+
+            Pages.SelectedIndex = 1
+            DirectCast(Find("butExtract"), Button).PerformClick()
+            Mouse(f.picDrawOn, "MouseMove", 10, 10)
+            Assert.Equal(New Size(500, 375), f.picDrawOn.Size)
+            Assert.Equal(Color.Cyan.ToArgb, Pixel(f.picDrawOn, 400, 300).ToArgb)
+
+            DirectCast(Find("butInsert"), Button).PerformClick()
+            Assert.Equal(4, Pages.Items.Count)
+            Assert.Equal(New Size(200, 150), DirectCast(Pages.Items(1), ImageItem2).Image.Size)
+            DirectCast(Find("butRemove"), Button).PerformClick()
+            Assert.Equal(3, Pages.Items.Count)
+            DirectCast(Find("butAdd"), Button).PerformClick()
+            Assert.Equal(4, Pages.Items.Count)
+            Assert.Equal(New Size(500, 375), DirectCast(Pages.Items(3), ImageItem2).Image.Size)
+
+            Dim Saved = Path.Combine(Folder, "saved.tiff")
+            PickFile("Save As", Saved)
+            DirectCast(Find("butSaveFrame"), Button).PerformClick()
+            Using Written As New Bitmap(Saved)
+                Assert.Equal(Color.Yellow.ToArgb, Written.GetPixel(20, 15).ToArgb)
+            End Using
         Finally
             f.Dispose()
         End Try
