@@ -264,4 +264,30 @@ Public Class FileMenuTests
             f.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub PrintPreviewShowsTheCanvasAndTheHoldArea()
+        NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Try
+            Dim Printed As New List(Of String)
+            AddHandler f.PrintDocument1.PrintPage, Sub() Printed.Add("canvas")
+            AddHandler f.PrintDocument2.PrintPage, Sub() Printed.Add("hold area")
+            Answer("Print operation failed", Sub(w) ClickButton(w, "OK"))
+            Dim Preview As PrintPreviewDialog = f.PrintPreviewDialog1
+            Dim Closer As New Timer With {.Interval = 300}
+            AddHandler Closer.Tick, Sub()
+                                        If Preview.Visible AndAlso Printed.Count > 0 Then Closer.Stop() : Preview.Close()
+                                    End Sub
+            Closer.Start()
+            f.mnuFilePrint.PerformClick()
+            f.CopyHold.Image = New Bitmap(40, 30)
+            Aug_17_2008.Clipboard.SetDataObject(f.CopyHold.Image)
+            Preview = f.PrintPreviewDialog2
+            Closer.Start()
+            f.mnuEditPreview.PerformClick()
+            Assert.Equal({"canvas", "hold area"}, Printed.ToArray())
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
