@@ -538,6 +538,7 @@ AccessTest2:
         mnuEditBlur.DefaultItem = False
         ' The image in CopyHold is flipped in place. Two horizontal flips in a row give back the
         ' first orientation.
+        CopyHold.Image = CopyHold.Image.Clone() ' Mono's GDI+ flips a drawn-on bitmap only as a fresh clone.
         CopyHold.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
         CopyHold.Invalidate()
         mnuEditMove_Click(sender, e)
@@ -557,6 +558,7 @@ AccessTest2:
         mnuEditBWdark.Checked = False
         mnuEditBlur.Checked = False
         mnuEditBlur.DefaultItem = False
+        CopyHold.Image = CopyHold.Image.Clone() ' Mono's GDI+ flips a drawn-on bitmap only as a fresh clone.
         CopyHold.Image.RotateFlip(RotateFlipType.RotateNoneFlipY)
         CopyHold.Invalidate()
         mnuEditMove_Click(sender, e)

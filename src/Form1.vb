@@ -1225,7 +1225,7 @@ Partial Public Class Form1
     ''' Scale or Translate call composes with what the matrix already holds, so the order of calls
     ''' changes the result.
     ''' </summary>
-    Dim myMatrix As Matrix
+    Dim myMatrix As New Matrix
     Dim j, k As Integer
     ''' <summary>
     ''' VB checks Integer overflow by default, so counting past 2,147,483,647 throws

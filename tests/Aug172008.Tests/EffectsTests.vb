@@ -1,0 +1,195 @@
+Imports System.IO
+
+Public Class EffectsTests
+
+    ' A picture as after opening one: red left half, blue right half of 100,100-200,140.
+    Private Function StartWithPicture() As Form1
+        NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Dim B As New Bitmap(f.picDrawOn.Width, f.picDrawOn.Height)
+        G = Graphics.FromImage(B)
+        G.Clear(Color.White)
+        G.FillRectangle(Brushes.Red, 100, 100, 50, 40)
+        G.FillRectangle(Brushes.Blue, 150, 100, 50, 40)
+        G.FillRectangle(Brushes.Gray, 100, 150, 100, 20)
+        f.picDrawOn.Image = B
+        Return f
+    End Function
+
+    Private Sub Drag(ByVal f As Form1, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+        Mouse(f.picDrawOn, "MouseDown", x1, y1, MouseButtons.Left)
+        ' The first move after a press only sets the start point, as a real pointer's first step.
+        Mouse(f.picDrawOn, "MouseMove", x1, y1, MouseButtons.Left)
+        Mouse(f.picDrawOn, "MouseMove", x2, y2, MouseButtons.Left)
+        Mouse(f.picDrawOn, "MouseUp", x2, y2, MouseButtons.Left)
+    End Sub
+
+    ' Edit, Select and Copy (RECTANGLE) of the whole picture into the hold area.
+    Private Sub CopyPicture(ByVal f As Form1)
+        f.mnuEditSelectCopy.PerformClick()
+        Drag(f, 100, 100, 200, 140)
+    End Sub
+
+    Private Function Px(ByVal f As Form1, ByVal x As Integer, ByVal y As Integer) As Integer
+        Return DirectCast(f.picDrawOn.Image, Bitmap).GetPixel(x, y).ToArgb()
+    End Function
+
+    Private Function HoldPx(ByVal f As Form1, ByVal x As Integer, ByVal y As Integer) As Integer
+        Return DirectCast(f.CopyHold.Image, Bitmap).GetPixel(x, y).ToArgb()
+    End Function
+
+    ' How many pixels of the canvas in this rectangle are red or blue (drawn from the held picture).
+    Private Function Coloured(ByVal f As Form1, ByVal r As Rectangle) As Integer
+        Dim B = DirectCast(f.picDrawOn.Image, Bitmap)
+        For x = r.Left To r.Right - 1
+            For y = r.Top To r.Bottom - 1
+                Dim c = B.GetPixel(x, y)
+                If (c.R > 200 Or c.B > 200) And c.G < 60 Then Coloured += 1
+            Next
+        Next
+    End Function
+
+    ' Types into an InputBox that opens and presses OK.
+    Private Sub TypeIn(ByVal Title As String, ByVal Text As String)
+        Answer(Title, Sub(w)
+                          For Each C As Control In w.Controls
+                              If TypeOf C Is TextBox Then C.Text = Text
+                          Next
+                          ClickButton(w, "OK")
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MirrorAndRotateTurnTheHeldPictureAndPlaceIt()
+        Dim f = StartWithPicture()
+        Try
+            CopyPicture(f)
+            f.mnuEditHorizontal.PerformClick()
+            Assert.True(f.mnuEditHorizontal.Checked)
+            Assert.Equal(Color.Blue.ToArgb(), HoldPx(f, 10, 20))
+            Mouse(f.picDrawOn, "MouseDown", 500, 400, MouseButtons.Left)
+            Mouse(f.picDrawOn, "MouseUp", 500, 400, MouseButtons.Left)
+            Assert.Equal(Color.Blue.ToArgb(), Px(f, 460, 390))
+            Assert.Equal(Color.Red.ToArgb(), Px(f, 540, 390))
+            G.FillRectangle(Brushes.Gray, 100, 100, 100, 20)
+            CopyPicture(f)
+            f.mnuEditVertical.PerformClick()
+            Assert.Equal(Color.Red.ToArgb(), HoldPx(f, 10, 5))
+            Assert.Equal(Color.Gray.ToArgb(), HoldPx(f, 10, 35))
+            f.mnuEditRotateRight.PerformClick()
+            Assert.Equal(40, f.CopyHold.Width)
+            Assert.Equal(100, f.CopyHold.Height)
+            Assert.Equal(Color.Gray.ToArgb(), HoldPx(f, 5, 10))
+            f.mnuEditRotateLeft.PerformClick()
+            f.mnuEditRotateLeft.PerformClick()
+            Assert.Equal(Color.Blue.ToArgb(), HoldPx(f, 5, 10))
+            Assert.Equal(Color.Red.ToArgb(), HoldPx(f, 5, 90))
+
+            ' Resize by PenWidth: the 40 x 100 picture becomes 31 x 75 (25 pen widths of 3 high).
+            f.mnuEditResize.PerformClick()
+            Drag(f, 600, 600, 600, 600)
+            Assert.True(Coloured(f, New Rectangle(585, 594, 31, 75)) > 400)
+            Assert.Equal(0, Coloured(f, New Rectangle(617, 560, 60, 150)))
+            f.mnuEditStretchResize.PerformClick()
+            Assert.True(f.mnuEditStretchResize.Checked)
+            Drag(f, 800, 300, 900, 350)
+            Assert.True(Coloured(f, New Rectangle(700, 250, 300, 250)) > 1000)
+
+            ' The held picture turns see-through; TransHold keeps it as it was.
+            ColorSoftValue = 128
+            f.mnuEditApplyTrans.PerformClick()
+            Assert.InRange(Color.FromArgb(HoldPx(f, 5, 10)).A, 100, 160)
+            Assert.True(Color.FromArgb(HoldPx(f, 5, 10)).B > 200)
+            Assert.Equal(Color.Blue.ToArgb(), DirectCast(f.TransHold.Image, Bitmap).GetPixel(5, 10).ToArgb())
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WarpCubeRotateAndSpinDrawTheHeldPicture()
+        Dim f = StartWithPicture()
+        Try
+            CopyPicture(f)
+            Dim Area As New Rectangle(300, 200, 500, 500)
+            Dim Asking = {f.mnuEditSpinDegrees, f.mnuEditSpinCrazyDesign, f.mnuEditSpinMouse}
+            For Each Item In {f.mnuEditWarpTop, f.mnuEditWarpBottom, f.mnuEditWarpLeftSide, f.mnuEditWarpRightSide,
+                              f.mnuEditWarpTopLeft, f.mnuEditWarpBottomLeft, f.mnuEditWarpBottomLeftTopRight, f.mnuEditWarpTopRightResize,
+                              f.mnuEditCubeLeft, f.mnuEditCubeRight, f.mnuEditSpinDegrees, f.mnuEditSpinCrazyDesign, f.mnuEditSpinMouse, f.mnuEditSpinWandering}
+                G.FillRectangle(Brushes.White, Area)
+                If Asking.Contains(Item) Then TypeIn("Degrees", "30")
+                Item.PerformClick()
+                Assert.True(Item.Checked, Item.Text)
+                Mouse(f.picDrawOn, "MouseDown", 500, 400, MouseButtons.Left)
+                For x = 500 To 560 Step 10
+                    Mouse(f.picDrawOn, "MouseMove", x, 400 + (x - 500) \ 2, MouseButtons.Left)
+                Next
+                Mouse(f.picDrawOn, "MouseUp", 560, 430, MouseButtons.Left)
+                Assert.True(Coloured(f, Area) > 500, Item.Text)
+                ' Turned 30 degrees about its upper left corner, the picture reaches below y 460.
+                If Item Is f.mnuEditSpinDegrees Then Assert.True(Coloured(f, New Rectangle(300, 460, 500, 100)) > 100)
+            Next
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BrightenAndPreviewRedrawTheScreenAtTheCornerOrWhereClicked()
+        Dim f = StartWithPicture()
+        Try
+            Dim Gray = Color.Gray.R
+            TypeIn("Brightness", "5")
+            f.mnuEditBrighten.PerformClick()
+            Assert.True(f.mnuEdit2PlaaceLeftCorner.Checked)
+            Assert.True(Color.FromArgb(Px(f, 150, 160)).R > Gray + 20)
+            Assert.Equal(Color.Red.ToArgb(), Px(f, 120, 120))
+            Dim Once = Color.FromArgb(Px(f, 150, 160)).R
+            f.mnuEditPreviewSlow.PerformClick()
+            Assert.True(Color.FromArgb(Px(f, 150, 160)).R > Once)
+            f.mnuEditMoveOFF.PerformClick()
+
+            CopyPicture(f)
+            f.mnuEdit2UserWillMove.PerformClick()
+            TypeIn("Brightness", "10")
+            f.mnuEditBrighten.PerformClick()
+            Assert.Equal(0, Coloured(f, New Rectangle(500, 400, 100, 40)))
+            Mouse(f.picDrawOn, "MouseDown", 550, 420, MouseButtons.Left)
+            Mouse(f.picDrawOn, "MouseUp", 550, 420, MouseButtons.Left)
+            Assert.Equal(Color.Red.ToArgb(), Px(f, 510, 410))
+            Assert.Equal(Color.Blue.ToArgb(), Px(f, 590, 430))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RepeatPasteStampsByImageSizeOrByPenWidth()
+        Dim f = StartWithPicture()
+        Try
+            CopyPicture(f)
+            f.mnuEditMoveSize.PerformClick()
+            Mouse(f.picDrawOn, "MouseDown", 300, 500, MouseButtons.Left)
+            For x = 300 To 330
+                Mouse(f.picDrawOn, "MouseMove", x, 500, MouseButtons.Left)
+            Next
+            Assert.Equal(0, Coloured(f, New Rectangle(200, 450, 300, 100)))
+            For x = 331 To 345
+                Mouse(f.picDrawOn, "MouseMove", x, 500, MouseButtons.Left)
+            Next
+            Assert.True(Coloured(f, New Rectangle(200, 450, 300, 100)) > 3000)
+            Mouse(f.picDrawOn, "MouseUp", 345, 500, MouseButtons.Left)
+
+            f.mnuEditMoveEnter.PerformClick()
+            PenWidth = 5
+            Assert.True(f.mnuEditMoveEnter.Checked)
+            Mouse(f.picDrawOn, "MouseDown", 300, 700, MouseButtons.Left)
+            For x = 300 To 310
+                Mouse(f.picDrawOn, "MouseMove", x, 700, MouseButtons.Left)
+            Next
+            Assert.True(Coloured(f, New Rectangle(200, 650, 300, 100)) > 3000)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+End Class
