@@ -3,10 +3,12 @@ Imports System.IO
 Public Class EffectsTests
 
     ' A picture as after opening one: red left half, blue right half of 100,100-200,140.
-    Private Function StartWithPicture() As Form1
+    Private Function StartWithPicture(Optional ByVal Small As Boolean = False) As Form1
         NewWorkFolder()
+        ' The module outlives each window: flags a colour window left set are cleared as at start.
+        FromForm28 = False : SeeForm22 = False : SeeForm29 = False : SeeForm30 = False
         Dim f = StartBehindLicense()
-        Dim B As New Bitmap(f.picDrawOn.Width, f.picDrawOn.Height)
+        Dim B As New Bitmap(If(Small, 240, f.picDrawOn.Width), If(Small, 180, f.picDrawOn.Height))
         G = Graphics.FromImage(B)
         G.Clear(Color.White)
         G.FillRectangle(Brushes.Red, 100, 100, 50, 40)
@@ -188,6 +190,89 @@ Public Class EffectsTests
                 Mouse(f.picDrawOn, "MouseMove", x, 700, MouseButtons.Left)
             Next
             Assert.True(Coloured(f, New Rectangle(200, 650, 300, 100)) > 3000)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    ' How many pixels in this rectangle differ between two pictures.
+    Private Function Changed(ByVal Before As Image, ByVal After As Image, ByVal r As Rectangle) As Integer
+        For x = r.Left To r.Right - 1
+            For y = r.Top To r.Bottom - 1
+                If DirectCast(Before, Bitmap).GetPixel(x, y) <> DirectCast(After, Bitmap).GetPixel(x, y) Then Changed += 1
+            Next
+        Next
+    End Function
+
+    ' Each filter and emboss changes the picture, on the screen or in the hold area.
+    <Fact>
+    Public Sub FiltersChangeTheScreenOrTheHoldArea()
+        Dim f = StartWithPicture(Small:=True)
+        Try
+            For Each Item In {f.mnuEditRefine, f.mnuEditBlend, f.mnuEditBlur, f.mnuEditBWlight, f.mnuEditBWmedium, f.mnuEditBWdark}
+                Dim Before As New Bitmap(f.picDrawOn.Image)
+                IsSaved = True
+                Item.PerformClick()
+                Assert.True(Changed(Before, f.picDrawOn.Image, New Rectangle(90, 90, 120, 90)) > 50, Item.Text)
+            Next
+            f.mnuEditSelectHoldAreaWork.PerformClick()
+            Assert.True(f.mnuEdit2UserWillMove.Checked)
+            CopyPicture(f)
+            Dim Held As New Bitmap(f.CopyHold.Image)
+            f.mnuEditBlur.PerformClick()
+            Assert.True(Changed(Held, f.CopyHold.Image, New Rectangle(40, 0, 20, 40)) > 20)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    ' Moves a slider as the user does: a new value, then its Scroll event.
+    Private Sub Slide(ByVal Bar As Control, ByVal Value As Integer)
+        CallByName(Bar, "Value", CallType.Let, Value)
+        Dim OnScroll = Bar.GetType().GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        OnScroll.Invoke(Bar, {If(TypeOf Bar Is TrackBar, EventArgs.Empty, New ScrollEventArgs(ScrollEventType.ThumbPosition, Value))})
+    End Sub
+
+    ' Tint, then saturation, then black and white and emboss, each window's result kept by the
+    ' next mouse move on the canvas.
+    <Fact>
+    Public Sub ColourWindowsTintSaturateAndEmbossTheScreen()
+        Dim f = StartWithPicture(Small:=True)
+        Try
+            f.mnuEditColorControls.PerformClick()
+            Assert.True(frmBWcontrols.Visible)
+            Slide(frmBWcontrols.red, 128)
+            Slide(frmBWcontrols.blue, 1)
+            frmBWcontrols.Button1.PerformClick()
+            Assert.Equal(Color.FromArgb(128, 255, 1).ToArgb(), Px(f, 10, 10))
+            Assert.Equal(Color.FromArgb(128, 0, 0).ToArgb(), Px(f, 120, 120))
+            frmBWcontrols.butClose.PerformClick()
+            Mouse(f.picDrawOn, "MouseMove", 300, 300)
+            Assert.Equal(Color.FromArgb(128, 0, 0).ToArgb(), Px(f, 120, 120))
+
+            f.mnuPicViewChangeSaturation.PerformClick()
+            Assert.True(frmSaturation.Visible)
+            ' Xvfb has no window manager to activate the shown window, so its part is played here.
+            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmSaturation, {EventArgs.Empty})
+            Slide(frmSaturation.TrackBar1, 0)
+            Dim Grey = Color.FromArgb(Px(f, 10, 10))
+            Assert.True(Grey.R = Grey.G And Grey.G = Grey.B And Grey.R > 100, Grey.ToString())
+            frmSaturation.Button2.PerformClick()
+            Mouse(f.picDrawOn, "MouseMove", 300, 300)
+            Assert.Equal(Grey.ToArgb(), Px(f, 10, 10))
+
+            f.mnuPicViewBlackWhite.PerformClick()
+            Assert.True(frmBW.Visible)
+            ClickButton(frmBW, "Change to Black and White")
+            Assert.Equal(Color.Black.ToArgb(), Px(f, 120, 120))
+            ClickButton(frmBW, "RESTORE Screen Image")
+            Assert.Equal(Grey.ToArgb(), Px(f, 10, 10))
+            ClickButton(frmBW, "Emboss Now")
+            Assert.NotEqual(Grey.ToArgb(), Px(f, 10, 10))
+            ClickButton(frmBW, "ACCEPT")
+            Assert.False(frmBW.Visible)
+            Mouse(f.picDrawOn, "MouseMove", 300, 300)
+            Assert.NotEqual(Grey.ToArgb(), Px(f, 10, 10))
         Finally
             f.Dispose()
         End Try
