@@ -6,7 +6,7 @@ Public Class EffectsTests
     Private Function StartWithPicture(Optional ByVal Small As Boolean = False) As Form1
         NewWorkFolder()
         ' The module outlives each window: flags a colour window left set are cleared as at start.
-        FromForm28 = False : SeeForm22 = False : SeeForm29 = False : SeeForm30 = False
+        FromForm28 = False : SeeForm22 = False : SeeForm29 = False : SeeForm30 = False : HaveNotSavedCopyPath = True
         Dim f = StartBehindLicense()
         Dim B As New Bitmap(If(Small, 240, f.picDrawOn.Width), If(Small, 180, f.picDrawOn.Height))
         G = Graphics.FromImage(B)
@@ -273,6 +273,56 @@ Public Class EffectsTests
             Assert.False(frmBW.Visible)
             Mouse(f.picDrawOn, "MouseMove", 300, 300)
             Assert.NotEqual(Grey.ToArgb(), Px(f, 10, 10))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    ' Traces a closed path round the picture's red and blue rectangle, point by point.
+    Private Sub TraceRound(ByVal f As Form1)
+        Mouse(f.picDrawOn, "MouseDown", 95, 95, MouseButtons.Left)
+        For Each Corner In {New Point(95, 95), New Point(205, 95), New Point(205, 145), New Point(95, 145), New Point(97, 99)}
+            For i = 1 To 12
+                Mouse(f.picDrawOn, "MouseMove", xx + (Corner.X - xx) * i \ 12, yy + (Corner.Y - yy) * i \ 12, MouseButtons.Left)
+            Next
+        Next
+        Mouse(f.picDrawOn, "MouseUp", 97, 99, MouseButtons.Left)
+    End Sub
+
+    <Fact>
+    Public Sub CutsAndSavedPathsCopyAndFillTheirArea()
+        Dim f = StartWithPicture()
+        Try
+            PrevColor = Color.Lime
+            f.mnuEditRectangleCopyCut.PerformClick()
+            Drag(f, 100, 100, 150, 140)
+            Assert.Equal(Color.Red.ToArgb(), HoldPx(f, 10, 10))
+            Assert.Equal(Color.Lime.ToArgb(), Px(f, 120, 120))
+            Assert.Equal(Color.Blue.ToArgb(), Px(f, 170, 120))
+
+            G.FillRectangle(Brushes.Red, 100, 100, 50, 40)
+            f.mnuEditPathCopyCut.PerformClick()
+            TraceRound(f)
+            Assert.Equal(Color.Blue.ToArgb(), HoldPx(f, 80, 20))
+            Assert.Equal(Color.Lime.ToArgb(), Px(f, 170, 120))
+
+            f.mnuOptionsCursorON.PerformClick()
+            Assert.True(f.mnuOptionsCursorON.Checked And Not f.mnuOptionsCursorOFF.Checked)
+            f.mnuOptionsCursorOFF.PerformClick()
+            Assert.True(f.mnuOptionsCursorOFF.Checked And Not f.mnuOptionsCursorON.Checked)
+
+            Answer("NO SAVED PATH", Sub(w) ClickButton(w, "OK"))
+            f.mnuEditRetrievePath.PerformClick()
+            G.FillRectangle(Brushes.Red, 100, 100, 50, 40)
+            G.FillRectangle(Brushes.Blue, 150, 100, 50, 40)
+            f.mnuEditSavePath.PerformClick()
+            TraceRound(f)
+            Assert.Equal(Color.Red.ToArgb(), Px(f, 120, 120))
+            Aug_17_2008.Clipboard.SetDataObject(New Bitmap(5, 5))
+            G.FillRectangle(Brushes.Yellow, 100, 100, 100, 40)
+            f.mnuEditRetrievePath.PerformClick()
+            Assert.Equal(Color.Yellow.ToArgb(), HoldPx(f, 80, 20))
+            Assert.Equal(f.CopyHold.Image.Width, DirectCast(Aug_17_2008.Clipboard.GetDataObject().GetData(DataFormats.Bitmap), Image).Width)
         Finally
             f.Dispose()
         End Try
