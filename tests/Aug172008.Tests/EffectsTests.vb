@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class EffectsTests
 
-    ' A picture as after opening one: red left half, blue right half of 100,100-200,140.
+    ' A picture as after opening one: red left half, blue right half of 100,100-200,140, a gray strip below.
     Private Function StartWithPicture(Optional ByVal Small As Boolean = False) As Form1
         NewWorkFolder()
         ' The module outlives each window: flags a colour window left set are cleared as at start.
