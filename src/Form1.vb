@@ -1294,8 +1294,8 @@ Partial Public Class Form1
     Dim MouseDidMove As Boolean
     Dim MyRibbon, ThickRibbon, FirstDownRibbon As Boolean
     Dim RibbonSoftSave As Integer
-    Dim tt() As Color
-    Dim ttt() As Color
+    Dim tt(599) As Color
+    Dim ttt(4999) As Color
     Dim NewPwidth As Integer
 
     Dim MyIntroON As Boolean
