@@ -1427,7 +1427,7 @@ Partial Public Class Form1
     ''' default time-based seed can repeat a sequence. Next(1, 6) returns 1 to 5, never 6. Random is
     ''' not thread-safe.
     ''' </summary>
-    Dim rndd As System.Random
+    Dim rndd As System.Random = New System.Random
     ''' <summary>
     ''' Nothing until sized. After ReDim, each element is Color.Empty until filled in.
     ''' </summary>
