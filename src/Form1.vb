@@ -1042,7 +1042,7 @@ Partial Public Class Form1
     Dim PXdownHearts, PYdownHearts, PwidthHearts, PheightHearts As Integer
     Dim LeftXcopy, TopYcopy, RightXcopy, BottomYcopy As Integer
 
-    Dim SlowBlendSpeed, FastBlendSpeed, MediumBlendSpeed As Boolean
+    Dim SlowBlendSpeed, MediumBlendSpeed As Boolean, FastBlendSpeed As Boolean = True
 
     Dim FirstAutoClickNotice, DefaultNoticeSwitch As Boolean
 
@@ -1408,7 +1408,7 @@ Partial Public Class Form1
     ''' An unset LinearGradientMode is Horizontal, the enum's zero value, so all five mean
     ''' Horizontal until assigned.
     ''' </summary>
-    Dim LGMV, LGMH, LGMB, LGMF, MyLGM As LinearGradientMode
+    Dim LGMV As LinearGradientMode = LinearGradientMode.Vertical, LGMH As LinearGradientMode = LinearGradientMode.Horizontal, LGMB As LinearGradientMode = LinearGradientMode.BackwardDiagonal, LGMF As LinearGradientMode = LinearGradientMode.ForwardDiagonal, MyLGM As LinearGradientMode
     Dim SaveNum As Integer
     Dim prevXscale, prevYscale As Single
     ''' <summary>
