@@ -405,6 +405,7 @@ Partial Public Class Form1
             ' Fewer than five traced points leaves the path untouched so tracing can continue.
             If NumOfPoints < 5 Then Exit Sub
             Dim B As New PathGradientBrush(MyTracePath)
+            surroundColors(0) = PenColor
             surroundColors(1) = PenColor
             surroundColors(2) = PenColor
             surroundColors(3) = PenColor
