@@ -15,7 +15,7 @@ Public Class DrawTests
         Next
         Dim Run = Process.Start(New ProcessStartInfo("xdotool", Args.ToString() & " mouseup 1") With {.UseShellExecute = False})
         While Not Run.HasExited : Application.DoEvents() : End While
-        For I = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(5) : Next
+        For I = 1 To 40 : Application.DoEvents() : Threading.Thread.Sleep(5) : Next
     End Sub
 
     ''' <summary>A drag along a row from x 100 to 400, with a slight wave.</summary>
