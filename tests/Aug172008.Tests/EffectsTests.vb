@@ -8,6 +8,10 @@ Public Class EffectsTests
         ' The module outlives each window: flags a colour window left set are cleared as at start.
         FromForm28 = False : SeeForm22 = False : SeeForm29 = False : SeeForm30 = False : HaveNotSavedCopyPath = True
         Dim f = StartBehindLicense()
+        ' The first press leaves the intro picture for a fresh canvas, as a user's first click does.
+        Mouse(f.picDrawOn, "MouseDown", 5, 5, MouseButtons.Left)
+        Mouse(f.picDrawOn, "MouseUp", 5, 5, MouseButtons.Left)
+        IsSaved = True
         Dim B As New Bitmap(If(Small, 240, f.picDrawOn.Width), If(Small, 180, f.picDrawOn.Height))
         G = Graphics.FromImage(B)
         G.Clear(Color.White)
