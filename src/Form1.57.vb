@@ -407,7 +407,7 @@ Partial Public Class Form1
 		DirName = System.IO.Directory.GetCurrentDirectory()
 		TempName = "NewResHold"
 		Dim PathAndFile As String
-		PathAndFile = DirName & "\TempUndo" & "\" & TempName & ".bmp"
+		PathAndFile = DirName & "/TempUndo/" & TempName & ".bmp"
 		' If TempUndo is missing or the save fails, the error is skipped and the resize goes on
 		' without a new bitmap.
 		MyNewFile.Save(PathAndFile, System.Drawing.Imaging.ImageFormat.Bmp)

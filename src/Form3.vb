@@ -69,7 +69,7 @@ Public Class Form3
         Form1.picDrawOn2.Image = tempImage
 
         Form1.picDrawOn2.Refresh()
-        Form.ActiveForm.Refresh()
+        Form.ActiveForm?.Refresh()
         ' Read back the size the canvas ended with, so the boxes show what was applied rather than
         ' what was asked for.
         MyScreenWidth = Form1.picDrawOn2.Width
@@ -79,7 +79,7 @@ Public Class Form3
         HeightBox.Text = MyScreenHeight
 
         Form1.picDrawOn2.Refresh()
-        Form.ActiveForm.Refresh()
+        Form.ActiveForm?.Refresh()
         JustChangedResolution = True
         ' Moves the pointer 25 pixels left of the dialog and 100 pixels below its top.
         System.Windows.Forms.Cursor.Position = New Point((Me.Location.X - 25), Me.Location.Y + 100)
@@ -101,7 +101,7 @@ Public Class Form3
         If Rscreensize.Checked Then WidthBox.Text = XResOriginal : HeightBox.Text = YResOriginal
 
         Form1.picDrawOn2.Refresh()
-        Form.ActiveForm.Refresh()
+        Form.ActiveForm?.Refresh()
 
         ' Obar runs from 50 to 100, giving an opacity of 0.5 to 1.0.
         Me.Opacity = Obar.Value * 0.01
@@ -174,7 +174,7 @@ Public Class Form3
         If Rscreensize.Checked Then Rscreensize.Checked = True
         If Rscreensize.Checked Then WidthBox.Text = XResOriginal : HeightBox.Text = YResOriginal
         Form1.picDrawOn2.Refresh()
-        Form.ActiveForm.Refresh()
+        Form.ActiveForm?.Refresh()
         Me.Opacity = Obar.Value * 0.01
     End Sub
 
@@ -186,7 +186,7 @@ Public Class Form3
         HeightBox.Text = MyScreenHeight
 
         Form1.picDrawOn2.Refresh()
-        Form.ActiveForm.Refresh()
+        Form.ActiveForm?.Refresh()
         Me.Opacity = Obar.Value * 0.01
     End Sub
 
@@ -197,6 +197,6 @@ Public Class Form3
         HeightBox.Text = MyScreenHeight
 
         Form1.picDrawOn2.Refresh()
-        Form.ActiveForm.Refresh()
+        Form.ActiveForm?.Refresh()
     End Sub
 End Class
