@@ -471,7 +471,7 @@ Partial Public Class Form1
 
     Private Sub mnuPicWhite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicWhite.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropWhite.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropWhite.gif"
         ' Image.FromFile keeps the GIF file locked while the image is in use, and it throws if the
         ' file is missing under SaveCPath.
         frmBackStop.BackgroundImage = Image.FromFile(b1)
@@ -483,56 +483,56 @@ Partial Public Class Form1
     End Sub
     Private Sub mnuPicBlack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicBlack.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropBlack.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropBlack.gif"
         frmBackStop.BackgroundImage = Image.FromFile(b1)
         SetForm21ChecksOFF()
         mnuPicBlack.Checked = True
     End Sub
     Private Sub mnuPicBlue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicBlue.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropBlue.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropBlue.gif"
         frmBackStop.BackgroundImage = Image.FromFile(b1)
         SetForm21ChecksOFF()
         mnuPicBlue.Checked = True
     End Sub
     Private Sub mnuPicBrown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicBrown.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropBrown.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropBrown.gif"
         frmBackStop.BackgroundImage = Image.FromFile(b1)
         SetForm21ChecksOFF()
         mnuPicBrown.Checked = True
     End Sub
     Private Sub mnuPicChocolate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicChocolate.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropChocolate.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropChocolate.gif"
         frmBackStop.BackgroundImage = Image.FromFile(b1)
         SetForm21ChecksOFF()
         mnuPicChocolate.Checked = True
     End Sub
     Private Sub mnuPicGray_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicGray.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropGray.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropGray.gif"
         frmBackStop.BackgroundImage = Image.FromFile(b1)
         SetForm21ChecksOFF()
         mnuPicGray.Checked = True
     End Sub
     Private Sub mnuPicTan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicTan.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropTan.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropTan.gif"
         frmBackStop.BackgroundImage = Image.FromFile(b1)
         SetForm21ChecksOFF()
         mnuPicTan.Checked = True
     End Sub
     Private Sub mnuPicTeal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicTeal.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropTeal.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropTeal.gif"
         frmBackStop.BackgroundImage = Image.FromFile(b1)
         SetForm21ChecksOFF()
         mnuPicTeal.Checked = True
     End Sub
     Private Sub mnuPicTomato_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicTomato.Click
         Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "\NetDrawWorkFiles\BackDropTomato.gif"
+        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropTomato.gif"
         frmBackStop.BackgroundImage = Image.FromFile(b1)
         SetForm21ChecksOFF()
         mnuPicTomato.Checked = True

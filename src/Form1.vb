@@ -1178,7 +1178,7 @@ Partial Public Class Form1
     ''' If given to Form.Opacity, values run from 0.0 (invisible) to 1.0 (opaque), and values
     ''' outside that range are clamped.
     ''' </summary>
-    Dim HoldOpacity, SaveOpacity As Double
+    Dim HoldOpacity As Double = 0.5, SaveOpacity As Double
     ''' <summary>
     ''' As an alpha for Color.FromArgb(alpha, baseColor), the value must lie in 0 to 255. 128 gives
     ''' about half opacity.

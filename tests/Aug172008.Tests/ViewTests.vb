@@ -18,6 +18,60 @@ Public Class ViewTests
         Item.PerformClick()
     End Sub
 
+    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each C As Control In Parent.Controls
+            Yield C
+            For Each D In All(C)
+                Yield D
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub TraceMakesTheWindowSeeThroughOverTheTracePictureAndBackdrop()
+        Dim Folder = NewWorkFolder()
+        Dim Pic = Path.Combine(Folder, "trace.bmp")
+        Using B As New Bitmap(300, 200)
+            Using g = Graphics.FromImage(B)
+                g.Clear(Color.Blue)
+            End Using
+            B.Save(Pic, Imaging.ImageFormat.Bmp)
+        End Using
+        Dim f = StartBehindLicense()
+        Try
+            Answer("SCREEN WILL BE ERASED", Sub(q) ClickButton(q, "No"))
+            f.mnuTraceDoTrace.PerformClick()
+            Assert.True(f.mnuTraceDoTrace.Checked And DoTrace And frmBackStop.Visible)
+            Assert.Equal(0.5, f.Opacity, 2)
+            f.mnuTraceHigh.PerformClick()
+            Assert.Equal(0.3, f.Opacity, 2)
+            f.mnuTraceLow.PerformClick()
+            Assert.Equal(0.7, f.Opacity, 2)
+            Assert.True(f.mnuTraceLow.Checked And Not f.mnuTraceHigh.Checked)
+            f.mnuPicTomato.PerformClick()
+            Assert.True(f.mnuPicTomato.Checked And Not f.mnuPicWhite.Checked)
+            Assert.Equal(Color.Tomato.ToArgb(), DirectCast(frmBackStop.BackgroundImage, Bitmap).GetPixel(1, 1).ToArgb())
+            f.mnuTraceGetImage.PerformClick()
+            Assert.True(frmTempPic.Visible)
+            Answer("OPEN an Image File", Sub(w)
+                                             For Each C In All(w)
+                                                 If TypeOf C Is ComboBox AndAlso DirectCast(C, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then C.Text = Pic
+                                             Next
+                                             For Each C In All(w)
+                                                 If TypeOf C Is Button AndAlso C.Text = "Open" Then DirectCast(C, Button).PerformClick()
+                                             Next
+                                         End Sub)
+            frmTempPic.mnuFileOpen.PerformClick()
+            Console.WriteLine("{0} {1}", frmTempPic.Size, frmTempPic.BackgroundImage)
+            Assert.Equal(Color.Blue.ToArgb(), DirectCast(frmTempPic.BackgroundImage, Bitmap).GetPixel(5, 5).ToArgb())
+            f.mnuTraceOFF.PerformClick()
+            Assert.Equal(1.0, f.Opacity, 2)
+            Assert.False(DoTrace Or frmBackStop.Visible Or frmTempPic.Visible Or f.mnuTraceDoTrace.Checked)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CanvasSizeItemsResizeAndKeepOrClearThePicture()
         NewWorkFolder()
@@ -56,6 +110,59 @@ Public Class ViewTests
             Assert.False(IsRed(f))
         Finally
             frmScreen.Hide()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RulersShowAndHideOnAClickAndMeasureTellsAndSetsTheWidth()
+        NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Try
+            ClickAnswered(f.mnuEditClearScreen, "SCREEN WILL BE ERASED")
+            f.mnuCruler.PerformClick()
+            f.mnuCrulerV.PerformClick()
+            Assert.True(frmRuler.Visible And SeeForm20 And frmRulerV.Visible And SeeForm23)
+            Mouse(frmRuler, "Click", 5, 5)
+            Mouse(frmRulerV, "Click", 5, 5)
+            Assert.False(frmRuler.Visible Or SeeForm20 Or frmRulerV.Visible Or SeeForm23)
+            Dim Width = PenWidth
+            f.mnuCMeasure.PerformClick()
+            Mouse(f.picDrawOn, "MouseDown", 100, 100, MouseButtons.Left)
+            Mouse(f.picDrawOn, "MouseMove", 160, 180, MouseButtons.Left)
+            Assert.Equal("100", f.Button3.Text)
+            Mouse(f.picDrawOn, "MouseUp", 160, 180, MouseButtons.Left)
+            Assert.Equal(Width, PenWidth)
+            f.mnuCmeasureSet.PerformClick()
+            Mouse(f.picDrawOn, "MouseDown", 200, 200, MouseButtons.Left)
+            Mouse(f.picDrawOn, "MouseMove", 230, 240, MouseButtons.Left)
+            Mouse(f.picDrawOn, "MouseUp", 230, 240, MouseButtons.Left)
+            Assert.Equal("50", f.Button3.Text)
+            Assert.Equal(50, PenWidth)
+            f.mnuCDotPoints.PerformClick()
+            Dim Canvas = DirectCast(f.picDrawOn.Image, Bitmap)
+            Assert.Equal(Color.BlueViolet.ToArgb(), Canvas.GetPixel(230, 240).ToArgb())
+            Assert.Equal(Color.BlueViolet.ToArgb(), Canvas.GetPixel(200, 200).ToArgb())
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReEnableAndResumeBringBackTheMenusAndTheLastTool()
+        NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Try
+            f.mnuThingsHairStrandsShort.PerformClick()
+            ClickAnswered(f.mnuChangePicSize, "IMAGE SIZE WILL BE ALTERED")
+            Assert.False(f.mnuFile.Enabled Or f.mnuDraw.Enabled Or f.mnuTrace.Enabled)
+            f.mnuCenableMenus.PerformClick()
+            Assert.True(f.mnuFile.Enabled And f.mnuDraw.Enabled And f.mnuTrace.Enabled)
+            f.mnuCMeasure.PerformClick()
+            f.mnuCreturn.PerformClick()
+            Assert.True(f.mnuThingsHairStrandsShort.Checked)
+        Finally
+            frmPicSize.Hide()
             f.Dispose()
         End Try
     End Sub
