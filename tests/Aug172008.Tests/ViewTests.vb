@@ -13,9 +13,18 @@ Public Class ViewTests
         Return DirectCast(f.picDrawOn.Image, Bitmap).GetPixel(20, 20).ToArgb() = Color.Red.ToArgb()
     End Function
 
-    Private Shared Sub ClickAnswered(ByVal Item As MenuItem, ByVal Title As String)
-        Answer(Title, Sub(q) ClickButton(q, "No"))
-        Item.PerformClick()
+    ''' <summary>Does Act, answering No to every "... WILL BE ERASED / ALTERED" question it asks.</summary>
+    Private Shared Sub SayingNo(ByVal Act As Action)
+        Const Title = "WILL BE"
+        Dim T As Timer = Nothing
+        Dim Again As Action(Of Form) = Nothing
+        Again = Sub(q)
+                    T = Answer(Title, Again)
+                    ClickButton(q, "No")
+                End Sub
+        T = Answer(Title, Again)
+        Act()
+        T.Stop()
     End Sub
 
     Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
@@ -39,8 +48,7 @@ Public Class ViewTests
         End Using
         Dim f = StartBehindLicense()
         Try
-            Answer("SCREEN WILL BE ERASED", Sub(q) ClickButton(q, "No"))
-            f.mnuTraceDoTrace.PerformClick()
+            SayingNo(AddressOf f.mnuTraceDoTrace.PerformClick)
             Assert.True(f.mnuTraceDoTrace.Checked And DoTrace And frmBackStop.Visible)
             Assert.Equal(0.5, f.Opacity, 2)
             f.mnuTraceHigh.PerformClick()
@@ -62,7 +70,6 @@ Public Class ViewTests
                                              Next
                                          End Sub)
             frmTempPic.mnuFileOpen.PerformClick()
-            Console.WriteLine("{0} {1}", frmTempPic.Size, frmTempPic.BackgroundImage)
             Assert.Equal(Color.Blue.ToArgb(), DirectCast(frmTempPic.BackgroundImage, Bitmap).GetPixel(5, 5).ToArgb())
             f.mnuTraceOFF.PerformClick()
             Assert.Equal(1.0, f.Opacity, 2)
@@ -77,11 +84,16 @@ Public Class ViewTests
         NewWorkFolder()
         Dim f = StartBehindLicense()
         Try
-            ClickAnswered(f.mnuEditClearScreen, "SCREEN WILL BE ERASED")
+            ' The first press leaves the intro picture for the normal canvas.
+            SayingNo(Sub()
+                         Mouse(f.picDrawOn, "MouseDown", 500, 500, MouseButtons.Left)
+                         Mouse(f.picDrawOn, "MouseUp", 500, 500, MouseButtons.Left)
+                     End Sub)
+            SayingNo(AddressOf f.mnuEditClearScreen.PerformClick)
             Assert.Equal(New Size(XRes, YRes), f.picDrawOn.Size)
             PaintRed(f)
             Dim W = f.picDrawOn.Width, H = f.picDrawOn.Height
-            ClickAnswered(f.mnuChangePicSize, "IMAGE SIZE WILL BE ALTERED")
+            SayingNo(AddressOf f.mnuChangePicSize.PerformClick)
             Assert.True(frmPicSize.Visible And f.mnuChangePicSize.Checked)
             frmPicSize.PicSizeIncrease.PerformClick()
             Mouse(f.picDrawOn, "MouseMove", 300, 300)
@@ -94,18 +106,18 @@ Public Class ViewTests
             Mouse(f.picDrawOn, "MouseMove", 300, 300)
             Assert.False(f.mnuChangePicSize.Checked)
             Dim Kept = f.picDrawOn.Size
-            ClickAnswered(f.mnuEditClearScreenPicSize, "SCREEN WILL BE ERASED")
+            SayingNo(AddressOf f.mnuEditClearScreenPicSize.PerformClick)
             Assert.Equal(Kept, f.picDrawOn.Size)
             Assert.False(IsRed(f))
             PaintRed(f)
-            ClickAnswered(f.mnuPicViewSetSize, "IMAGE SIZE WILL BE ALTERED")
+            SayingNo(AddressOf f.mnuPicViewSetSize.PerformClick)
             Assert.True(frmScreen.Visible)
             frmScreen.R800.Checked = True
             frmScreen.ScreenWidthAccept.PerformClick()
             Mouse(f.picDrawOn, "MouseMove", 300, 300)
             Assert.Equal(New Size(800, 600), f.picDrawOn.Size)
             Assert.True(IsRed(f))
-            ClickAnswered(f.mnuPicViewNormal, "SCREEN WILL BE ERASED")
+            SayingNo(AddressOf f.mnuPicViewNormal.PerformClick)
             Assert.Equal(New Size(XResOriginal, YResOriginal), f.picDrawOn.Size)
             Assert.False(IsRed(f))
         Finally
@@ -119,8 +131,8 @@ Public Class ViewTests
         NewWorkFolder()
         Dim f = StartBehindLicense()
         Try
-            ClickAnswered(f.mnuEditClearScreen, "SCREEN WILL BE ERASED")
-            f.mnuCruler.PerformClick()
+            SayingNo(AddressOf f.mnuEditClearScreen.PerformClick)
+            SayingNo(AddressOf f.mnuCruler.PerformClick)
             f.mnuCrulerV.PerformClick()
             Assert.True(frmRuler.Visible And SeeForm20 And frmRulerV.Visible And SeeForm23)
             Mouse(frmRuler, "Click", 5, 5)
@@ -154,7 +166,7 @@ Public Class ViewTests
         Dim f = StartBehindLicense()
         Try
             f.mnuThingsHairStrandsShort.PerformClick()
-            ClickAnswered(f.mnuChangePicSize, "IMAGE SIZE WILL BE ALTERED")
+            SayingNo(AddressOf f.mnuChangePicSize.PerformClick)
             Assert.False(f.mnuFile.Enabled Or f.mnuDraw.Enabled Or f.mnuTrace.Enabled)
             f.mnuCenableMenus.PerformClick()
             Assert.True(f.mnuFile.Enabled And f.mnuDraw.Enabled And f.mnuTrace.Enabled)
