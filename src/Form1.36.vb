@@ -348,8 +348,8 @@ Partial Public Class Form1
             ' The current point becomes the start of the next segment.
             Pxx = xx
             Pyy = yy
+            PenWidth = 1
         End If
-        PenWidth = 1
     End Sub
 
     ''' <summary>
