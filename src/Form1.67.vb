@@ -31,7 +31,7 @@ Partial Public Class Form1
                     ' folder. If the working directory changes, the TexturePictures lookup follows
                     ' it.
                     TPath = System.IO.Directory.GetCurrentDirectory '<- Blue Folder
-                    TPath = TPath & "\TexturePictures\" & TextureFile
+                    TPath = TPath & "/TexturePictures/" & TextureFile
                     holdCurrentBitMap.Image = Image.FromFile(TPath)
                 End If
                 FirstPaintObject = False

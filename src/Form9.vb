@@ -36,7 +36,7 @@ Public Class Form9
             PictureBox1.Refresh()
         Else
             Dim i As Image = PictureBox1.Image
-            Dim FullFilePath As String = Aug_17_2008.SaveCPath & "\TexturePictures\" & TextureFile
+            Dim FullFilePath As String = Aug_17_2008.SaveCPath & "/TexturePictures/" & TextureFile
             i = Image.FromFile(FullFilePath)
             PictureBox1.Image() = i
             PictureBox1.Refresh()
