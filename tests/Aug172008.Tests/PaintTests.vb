@@ -193,9 +193,9 @@ Public Class PaintTests
             frmTexture.lBoxTexture.SelectedIndex = 3
             Mouse(frmTexture.lBoxTexture, "Click", 0, 0)
             Assert.Equal("Clouds 1", frmTexture.Text)
-            Assert.NotNull(frmTexture.PictureBox1.Image)
+            Dim Picture = DirectCast(frmTexture.PictureBox1.Image, Bitmap).GetPixel(1, 1).ToArgb()
             Drag(f, 500, 400, 900, 400)
-            Assert.True(Ink(f, 340, 460).FindAll(Function(C) C.R = 128 AndAlso C.G = 128 AndAlso C.B = 128).Count > 5000)
+            Assert.True(Ink(f, 340, 460).FindAll(Function(C) C.ToArgb() = Picture).Count > 5000)
         Finally
             Unsaved.Stop()
             frmTexture.Hide()
