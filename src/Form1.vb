@@ -1261,7 +1261,7 @@ Partial Public Class Form1
     Dim someColor As Integer
     Dim TpenWidth As Integer
 
-    Dim P As Pen = New Pen(PenColor, PenWidth)
+    Dim P As New Pen(PenColor, PenWidth)
     ''' <summary>
     ''' SolidBrush is disposable. A brush created with New should be disposed once replaced. The
     ''' shared Brushes.* instances should not be disposed.

@@ -93,6 +93,8 @@ Public Class PaintTests
             Drag(f, 500, 350, 900, 350)
             Assert.True(Not PaintLowVolume AndAlso f.mnuPaintSetHigh.Checked AndAlso Not f.mnuPaintSetLow.Checked)
             Assert.True(Ink(f, 300, 370).Count > 3 * Ink(f, 150, 220).Count)
+            ' The spray reaches up to its pen width of 40 above the pointer.
+            Assert.True(Ink(f, 315, 335).Count > 100)
 
             ' A fast blend fades the spray along the stroke; slow and medium blend too, but slower.
             f.mnuPaintBlendFast.PerformClick()
