@@ -10,12 +10,23 @@ Imports System.Reflection
 Public Module Behind
 
     Private ReadOnly Shipped As String = AppDomain.CurrentDomain.BaseDirectory
+    Private LastFolder As String
 
     ''' <summary>
     ''' A fresh folder holding a copy of the shipped work files, made current; unless told
     ''' otherwise the licence agreement is already accepted in it.
     ''' </summary>
     Public Function NewWorkFolder(Optional ByVal Accepted As Boolean = True) As String
+        ' Each start writes some 70 MB of undo and swap pictures; those of the test before go (the
+        ' folder stays, as later windows may still open it).
+        If LastFolder IsNot Nothing Then
+            For Each Picture In Directory.GetFiles(Path.Combine(LastFolder, "TempUndo")).Concat(Directory.GetFiles(Path.Combine(LastFolder, "NetDrawWorkFiles"), "Swapit*"))
+                Try
+                    File.Delete(Picture)
+                Catch ex As IOException
+                End Try
+            Next
+        End If
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "netdraw-" & Guid.NewGuid().ToString("N"))
         For Each Name In {"NetDrawWorkFiles", "LicenseFile", "TempUndo", "HelpFiles", "TexturePictures"}
             If Directory.Exists(Path.Combine(Shipped, Name)) Then
@@ -27,6 +38,7 @@ Public Module Behind
         Next
         If Accepted Then File.WriteAllText(Path.Combine(Folder, "LicenseFile", "Response.txt"), "ACCEPT" & vbCrLf)
         Directory.SetCurrentDirectory(Folder)
+        LastFolder = Folder
         Return Folder
     End Function
 

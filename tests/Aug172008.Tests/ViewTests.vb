@@ -69,6 +69,8 @@ Public Class ViewTests
                                                  If TypeOf C Is Button AndAlso C.Text = "Open" Then DirectCast(C, Button).PerformClick()
                                              Next
                                          End Sub)
+            ' The open window starts in the folder of the last picture named, which an earlier test may have removed.
+            FileNameIn = Path.GetDirectoryName(Pic)
             frmTempPic.mnuFileOpen.PerformClick()
             Assert.Equal(Color.Blue.ToArgb(), DirectCast(frmTempPic.BackgroundImage, Bitmap).GetPixel(5, 5).ToArgb())
             f.mnuTraceOFF.PerformClick()
