@@ -196,6 +196,7 @@ Partial Public Class Form1
         ' FromFile throws if the chosen picture is missing, and GDI+ keeps the file open for as
         ' long as the image lives.
         picDrawOn.Image = System.Drawing.Bitmap.FromFile(MyIntroFileFolder)
+        MyIntroON = True
         LastFilePath = FetchPath
 		RecentFilePath = FetchPath
         picDrawOn.Refresh()

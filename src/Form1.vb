@@ -1261,12 +1261,12 @@ Partial Public Class Form1
     Dim someColor As Integer
     Dim TpenWidth As Integer
 
-    Dim P As Pen
+    Dim P As Pen = New Pen(PenColor, PenWidth)
     ''' <summary>
     ''' SolidBrush is disposable. A brush created with New should be disposed once replaced. The
     ''' shared Brushes.* instances should not be disposed.
     ''' </summary>
-    Dim Psolid As SolidBrush
+    Dim Psolid As SolidBrush = New SolidBrush(PenColor)
     Dim xpos, ypos, Xpos1, Xpos2, Ypos1, Ypos2 As Integer
     Dim PrevXX, PrevXX1, PrevXX2, PrevXX3, PrevXX4, PrevXX5, PrevXX6, PrevYY, PrevYY2, PrevYY3 As Integer
 
