@@ -63,4 +63,44 @@ Public Class ShapesTests
             f.Dispose()
         End Try
     End Sub
+
+    ''' <summary>The count of pixels, on a grid of two, in the canvas rectangle that are not white.</summary>
+    Private Shared Function Painted(ByVal f As Form1, ByVal Area As Rectangle) As Integer
+        For Xp As Integer = Area.Left To Area.Right - 1 Step 2
+            For Yp As Integer = Area.Top To Area.Bottom - 1 Step 2
+                If Not IsWhite(Pixel(f, Xp, Yp)) Then Painted += 1
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub VariousShapesAreDrawnWithTheirSettings()
+        Dim f = Start()
+        Try
+            Dim Items = {f.mnuShapesHearts, f.mnuShapesBaloonHearts, f.mnuShapesStar5Sized, f.mnuShapesButterfly}
+            For I As Integer = 0 To Items.Length - 1
+                Items(I).PerformClick()
+                Drag(f, New Point(100 + I * 250, 200), New Point(105 + I * 250, 205), New Point(220 + I * 250, 320))
+                Assert.True(Painted(f, New Rectangle(I * 250, 50, 250, 400)) > 500, Items(I).Text)
+            Next
+            ' An outline heart with the thinnest frame, then with the thickest, then a solid one.
+            f.mnuShapesHearts.PerformClick()
+            f.mnuPlayingSetOutline.PerformClick()
+            f.mnuShapesSetVeryThin.PerformClick()
+            Drag(f, New Point(100, 600), New Point(105, 605), New Point(160, 660))
+            f.mnuShapesSetVeryThick.PerformClick()
+            Drag(f, New Point(350, 600), New Point(355, 605), New Point(410, 660))
+            f.mnuPlayingSetSolid.PerformClick()
+            Drag(f, New Point(600, 600), New Point(605, 605), New Point(660, 660))
+            Dim Thin = Painted(f, New Rectangle(0, 450, 250, 400)), Thick = Painted(f, New Rectangle(250, 450, 250, 400)), Solid = Painted(f, New Rectangle(500, 450, 250, 400))
+            Assert.True(Thin > 0 And Thick > 2 * Thin And Solid > Thick, Thin & " " & Thick & " " & Solid)
+            ' Copy Shape to ClipBoard: YES puts the drawn heart on the clipboard.
+            f.mnuShapesDoCopy.PerformClick()
+            Drag(f, New Point(850, 600), New Point(855, 605), New Point(910, 660))
+            Assert.True(Aug_17_2008.Clipboard.GetDataObject().GetDataPresent(DataFormats.Bitmap))
+            Assert.True(f.mnuShapesDoCopy.Checked And Not f.mnuShapesNoCopy.Checked)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
