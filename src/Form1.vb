@@ -1391,7 +1391,7 @@ Partial Public Class Form1
     ''' the path has points, or ArgumentException is thrown. With fewer colours, the last one is
     ''' used for the remaining points.
     ''' </summary>
-    Dim surroundColors() As Color
+    Dim surroundColors(3) As Color
     ''' <summary>
     ''' An unset HatchStyle is Horizontal, the enum's zero value.
     ''' </summary>

@@ -103,4 +103,28 @@ Public Class ShapesTests
             f.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub StraightLinesAreDrawnWithTheirPointers()
+        Dim f = Start()
+        Try
+            Dim Kinds = {f.mnuShapesLineOneColor, f.mnuShapesLineTwoColor, f.mnuShapesLineSoftEdges, f.mnuShapesLineSurround}
+            For I As Integer = 0 To Kinds.Length - 1
+                Kinds(I).PerformClick()
+                Drag(f, New Point(100, 100 + I * 60), New Point(105, 100 + I * 60), New Point(300, 100 + I * 60), New Point(500, 100 + I * 60))
+                Assert.True(Painted(f, New Rectangle(150, 80 + I * 60, 300, 40)) > 500, Kinds(I).Text)
+            Next
+            ' The pointer kinds only set the pen's end caps (Mono's GDI+ draws anchor caps flat).
+            f.mnuShapesOneON.PerformClick()
+            f.mnuShapesLineDiamond.PerformClick()
+            Assert.True(PointersOne And MyDiamondPointer And Not PointersTwo And f.mnuShapesOneON.Checked And Not f.mnuShapesNoPointers.Checked)
+            f.mnuShapesBothON.PerformClick()
+            f.mnuShapesLineArrow.PerformClick()
+            Assert.True(PointersTwo And MyArrowPointer And Not MyDiamondPointer And Not f.mnuShapesLineDiamond.Checked And Not f.mnuShapesOneON.Checked)
+            Drag(f, New Point(100, 400), New Point(105, 400), New Point(500, 400))
+            Assert.True(Painted(f, New Rectangle(150, 380, 300, 40)) > 500)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
