@@ -1374,7 +1374,7 @@ Partial Public Class Form1
     Dim p1x, p1y, p2x, p2y, p3x, p3y, p4x, p4y, pp1x, pp1y, pp2x, pp2y, pp3x, pp3y As Integer
 
     Dim pp4x As Integer
-    Dim pp4y, Bcount As Integer
+    Dim pp4y As Integer, Bcount As Integer = 1
 
 
     Dim P1, P2, P3, P4, SB, LT, RT, RB, LB As Point

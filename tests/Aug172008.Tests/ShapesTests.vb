@@ -127,4 +127,45 @@ Public Class ShapesTests
             f.Dispose()
         End Try
     End Sub
+
+    Private Shared Sub Press(ByVal Window As Form, ByVal Name As String)
+        DirectCast(Window.Controls.Find(Name, True)(0), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub CurvesArePlacedByClicksAndKeptOrCancelled()
+        Dim f = Start()
+        Try
+            ' Bezier: four clicks place the ends and the two control points; Lock keeps the curve.
+            f.mnuShapesBezierSingle.PerformClick()
+            For Each Pt In {New Point(400, 300), New Point(500, 100), New Point(600, 500), New Point(700, 300)}
+                Click(f, Pt)
+            Next
+            Press(frmCurve1, "LockCurve")
+            Drag(f, New Point(500, 800))
+            Assert.True(Painted(f, New Rectangle(420, 150, 260, 300)) > 50)
+            ' Complex curves: a cancelled curve leaves nothing; a shown and finalized one stays.
+            f.mnuShapesClosedCurve.PerformClick()
+            For Each Keep In {False, True}
+                Press(frmClosedCurves, "butStartNew")
+                For Each Pt In {New Point(800, 300), New Point(900, 150), New Point(1000, 350), New Point(1100, 200), New Point(1200, 400)}
+                    Click(f, Pt)
+                Next
+                Press(frmClosedCurves, "butEnough")
+                Drag(f, New Point(700, 700))
+                Press(frmClosedCurves, If(Keep, "butFinalize", "butCancel"))
+                X("mousemove 710 710")
+                X("mousemove 720 720")
+                Assert.Equal(Keep, Painted(f, New Rectangle(800, 120, 420, 300)) > 50)
+            Next
+            ' Quick curves: a drag lays out three points, a click away draws the curve.
+            f.mnuShapesQcurve3.PerformClick()
+            Drag(f, New Point(100, 700), New Point(105, 700), New Point(250, 650), New Point(400, 700))
+            Drag(f, New Point(700, 900))
+            Assert.True(Painted(f, New Rectangle(100, 600, 300, 150)) > 50)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
