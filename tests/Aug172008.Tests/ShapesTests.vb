@@ -168,4 +168,47 @@ Public Class ShapesTests
             f.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TypeShapesAreDrawnInEachColourType()
+        Dim f = Start()
+        Try
+            Dim Types = {f.mnuShapesSetOutline, f.mnuShapesSetSolid, f.mnuShapesSetBlend, f.mnuShapesSetStripes, f.mnuShapesSetSurround, f.mnuShapesSetMulti}
+            Dim Shapes = {f.mnuShapesSizedCircle, f.mnuShapesSizedSquare, f.mnuShapesTriangle, f.mnuShapesParallelogram}
+            Dim Failed As New List(Of String)
+            For S As Integer = 0 To Shapes.Length - 1
+                For T As Integer = 0 To Types.Length - 1
+                    Shapes(S).PerformClick()
+                    Types(T).PerformClick()
+                    Dim Left = 80 + T * 200, Top = 60 + S * 200, Middle As Point
+                    If S < 2 Then
+                        ' Circle and square are stamped at the pen width around the click.
+                        Drag(f, New Point(Left, Top), New Point(Left + 2, Top + 2))
+                        Middle = New Point(Left + 27, Top + 27)
+                    Else
+                        ' A drag lays the first side, a second press and drag sets the third corner.
+                        Drag(f, New Point(Left, Top), New Point(Left + 5, Top + 5), New Point(Left + 120, Top + 10))
+                        Drag(f, New Point(Left + 60, Top + 120), New Point(Left + 62, Top + 122))
+                        Middle = New Point(Left + 60, Top + 45)
+                    End If
+                    If IsWhite(Pixel(f, Middle.X, Middle.Y)) <> (T = 0) Or Painted(f, New Rectangle(Left - 30, Top - 30, 190, 180)) < 20 Then Failed.Add(S & "," & T)
+                Next
+            Next
+            Assert.Empty(Failed)
+            ' Connecting lines join each click to the last; a restart begins a new series.
+            f.mnuShapesJustLines.PerformClick()
+            For Each Pt In {New Point(100, 820), New Point(300, 880), New Point(500, 820)}
+                Drag(f, Pt, New Point(Pt.X + 2, Pt.Y))
+            Next
+            f.mnuShapesRestartJustLines.PerformClick()
+            For Each Pt In {New Point(700, 820), New Point(900, 880)}
+                Drag(f, Pt, New Point(Pt.X + 2, Pt.Y))
+            Next
+            Assert.False(IsWhite(Pixel(f, 200, 850)))
+            Assert.False(IsWhite(Pixel(f, 800, 850)))
+            Assert.True(IsWhite(Pixel(f, 600, 820)))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
