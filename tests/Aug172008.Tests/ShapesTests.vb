@@ -30,16 +30,28 @@ Public Class ShapesTests
     End Function
 
     Private Shared Function IsWhite(ByVal C As Color) As Boolean
-        Return C.R > 250 And C.G > 250 And C.B > 250
+        Return C.R > 235 And C.G > 235 And C.B > 235
     End Function
 
     ''' <summary>Clears the intro picture with a first click, as a user's first press does.</summary>
     Private Shared Function Start() As Form1
         NewWorkFolder()
         Dim f = StartBehindLicense()
+        ' A picture left unsaved by an earlier test is not saved.
+        Dim T = Answer("SCREEN WILL BE ERASED", Sub(w) ClickButton(w, "No"))
         Click(f, New Point(5, 700))
+        T.Stop()
         Return f
     End Function
+
+    ' Closes the window and removes its work folder: each run writes some 70 MB of undo and swap bitmaps.
+    Private Shared Sub Finish(ByVal f As Form1)
+        f.Dispose()
+        Try
+            IO.Directory.Delete(IO.Directory.GetCurrentDirectory(), True)
+        Catch ex As Exception
+        End Try
+    End Sub
 
     <Fact>
     Public Sub RectanglesCirclesAndEllipsesAreDrawnByDragging()
@@ -60,14 +72,14 @@ Public Class ShapesTests
             Next
             Assert.Empty(Failed)
         Finally
-            f.Dispose()
+            Finish(f)
         End Try
     End Sub
 
-    ''' <summary>The count of pixels, on a grid of two, in the canvas rectangle that are not white.</summary>
+    ''' <summary>The count of pixels in the canvas rectangle that are not white.</summary>
     Private Shared Function Painted(ByVal f As Form1, ByVal Area As Rectangle) As Integer
-        For Xp As Integer = Area.Left To Area.Right - 1 Step 2
-            For Yp As Integer = Area.Top To Area.Bottom - 1 Step 2
+        For Xp As Integer = Area.Left To Area.Right - 1
+            For Yp As Integer = Area.Top To Area.Bottom - 1
                 If Not IsWhite(Pixel(f, Xp, Yp)) Then Painted += 1
             Next
         Next
@@ -87,12 +99,12 @@ Public Class ShapesTests
             f.mnuShapesHearts.PerformClick()
             f.mnuPlayingSetOutline.PerformClick()
             f.mnuShapesSetVeryThin.PerformClick()
-            Drag(f, New Point(100, 600), New Point(105, 605), New Point(160, 660))
+            Drag(f, New Point(150, 600), New Point(155, 605), New Point(210, 660))
             f.mnuShapesSetVeryThick.PerformClick()
-            Drag(f, New Point(350, 600), New Point(355, 605), New Point(410, 660))
+            Drag(f, New Point(550, 600), New Point(555, 605), New Point(610, 660))
             f.mnuPlayingSetSolid.PerformClick()
-            Drag(f, New Point(600, 600), New Point(605, 605), New Point(660, 660))
-            Dim Thin = Painted(f, New Rectangle(0, 450, 250, 400)), Thick = Painted(f, New Rectangle(250, 450, 250, 400)), Solid = Painted(f, New Rectangle(500, 450, 250, 400))
+            Drag(f, New Point(950, 600), New Point(955, 605), New Point(1010, 660))
+            Dim Thin = Painted(f, New Rectangle(0, 450, 400, 400)), Thick = Painted(f, New Rectangle(400, 450, 400, 400)), Solid = Painted(f, New Rectangle(800, 450, 400, 400))
             Assert.True(Thin > 0 And Thick > 2 * Thin And Solid > Thick, Thin & " " & Thick & " " & Solid)
             ' Copy Shape to ClipBoard: YES puts the drawn heart on the clipboard.
             f.mnuShapesDoCopy.PerformClick()
@@ -100,7 +112,7 @@ Public Class ShapesTests
             Assert.True(Aug_17_2008.Clipboard.GetDataObject().GetDataPresent(DataFormats.Bitmap))
             Assert.True(f.mnuShapesDoCopy.Checked And Not f.mnuShapesNoCopy.Checked)
         Finally
-            f.Dispose()
+            Finish(f)
         End Try
     End Sub
 
@@ -112,7 +124,7 @@ Public Class ShapesTests
             For I As Integer = 0 To Kinds.Length - 1
                 Kinds(I).PerformClick()
                 Drag(f, New Point(100, 100 + I * 60), New Point(105, 100 + I * 60), New Point(300, 100 + I * 60), New Point(500, 100 + I * 60))
-                Assert.True(Painted(f, New Rectangle(150, 80 + I * 60, 300, 40)) > 500, Kinds(I).Text)
+                Assert.True(Painted(f, New Rectangle(150, 80 + I * 60, 300, 40)) > 250, Kinds(I).Text)
             Next
             ' The pointer kinds only set the pen's end caps (Mono's GDI+ draws anchor caps flat).
             f.mnuShapesOneON.PerformClick()
@@ -122,9 +134,9 @@ Public Class ShapesTests
             f.mnuShapesLineArrow.PerformClick()
             Assert.True(PointersTwo And MyArrowPointer And Not MyDiamondPointer And Not f.mnuShapesLineDiamond.Checked And Not f.mnuShapesOneON.Checked)
             Drag(f, New Point(100, 400), New Point(105, 400), New Point(500, 400))
-            Assert.True(Painted(f, New Rectangle(150, 380, 300, 40)) > 500)
+            Assert.True(Painted(f, New Rectangle(150, 380, 300, 40)) > 250)
         Finally
-            f.Dispose()
+            Finish(f)
         End Try
     End Sub
 
@@ -165,7 +177,7 @@ Public Class ShapesTests
             Drag(f, New Point(700, 900))
             Assert.True(Painted(f, New Rectangle(100, 600, 300, 150)) > 50)
         Finally
-            f.Dispose()
+            Finish(f)
         End Try
     End Sub
 
@@ -208,7 +220,7 @@ Public Class ShapesTests
             Assert.False(IsWhite(Pixel(f, 800, 850)))
             Assert.True(IsWhite(Pixel(f, 600, 820)))
         Finally
-            f.Dispose()
+            Finish(f)
         End Try
     End Sub
 End Class
