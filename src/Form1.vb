@@ -1266,7 +1266,7 @@ Partial Public Class Form1
     ''' SolidBrush is disposable. A brush created with New should be disposed once replaced. The
     ''' shared Brushes.* instances should not be disposed.
     ''' </summary>
-    Dim Psolid As SolidBrush
+    Dim Psolid As SolidBrush = New SolidBrush(PenColor)
     Dim xpos, ypos, Xpos1, Xpos2, Ypos1, Ypos2 As Integer
     Dim PrevXX, PrevXX1, PrevXX2, PrevXX3, PrevXX4, PrevXX5, PrevXX6, PrevYY, PrevYY2, PrevYY3 As Integer
 
@@ -1374,7 +1374,7 @@ Partial Public Class Form1
     Dim p1x, p1y, p2x, p2y, p3x, p3y, p4x, p4y, pp1x, pp1y, pp2x, pp2y, pp3x, pp3y As Integer
 
     Dim pp4x As Integer
-    Dim pp4y, Bcount As Integer
+    Dim pp4y As Integer, Bcount As Integer = 1
 
 
     Dim P1, P2, P3, P4, SB, LT, RT, RB, LB As Point
