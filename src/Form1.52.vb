@@ -413,7 +413,7 @@ Partial Public Class Form1
             ' The hold file is looked up under netdrawworkfiles in the process's current
             ' directory, not the program folder. It is named QuickHold plus TempName plus .bmp.
             Dim WorkDir As String = Directory.GetCurrentDirectory()
-            Dim QuickHoldFile As String = WorkDir & "\netdrawworkfiles\QuickHold" & TempName & ".bmp"
+            Dim QuickHoldFile As String = WorkDir & "/NetDrawWorkFiles/QuickHold" & TempName & ".bmp"
             ' FileNameIn points at the hold file only for the next open. The user's file name is
             ' parked in SaveFileName, which loses its earlier value, and is put back straight
             ' after. KMreopen and FromKids3Menus are True only during this call, while

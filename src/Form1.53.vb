@@ -240,9 +240,9 @@ Partial Public Class Form1
         mnuEditClearScreen_Click(sender, e) 'clear picture in memory not on disk
         ' When KidsLockON is set, the locked version of menu one is shown.
         If KidsLockON Then
-            Sx = tx & "\netdrawworkfiles\Menu1 Locked.gif"
+            Sx = tx & "/NetDrawWorkFiles/Menu1 Locked.gif"
         Else
-            Sx = tx & "\netdrawworkfiles\Menu1.gif"
+            Sx = tx & "/NetDrawWorkFiles/Menu1.gif"
         End If
         ' Image.FromFile keeps the gif file locked while the picture uses it. If the file cannot
         ' be loaded, the error is skipped and the cleared screen stays.
@@ -277,7 +277,7 @@ Partial Public Class Form1
         KidsSave()
         mnuEditClearScreen_Click(sender, e) 'clear picture in memory not on disk
 
-        Sx = tx & "\netdrawworkfiles\Menu2.gif"
+        Sx = tx & "/NetDrawWorkFiles/Menu2.gif"
         picDrawOn.Image = Image.FromFile(Sx)
         Me.Text = " This is MENU TWO "
         picDrawOn.Refresh()
@@ -308,7 +308,7 @@ Partial Public Class Form1
         KidsSave()
         mnuEditClearScreen_Click(sender, e) 'clear picture in memory not on disk
 
-        Sx = tx & "\netdrawworkfiles\Menu3.gif"
+        Sx = tx & "/NetDrawWorkFiles/Menu3.gif"
         picDrawOn.Image = Image.FromFile(Sx)
         Me.Text = " This is MENU THREE "
         picDrawOn.Refresh()
@@ -323,7 +323,7 @@ Partial Public Class Form1
         TempName = "Temp" & SaveNum
         Dim MyHoldImage As System.Drawing.Image = picDrawOn.Image
         Dim tx As String = Directory.GetCurrentDirectory()
-        Dim Sx As String = tx & "\netdrawworkfiles\QuickHold" & TempName & ".bmp"
+        Dim Sx As String = tx & "/NetDrawWorkFiles/QuickHold" & TempName & ".bmp"
         ' With no image loaded this call fails silently, but SaveNum has already advanced.
         MyHoldImage.Save(Sx)
     End Sub

@@ -55,7 +55,7 @@ Partial Public Class Form1
             PixStart = New Point(0, 0)
             FilePath = Directory.GetCurrentDirectory()
             SaveCPath = FilePath 'this may end up in the files themselves!
-            PathFileName = FilePath & "\NetDrawWorkFiles\BeetleRun.gif"
+            PathFileName = FilePath & "/NetDrawWorkFiles/BeetleRun.gif"
             Dim FrmImage As Image
             FrmImage = Image.FromFile(PathFileName)
             G.DrawImage(FrmImage, PixStart)
@@ -64,7 +64,7 @@ Partial Public Class Form1
         Dim BackUp As Image
         BackUp = picDrawOn.Image
         FilePath = Directory.GetCurrentDirectory()
-        PathFileName = FilePath & "\NetDrawWorkFiles\BeetleRun.gif"
+        PathFileName = FilePath & "/NetDrawWorkFiles/BeetleRun.gif"
         picDrawOn.Image = Image.FromFile(PathFileName)
         picDrawOn.Refresh()   'reflect the work done
         FilePath = Directory.GetCurrentDirectory()
@@ -313,13 +313,13 @@ i1:
             Dim CurFilePath As String
             CurFilePath = Directory.GetCurrentDirectory()
             Dim PathFileName As String
-            PathFileName = CurFilePath & "\NetDrawWorkFiles\BeetleRunStartRace.gif"
+            PathFileName = CurFilePath & "/NetDrawWorkFiles/BeetleRunStartRace.gif"
             picDrawOn.Image = Image.FromFile(PathFileName)
             picDrawOn.Refresh()   'reflect the work done
             ' The start picture is resized to MyScreenWidth by MyScreenHeight before it is saved
             ' to QuickHold.bmp and passed to MakeNewBitmap.
             BackUp = New Bitmap(picDrawOn.Image, MyScreenWidth, MyScreenHeight)
-            PathFileName = CurFilePath & "\netdrawworkfiles\QuickHold.bmp"
+            PathFileName = CurFilePath & "/NetDrawWorkFiles/QuickHold.bmp"
             BackUp.Save(PathFileName)
             FilePath = PathFileName
             Call MakeNewBitmap(FilePath)  'I think I will get rid of this now!

@@ -1280,15 +1280,15 @@ Partial Public Class Form1
     ''' ReDim without Preserve clears existing contents. ReDim Preserve keeps them but can only
     ''' change the last dimension.
     ''' </summary>
-    Dim RaceResults() As Integer
+    Dim RaceResults(6) As Integer
     Dim First, Second, Third As Integer
-    Dim RanBee() As Integer
-    Dim RanBeeXX() As Integer
+    Dim RanBee(5) As Integer
+    Dim RanBeeXX(5) As Integer
     ''' <summary>
     ''' A new String array's elements are Nothing, not "". In VB, Nothing = "" is True and
     ''' Len(Nothing) is 0, but calling .Length on a Nothing element throws.
     ''' </summary>
-    Dim RanBeeNames() As String
+    Dim RanBeeNames() As String = {"Red", "Blue", "Black", "Yellow", "Snow", "LimeGreen"}
 
     Dim xmod, xmod2, ymod, ymod2, rmod, rmod2 As Integer
     Dim MouseDidMove As Boolean
