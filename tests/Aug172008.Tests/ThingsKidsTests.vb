@@ -17,13 +17,138 @@ Public Class ThingsKidsTests
         Return S
     End Function
 
+    ''' <summary>
+    ''' Picks a tool by its menu item on a white canvas, drags across the canvas and counts the
+    ''' pixels the stroke changed (every fourth pixel of the area it crossed).
+    ''' </summary>
+    Private Shared Function Paints(ByVal f As Form1, ByVal Item As MenuItem) As Integer
+        Using G = Graphics.FromImage(f.picDrawOn.Image)
+            G.Clear(Color.White)
+        End Using
+        Item.PerformClick()
+        Application.DoEvents()
+        Dim Before = New Bitmap(f.picDrawOn.Image)
+        Mouse(f.picDrawOn, "MouseMove", 300, 300)
+        Mouse(f.picDrawOn, "MouseDown", 300, 300, MouseButtons.Left)
+        For k = 1 To 30
+            Mouse(f.picDrawOn, "MouseMove", 300 + k * 10, 300 + k * 5, MouseButtons.Left)
+        Next
+        Mouse(f.picDrawOn, "MouseUp", 600, 450, MouseButtons.Left)
+        Application.DoEvents()
+        Dim After = New Bitmap(f.picDrawOn.Image)
+        Dim N = 0
+        For i = 200 To 700 Step 4
+            For j = 200 To 550 Step 4
+                If Before.GetPixel(i, j) <> After.GetPixel(i, j) Then N += 1
+            Next
+        Next
+        Return N
+    End Function
+
+    ''' <summary>Names the items of a group whose stroke changed fewer than Least pixels.</summary>
+    Private Shared Function PaintNothing(ByVal f As Form1, ByVal Least As Integer, ByVal ParamArray Items() As MenuItem) As String
+        Dim Missing As String = ""
+        For Each Item In Items
+            Dim N = Paints(f, Item)
+            If N < Least Then Missing &= Item.Text.Trim() & " (" & N & ") "
+        Next
+        Return Missing
+    End Function
+
+    Private Shared Folder As String
+
+    ''' <summary>Starts in a fresh work folder, which each test removes at its end, and leaves the intro screen.</summary>
+    Private Shared Function Begin() As Form1
+        Folder = NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Mouse(f.picDrawOn, "MouseDown", 5, 5, MouseButtons.Left)
+        Mouse(f.picDrawOn, "MouseUp", 5, 5, MouseButtons.Left)
+        Return f
+    End Function
+
+    ''' <summary>Clicks a cell of the shown kids menu, given on its 800 by 600 grid.</summary>
+    Private Shared Sub ClickCell(ByVal f As Form1, ByVal X As Integer, ByVal Y As Integer)
+        Dim Sx = CInt(X * XRes / 800), Sy = CInt(Y * YRes / 600)
+        Mouse(f.picDrawOn, "MouseMove", Sx, Sy)
+        Mouse(f.picDrawOn, "MouseDown", Sx, Sy, MouseButtons.Left)
+        Mouse(f.picDrawOn, "MouseUp", Sx, Sy, MouseButtons.Left)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.picDrawOn, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub EachKidsMenuShowsItsPictureAndItsCellsPickTheirTools()
+        Dim f = Begin()
+        Try
+            ' Each press on a cell marks the picture unsaved, so the clearing after it asks; No.
+            Dim T As New Timer With {.Interval = 100}
+            AddHandler T.Tick, Sub()
+                                   For Each Open As Form In Application.OpenForms
+                                       If Open.Visible AndAlso Open.Modal AndAlso Open.Text.Contains("SCREEN WILL BE ERASED") Then ClickButton(Open, "No") : Exit For
+                                   Next
+                               End Sub
+            T.Start()
+            For Each Menu In {New With {.Item = f.mnuKidsMenu1, .X = 390, .Y = 210, .Tool = f.mnuThingsDecorations},
+                              New With {.Item = f.mnuKidsMenu2, .X = 390, .Y = 340, .Tool = f.mnuThingsBlobs}}
+                IsSaved = True
+                Menu.Item.PerformClick()
+                Assert.True(Menu.Item.Checked)
+                Assert.Equal(New Size(800, 600), f.picDrawOn.Image.Size)
+                ClickCell(f, Menu.X, Menu.Y)
+                Assert.True(Menu.Tool.Checked, Menu.Tool.Text)
+                Assert.NotEqual(New Size(800, 600), f.picDrawOn.Image.Size)
+            Next
+            f.mnuKidsMenu3.PerformClick()
+            Assert.True(f.mnuKidsMenu3.Checked)
+            Assert.Equal(New Size(800, 600), f.picDrawOn.Image.Size)
+            f.mnuOptionsLockFileMenu.PerformClick()
+            f.mnuKidsMenu1.PerformClick()
+            Assert.Equal(New Size(800, 600), f.picDrawOn.Image.Size)
+            ClickCell(f, 115, 80)
+            Assert.False(KidsOpenFile)
+            T.Stop()
+        Finally
+            f.Dispose()
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EachThingPaintsOnTheCanvas()
+        Dim f = Begin()
+        Try
+            Assert.Equal("", PaintNothing(f, 5, f.mnuThingsBushesThinOrig, f.mnuThingsBushesRegularOrig, f.mnuThingsBushesThickOrig, f.mnuThingsBushesThinLast, f.mnuThingsBushesRegularLast, f.mnuThingsBushesThickLast,
+                f.mnuThingsTaperSmallLarge, f.mnuThingsTaperLargeSmall, f.mnuThingsCartoonClouds, f.mnuThingsCloudsLight1, f.mnuThingsCloudsLight2, f.mnuThingsCloudsDark1, f.mnuThingsCloudsDark2, f.mnuThingsClouds,
+                f.mnuThingsDecorations, f.mnuThingsDecorationsII, f.mnuThingsHolidayBalls, f.mnuThingsHolidayTwinkle,
+                f.mnuThingsSmoothWWUSmall, f.mnuThingsSmoothWWUMedium, f.mnuThingsSmoothWWULarge, f.mnuThingsWWUSmall, f.mnuThingsWWUMedium, f.mnuThingsWWULarge,
+                f.mnuThingsRipplesSmall, f.mnuThingsRipplesMedium, f.mnuThingsRipplesLarge, f.mnuThingsSnowLight, f.mnuThingsSnowMedium, f.mnuThingsSnowDark,
+                f.mnuThingsHairStrandsShort, f.mnuThingsHairStrandsLonger, f.mnuThingsHairStraightRight, f.mnuThingsHairStraightLeft, f.mnuThingsHairCurlyRight, f.mnuThingsHairCurlyLeft,
+                f.mnuThingsGrassShort, f.mnuThingsGrassTall, f.mnuDrawCircleOfLines, f.mnuThingsFan))
+        Finally
+            f.Dispose()
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EachKidsDrawingAndBugPaintsOnTheCanvas()
+        Dim f = Begin()
+        Try
+            Assert.Equal("", PaintNothing(f, 5, f.mnuPlayingRibbonWrite, f.mnuShapesQuickBlocks, f.mnuShapesDash, f.mnuShapesDot, f.mnuShapesDashDot, f.mnuShapesDashDotDot, f.mnuShapesSolid,
+                f.mnuThingsBlobs, f.mnuSnowFlakesNarrow, f.mnuSnowFlakesMedium, f.mnuSnowFlakesWide, f.mnuDrawTaperSolid, f.mnuThingsTubesNOline, f.mnuThingsTubesWline,
+                f.mnuThingsKaleidoScopeSmall, f.mnuThingsKaleidoScopeMedium, f.mnuThingsKaleidoScopeLarge, f.mnuThingsWings,
+                f.mnuKidsDesignDrawSmall, f.mnuKidsDesignDrawMedium, f.mnuKidsDesignDrawLarge, f.mnuDrawingAddOne, f.mnuDrawingAddTwo, f.mnuDrawingAddMulti,
+                f.mnuThingsFuzzyWorm, f.mnuThingsFuzzy, f.mnuThingsBeetle, f.mnuThingsBeetleEater))
+        Finally
+            f.Dispose()
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ARaceRunsToItsEndAndSaysWhoWon()
-        NewWorkFolder()
-        Dim f = StartBehindLicense()
+        Dim f = Begin()
         Try
-            Mouse(f.picDrawOn, "MouseDown", 5, 5, MouseButtons.Left)
-            Mouse(f.picDrawOn, "MouseUp", 5, 5, MouseButtons.Left)
             IsSaved = True
             f.mnuPlayingBugsRaceFast.PerformClick()
             Assert.True(CBool(Field(f, "TheRaces")))
@@ -48,6 +173,7 @@ Public Class ThingsKidsTests
             T.Stop()
         Finally
             f.Dispose()
+            Directory.Delete(Folder, True)
         End Try
     End Sub
 End Class
