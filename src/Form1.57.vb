@@ -336,6 +336,7 @@ Partial Public Class Form1
 		FileOpen(1, LastFilePath & "\NetDrawWorkFiles\LastFileSaved.txt", OpenMode.Input)
 		Dim C As String
 		C = LineInput(1)
+		C = LineInput(1)
 		FileClose(1)
 		Dim Result As Boolean
 		Result = File.Exists(C)
@@ -407,7 +408,7 @@ Partial Public Class Form1
 		DirName = System.IO.Directory.GetCurrentDirectory()
 		TempName = "NewResHold"
 		Dim PathAndFile As String
-		PathAndFile = DirName & "\TempUndo" & "\" & TempName & ".bmp"
+		PathAndFile = DirName & "/TempUndo/" & TempName & ".bmp"
 		' If TempUndo is missing or the save fails, the error is skipped and the resize goes on
 		' without a new bitmap.
 		MyNewFile.Save(PathAndFile, System.Drawing.Imaging.ImageFormat.Bmp)

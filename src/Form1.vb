@@ -1042,7 +1042,7 @@ Partial Public Class Form1
     Dim PXdownHearts, PYdownHearts, PwidthHearts, PheightHearts As Integer
     Dim LeftXcopy, TopYcopy, RightXcopy, BottomYcopy As Integer
 
-    Dim SlowBlendSpeed, FastBlendSpeed, MediumBlendSpeed As Boolean
+    Dim SlowBlendSpeed, MediumBlendSpeed As Boolean, FastBlendSpeed As Boolean = True
 
     Dim FirstAutoClickNotice, DefaultNoticeSwitch As Boolean
 
@@ -1178,7 +1178,7 @@ Partial Public Class Form1
     ''' If given to Form.Opacity, values run from 0.0 (invisible) to 1.0 (opaque), and values
     ''' outside that range are clamped.
     ''' </summary>
-    Dim HoldOpacity, SaveOpacity As Double
+    Dim HoldOpacity As Double = 0.5, SaveOpacity As Double
     ''' <summary>
     ''' As an alpha for Color.FromArgb(alpha, baseColor), the value must lie in 0 to 255. 128 gives
     ''' about half opacity.
@@ -1225,7 +1225,7 @@ Partial Public Class Form1
     ''' Scale or Translate call composes with what the matrix already holds, so the order of calls
     ''' changes the result.
     ''' </summary>
-    Dim myMatrix As Matrix
+    Dim myMatrix As New Matrix
     Dim j, k As Integer
     ''' <summary>
     ''' VB checks Integer overflow by default, so counting past 2,147,483,647 throws
@@ -1294,8 +1294,8 @@ Partial Public Class Form1
     Dim MouseDidMove As Boolean
     Dim MyRibbon, ThickRibbon, FirstDownRibbon As Boolean
     Dim RibbonSoftSave As Integer
-    Dim tt() As Color
-    Dim ttt() As Color
+    Dim tt(599) As Color
+    Dim ttt(4999) As Color
     Dim NewPwidth As Integer
 
     Dim MyIntroON As Boolean
@@ -1391,7 +1391,7 @@ Partial Public Class Form1
     ''' the path has points, or ArgumentException is thrown. With fewer colours, the last one is
     ''' used for the remaining points.
     ''' </summary>
-    Dim surroundColors() As Color
+    Dim surroundColors(3) As Color
     ''' <summary>
     ''' An unset HatchStyle is Horizontal, the enum's zero value.
     ''' </summary>
@@ -1408,7 +1408,7 @@ Partial Public Class Form1
     ''' An unset LinearGradientMode is Horizontal, the enum's zero value, so all five mean
     ''' Horizontal until assigned.
     ''' </summary>
-    Dim LGMV, LGMH, LGMB, LGMF, MyLGM As LinearGradientMode
+    Dim LGMV As LinearGradientMode = LinearGradientMode.Vertical, LGMH As LinearGradientMode = LinearGradientMode.Horizontal, LGMB As LinearGradientMode = LinearGradientMode.BackwardDiagonal, LGMF As LinearGradientMode = LinearGradientMode.ForwardDiagonal, MyLGM As LinearGradientMode
     Dim SaveNum As Integer
     Dim prevXscale, prevYscale As Single
     ''' <summary>

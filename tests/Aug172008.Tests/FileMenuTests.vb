@@ -1,0 +1,293 @@
+Imports System.IO
+
+Public Class FileMenuTests
+
+    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each C As Control In Parent.Controls
+            Yield C
+            For Each D In All(C)
+                Yield D
+            Next
+        Next
+    End Function
+
+    ''' <summary>Answers the file dialog titled titlePart with this file name, or cancels it when Nothing.</summary>
+    Private Shared Sub PickFile(ByVal titlePart As String, ByVal Name As String)
+        Answer(titlePart, Sub(w)
+                              For Each C In All(w)
+                                  If TypeOf C Is ComboBox AndAlso DirectCast(C, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then C.Text = Name
+                              Next
+                              For Each C In All(w)
+                                  If TypeOf C Is Button AndAlso (If(Name Is Nothing, C.Text = "Cancel", C.Text = "Open" Or C.Text = "Save")) Then DirectCast(C, Button).PerformClick() : Return
+                              Next
+                          End Sub)
+    End Sub
+
+    ''' <summary>Types into the InputBox titled titlePart and presses OK.</summary>
+    Private Shared Sub TypeInto(ByVal titlePart As String, ByVal Text As String)
+        Answer(titlePart, Sub(w)
+                              For Each C In All(w)
+                                  If TypeOf C Is TextBox Then C.Text = Text
+                              Next
+                              DirectCast(All(w).First(Function(C) C.Text = "OK"), Button).PerformClick()
+                          End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Presses the button on the window titled titlePart, passing over the main window, whose title
+    ''' may hold it too; with Keep it goes on answering each such window until the test ends.
+    ''' </summary>
+    Private Shared Function Press(ByVal titlePart As String, ByVal Text As String, ByVal Main As Form, Optional ByVal Keep As Boolean = False) As Timer
+        Dim T As New Timer With {.Interval = 100}
+        AddHandler T.Tick, Sub()
+                               For Each Open As Form In Application.OpenForms
+                                   If Open IsNot Main AndAlso Open.Visible AndAlso Open.Text.Contains(titlePart) Then
+                                       If Not Keep Then T.Stop()
+                                       DirectCast(All(Open).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Text), Button).PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        T.Start()
+        Return T
+    End Function
+
+    Private Shared Function Picture(ByVal Folder As String, ByVal Name As String, ByVal Back As Color, ByVal W As Integer, ByVal H As Integer) As String
+        Dim Bmp As New Bitmap(W, H)
+        Using G = Graphics.FromImage(Bmp)
+            G.Clear(Back)
+            G.FillRectangle(Brushes.Blue, 0, 0, W \ 2, H \ 2)
+        End Using
+        Dim P = Path.Combine(Folder, Name)
+        Bmp.Save(P, Imaging.ImageFormat.Bmp)
+        Bmp.Dispose()
+        Return P
+    End Function
+
+    Private Shared Function Pixel(ByVal Box As PictureBox, ByVal X As Integer, ByVal Y As Integer) As Color
+        Return DirectCast(Box.Image, Bitmap).GetPixel(X, Y)
+    End Function
+
+    Private Shared Sub Open(ByVal Item As MenuItem, ByVal Name As String)
+        PickFile("OPEN an Image File", Name)
+        Item.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub OpenPlacesThePictureOnTheScreenOrTheClipboard()
+        Dim Folder = NewWorkFolder()
+        Dim Red = Picture(Folder, "red.bmp", Color.Red, 300, 200)
+        Dim Green = Picture(Folder, "green.bmp", Color.Lime, 120, 80)
+        Dim f = StartBehindLicense()
+        Try
+            Open(f.mnuFileOpenNoClipboard, Red)
+            Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            Assert.Equal(Color.Blue.ToArgb, Pixel(f.picDrawOn, 10, 10).ToArgb)
+            Assert.True(f.mnuFileOpenNoClipboard.Checked)
+
+            Open(f.mnuFileOpenReplaceClipboard, Nothing)
+            Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+
+            Open(f.mnuFileOpenReplaceClipboardOnly, Green)
+            Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
+            Assert.Equal(New Size(120, 80), f.CopyHold.Image.Size)
+            Dim Held = DirectCast(Aug_17_2008.Clipboard.GetDataObject().GetData(DataFormats.Bitmap), Bitmap)
+            Assert.Equal(Color.Lime.ToArgb, Held.GetPixel(100, 70).ToArgb)
+
+            Open(f.mnuFileOpenReplaceClipboard, Green)
+            Assert.Equal(New Size(120, 80), f.picDrawOn.Size)
+            Assert.Equal(Color.Lime.ToArgb, Pixel(f.picDrawOn, 100, 70).ToArgb)
+
+            ' 255 less the soft value, over 255, is the opacity the picture is drawn with.
+            ColorSoftValue = 155
+            Open(f.mnuFileOpenTransNoClipboard, Red)
+            Assert.InRange(CInt(Pixel(f.picDrawOn, 250, 150).A), 95, 105)
+            Open(f.mnuFileOpenTransScreenAndClipboard, Green)
+            Assert.InRange(CInt(Pixel(f.picDrawOn, 100, 70).A), 95, 105)
+            Assert.InRange(CInt(DirectCast(f.CopyHold.Image, Bitmap).GetPixel(100, 70).A), 95, 105)
+            Assert.Equal(New Size(120, 80), f.picHold.Image.Size)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavedAndOpenedPicturesAreListedAndReopen()
+        Dim Folder = NewWorkFolder()
+        Dim Red = Picture(Folder, "red.bmp", Color.Red, 300, 200)
+        Dim Green = Picture(Folder, "green.bmp", Color.Lime, 120, 80)
+        Dim Saved = Path.Combine(Folder, "saved.bmp")
+        NumberRecents = 0
+        frmRecents = Nothing
+        Dim f = StartBehindLicense()
+        Try
+            Open(f.mnuFileOpenNoClipboard, Red)
+            f.mnuOptionbmp.PerformClick()
+            PickFile("Save As", Saved)
+            Press("saved.bmp", "OK", f)
+            f.mnuFileSaveAs.PerformClick()
+            Open(f.mnuFileOpenNoClipboard, Green)
+            Assert.Equal(Saved, File.ReadAllLines(Path.Combine(Folder, "NetDrawWorkFiles", "LastFileSaved.txt"))(1))
+
+            f.mnuFileOpenLastSaved.PerformClick()
+            Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+
+            Open(f.mnuFileOpenNoClipboard, Green)
+            f.mnuFileOpenRecent.PerformClick()
+            Application.DoEvents()
+            Dim List = DirectCast(frmRecents.Controls.Find("listBox1", True)(0), ListBox)
+            Assert.Equal(5, List.Items.Count)
+            List.SelectedIndex = 1
+            Mouse(f.picDrawOn, "MouseMove", 10, 10)
+            Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheCanvasInTheDefaultTypeAndAtTheWidthAsked()
+        Dim Folder = NewWorkFolder()
+        Dim Red = Picture(Folder, "red.bmp", Color.Red, 300, 200)
+        Dim Small = Path.Combine(Folder, "small.jpg")
+        Dim f = StartBehindLicense()
+        Try
+            Open(f.mnuFileOpenNoClipboard, Red)
+            f.mnuOptionjpg.PerformClick()
+            Answer("Enter Desired Width", Sub(w)
+                                              Press("INPUT DATA ERROR", "OK", f)
+                                              TypeInto("Enter Desired Width", "150")
+                                              DirectCast(All(w).First(Function(C) TypeOf C Is TextBox), TextBox).Text = "abc"
+                                              DirectCast(All(w).First(Function(C) C.Text = "OK"), Button).PerformClick()
+                                          End Sub)
+            PickFile("Save As", Small)
+            Press("small.jpg", "OK", f)
+            f.mnuFileSaveNewSize.PerformClick()
+            Dim Bytes = File.ReadAllBytes(Small)
+            Assert.Equal(&HFF, CInt(Bytes(0)))
+            Assert.Equal(&HD8, CInt(Bytes(1)))
+            Using Written As New Bitmap(Small)
+                Assert.Equal(New Size(150, 100), Written.Size)
+                Assert.True(Written.GetPixel(125, 75).R > 200 And Written.GetPixel(125, 75).B < 60)
+                Assert.True(Written.GetPixel(10, 10).B > 200 And Written.GetPixel(10, 10).R < 60)
+            End Using
+            Assert.True(f.mnuFileSaveNewSize.Checked)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SwapTradesTheScreenWithTheTempScreen()
+        Dim Folder = NewWorkFolder()
+        Dim Red = Picture(Folder, "red.bmp", Color.Red, 300, 200)
+        Dim f = StartBehindLicense()
+        Dim No = Press("SCREEN WILL BE ERASED", "No", f, Keep:=True)
+        Try
+            Open(f.mnuFileOpenNoClipboard, Red)
+            f.mnuFileHoldSwapping2.PerformClick()
+            Assert.Equal(Screen.PrimaryScreen.Bounds.Width, f.picDrawOn.Width)
+            Assert.NotEqual(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            f.mnuFileHoldSwapping2.PerformClick()
+            Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            Assert.True(f.mnuFileHoldSwapping2.Checked)
+            f.mnuFileHoldSwapping.PerformClick()
+            Assert.NotEqual(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            f.mnuFileHoldSwapping.PerformClick()
+            Assert.Equal(Screen.PrimaryScreen.Bounds.Width, f.picDrawOn.Width)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            Assert.NotEqual(Color.Red.ToArgb, Pixel(f.picDrawOn, 350, 150).ToArgb)
+            Assert.True(f.mnuFileHoldSwapping.Checked)
+        Finally
+            No.Dispose()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BrowseShowsTheFolderWindow()
+        NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Dim Shown = Press("Browse", "Cancel", f)
+        Try
+            f.mnuBrozer.PerformClick()
+            Assert.False(Shown.Enabled)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TiffWindowReadsShowsExtractsInsertsRemovesAndSavesPages()
+        Dim Folder = NewWorkFolder()
+        Dim Tiff = Path.Combine(Folder, "pages.tif")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Pages.tif"), Tiff)
+        Dim f = StartBehindLicense()
+        Try
+            f.mnuViewLayersON.PerformClick()
+            Dim Find = Function(Name As String) frmLayers.Controls.Find(Name, True)(0)
+            Dim Pages = DirectCast(Find("listBox1"), ListBox)
+            PickFile("Open", Tiff)
+            DirectCast(Find("butShowFrame1"), Button).PerformClick()
+            Assert.Equal(3, Pages.Items.Count)
+            Mouse(f.picDrawOn, "MouseMove", 10, 10)
+            Assert.Equal(Color.Yellow.ToArgb, Pixel(f.picDrawOn, 100, 100).ToArgb)
+
+            Pages.SelectedIndex = 1
+            DirectCast(Find("butExtract"), Button).PerformClick()
+            Mouse(f.picDrawOn, "MouseMove", 10, 10)
+            Assert.Equal(New Size(500, 375), f.picDrawOn.Size)
+            Assert.Equal(Color.Cyan.ToArgb, Pixel(f.picDrawOn, 400, 300).ToArgb)
+
+            DirectCast(Find("butInsert"), Button).PerformClick()
+            Assert.Equal(4, Pages.Items.Count)
+            Assert.Equal(New Size(200, 150), DirectCast(Pages.Items(1), ImageItem2).Image.Size)
+            DirectCast(Find("butRemove"), Button).PerformClick()
+            Assert.Equal(3, Pages.Items.Count)
+            DirectCast(Find("butAdd"), Button).PerformClick()
+            Assert.Equal(4, Pages.Items.Count)
+            Assert.Equal(New Size(500, 375), DirectCast(Pages.Items(3), ImageItem2).Image.Size)
+
+            Dim Saved = Path.Combine(Folder, "saved.tiff")
+            PickFile("Save As", Saved)
+            DirectCast(Find("butSaveFrame"), Button).PerformClick()
+            Using Written As New Bitmap(Saved)
+                Assert.Equal(Color.Yellow.ToArgb, Written.GetPixel(20, 15).ToArgb)
+            End Using
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub PrintPreviewShowsTheCanvasAndTheHoldArea()
+        NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Try
+            Dim Printed As New List(Of String)
+            AddHandler f.PrintDocument1.PrintPage, Sub() Printed.Add("canvas")
+            AddHandler f.PrintDocument2.PrintPage, Sub() Printed.Add("hold area")
+            Answer("Print operation failed", Sub(w) ClickButton(w, "OK"))
+            Dim Preview As PrintPreviewDialog = f.PrintPreviewDialog1
+            Dim Closer As New Timer With {.Interval = 300}
+            AddHandler Closer.Tick, Sub()
+                                        If Preview.Visible AndAlso Printed.Count > 0 Then Closer.Stop() : Preview.Close()
+                                    End Sub
+            Closer.Start()
+            f.mnuFilePrint.PerformClick()
+            f.CopyHold.Image = New Bitmap(40, 30)
+            Aug_17_2008.Clipboard.SetDataObject(f.CopyHold.Image)
+            Preview = f.PrintPreviewDialog2
+            Closer.Start()
+            f.mnuEditPreview.PerformClick()
+            Assert.Equal({"canvas", "hold area"}, Printed.ToArray())
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+End Class
