@@ -114,7 +114,7 @@ Public Class ThingsKidsTests
     End Sub
 
     <Fact>
-    Public Sub EachThingPaintsOnTheCanvas()
+    Public Sub EachThingKidsDrawingAndBugPaintsOnTheCanvas()
         Dim f = Begin()
         Try
             Assert.Equal("", PaintNothing(f, 5, f.mnuThingsBushesThinOrig, f.mnuThingsBushesRegularOrig, f.mnuThingsBushesThickOrig, f.mnuThingsBushesThinLast, f.mnuThingsBushesRegularLast, f.mnuThingsBushesThickLast,
@@ -124,16 +124,6 @@ Public Class ThingsKidsTests
                 f.mnuThingsRipplesSmall, f.mnuThingsRipplesMedium, f.mnuThingsRipplesLarge, f.mnuThingsSnowLight, f.mnuThingsSnowMedium, f.mnuThingsSnowDark,
                 f.mnuThingsHairStrandsShort, f.mnuThingsHairStrandsLonger, f.mnuThingsHairStraightRight, f.mnuThingsHairStraightLeft, f.mnuThingsHairCurlyRight, f.mnuThingsHairCurlyLeft,
                 f.mnuThingsGrassShort, f.mnuThingsGrassTall, f.mnuDrawCircleOfLines, f.mnuThingsFan))
-        Finally
-            f.Dispose()
-            Directory.Delete(Folder, True)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub EachKidsDrawingAndBugPaintsOnTheCanvas()
-        Dim f = Begin()
-        Try
             Assert.Equal("", PaintNothing(f, 5, f.mnuPlayingRibbonWrite, f.mnuShapesQuickBlocks, f.mnuShapesDash, f.mnuShapesDot, f.mnuShapesDashDot, f.mnuShapesDashDotDot, f.mnuShapesSolid,
                 f.mnuThingsBlobs, f.mnuSnowFlakesNarrow, f.mnuSnowFlakesMedium, f.mnuSnowFlakesWide, f.mnuDrawTaperSolid, f.mnuThingsTubesNOline, f.mnuThingsTubesWline,
                 f.mnuThingsKaleidoScopeSmall, f.mnuThingsKaleidoScopeMedium, f.mnuThingsKaleidoScopeLarge, f.mnuThingsWings,
