@@ -19,7 +19,7 @@ Public Module Behind
     Public Function NewWorkFolder(Optional ByVal Accepted As Boolean = True) As String
         ' Each start writes some 70 MB of undo and swap pictures; those of the test before go (the
         ' folder stays, as later windows may still open it).
-        If LastFolder IsNot Nothing Then
+        If LastFolder IsNot Nothing AndAlso Directory.Exists(LastFolder) Then
             For Each Picture In Directory.GetFiles(Path.Combine(LastFolder, "TempUndo")).Concat(Directory.GetFiles(Path.Combine(LastFolder, "NetDrawWorkFiles"), "Swapit*"))
                 Try
                     File.Delete(Picture)
