@@ -74,6 +74,16 @@ Public Module Behind
         Return T
     End Function
 
+    ''' <summary>Every control on a window, nested ones included.</summary>
+    Public Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each C As Control In Parent.Controls
+            Yield C
+            For Each D In All(C)
+                Yield D
+            Next
+        Next
+    End Function
+
     ''' <summary>Clicks the button with this text on a window.</summary>
     Public Sub ClickButton(ByVal Window As Form, ByVal Text As String)
         For Each C As Control In Window.Controls

@@ -2,15 +2,6 @@ Imports System.IO
 
 Public Class FileMenuTests
 
-    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
-        For Each C As Control In Parent.Controls
-            Yield C
-            For Each D In All(C)
-                Yield D
-            Next
-        Next
-    End Function
-
     ''' <summary>Answers the file dialog titled titlePart with this file name, or cancels it when Nothing.</summary>
     Private Shared Sub PickFile(ByVal titlePart As String, ByVal Name As String)
         Answer(titlePart, Sub(w)

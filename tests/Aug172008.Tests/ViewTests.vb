@@ -27,15 +27,6 @@ Public Class ViewTests
         T.Stop()
     End Sub
 
-    Private Shared Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
-        For Each C As Control In Parent.Controls
-            Yield C
-            For Each D In All(C)
-                Yield D
-            Next
-        Next
-    End Function
-
     <Fact>
     Public Sub TraceMakesTheWindowSeeThroughOverTheTracePictureAndBackdrop()
         Dim Folder = NewWorkFolder()
