@@ -141,7 +141,8 @@ Partial Public Class Form1
             menuRedraw()
         End If
 
-        If TheRaces = True Then
+        ' Mono reports the pointer put back on its own place as a move: it is put back only when moved.
+        If TheRaces = True And Not (MenuMouseX = CInt(300 * Xratio) And MenuMouseY = CInt(IIf(100 * Yratio < 50, 70, 100 * Yratio))) Then
             If 100 * Yratio < 50 Then
                 System.Windows.Forms.Cursor.Position = New System.Drawing.Point(300 * Xratio, 70)
             Else

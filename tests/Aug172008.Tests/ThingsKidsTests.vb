@@ -156,8 +156,12 @@ Public Class ThingsKidsTests
                                    Next
                                End Sub
             T.Start()
+            ' A real click where the race keeps the pointer starts it (the race reads no event args).
+            Dim Click = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", "mousemove 640 420 sleep 0.5 click 1") With {.UseShellExecute = False})
             Dim Took = Diagnostics.Stopwatch.StartNew()
-            Mouse(f.picDrawOn, "MouseDown", 480, 177, MouseButtons.Left)
+            While Told Is Nothing And Took.Elapsed.TotalSeconds < 30
+                Application.DoEvents()
+            End While
             Assert.Matches("Win = (Red|Blue|Black|Yellow|Snow|LimeGreen) .*Place = \w+ .*Show = \w+", Told)
             Assert.True(CBool(Field(f, "TheRacesFinished")))
             T.Stop()
