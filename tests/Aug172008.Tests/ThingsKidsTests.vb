@@ -71,8 +71,9 @@ Public Class ThingsKidsTests
         Dim Sx = CInt(X * XRes / 800), Sy = CInt(Y * YRes / 600)
         Mouse(f.picDrawOn, "MouseMove", Sx, Sy)
         Mouse(f.picDrawOn, "MouseDown", Sx, Sy, MouseButtons.Left)
-        Mouse(f.picDrawOn, "MouseUp", Sx, Sy, MouseButtons.Left)
+        ' WinForms raises Click before MouseUp.
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.picDrawOn, {EventArgs.Empty})
+        Mouse(f.picDrawOn, "MouseUp", Sx, Sy, MouseButtons.Left)
         Application.DoEvents()
     End Sub
 
@@ -89,7 +90,8 @@ Public Class ThingsKidsTests
                                End Sub
             T.Start()
             For Each Menu In {New With {.Item = f.mnuKidsMenu1, .X = 390, .Y = 210, .Tool = f.mnuThingsDecorations},
-                              New With {.Item = f.mnuKidsMenu2, .X = 390, .Y = 340, .Tool = f.mnuThingsBlobs}}
+                              New With {.Item = f.mnuKidsMenu2, .X = 390, .Y = 340, .Tool = f.mnuThingsBlobs},
+                              New With {.Item = f.mnuKidsMenu3, .X = 115, .Y = 80, .Tool = f.mnuShapesRectangleOutline}}
                 IsSaved = True
                 Menu.Item.PerformClick()
                 Assert.True(Menu.Item.Checked)
@@ -98,9 +100,6 @@ Public Class ThingsKidsTests
                 Assert.True(Menu.Tool.Checked, Menu.Tool.Text)
                 Assert.NotEqual(New Size(800, 600), f.picDrawOn.Image.Size)
             Next
-            f.mnuKidsMenu3.PerformClick()
-            Assert.True(f.mnuKidsMenu3.Checked)
-            Assert.Equal(New Size(800, 600), f.picDrawOn.Image.Size)
             f.mnuOptionsLockFileMenu.PerformClick()
             f.mnuKidsMenu1.PerformClick()
             Assert.Equal(New Size(800, 600), f.picDrawOn.Image.Size)
