@@ -238,6 +238,7 @@ Partial Public Class Form1
         PenWidth = 2
 
         MyTaperSolid = False
+        I = 0
         CurrentWidthIndex = 1
         WidthMsg = "  Width = 2"
         mnuDrawTaperChanging.Checked = True

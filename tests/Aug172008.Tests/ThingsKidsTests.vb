@@ -124,7 +124,7 @@ Public Class ThingsKidsTests
                 f.mnuThingsHairStrandsShort, f.mnuThingsHairStrandsLonger, f.mnuThingsHairStraightRight, f.mnuThingsHairStraightLeft, f.mnuThingsHairCurlyRight, f.mnuThingsHairCurlyLeft,
                 f.mnuThingsGrassShort, f.mnuThingsGrassTall, f.mnuDrawCircleOfLines, f.mnuThingsFan))
             Assert.Equal("", PaintNothing(f, 5, f.mnuPlayingRibbonWrite, f.mnuShapesQuickBlocks, f.mnuShapesDash, f.mnuShapesDot, f.mnuShapesDashDot, f.mnuShapesDashDotDot, f.mnuShapesSolid,
-                f.mnuThingsBlobs, f.mnuSnowFlakesNarrow, f.mnuSnowFlakesMedium, f.mnuSnowFlakesWide, f.mnuDrawTaperSolid, f.mnuThingsTubesNOline, f.mnuThingsTubesWline,
+                f.mnuThingsBlobs, f.mnuSnowFlakesNarrow, f.mnuSnowFlakesMedium, f.mnuSnowFlakesWide, f.mnuDrawTaperSolid, f.mnuDrawTaperChanging, f.mnuThingsTubesNOline, f.mnuThingsTubesWline,
                 f.mnuThingsKaleidoScopeSmall, f.mnuThingsKaleidoScopeMedium, f.mnuThingsKaleidoScopeLarge, f.mnuThingsWings,
                 f.mnuKidsDesignDrawSmall, f.mnuKidsDesignDrawMedium, f.mnuKidsDesignDrawLarge, f.mnuDrawingAddOne, f.mnuDrawingAddTwo, f.mnuDrawingAddMulti,
                 f.mnuThingsFuzzyWorm, f.mnuThingsFuzzy, f.mnuThingsBeetle, f.mnuThingsBeetleEater))
