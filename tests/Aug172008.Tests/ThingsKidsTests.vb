@@ -135,6 +135,22 @@ Public Class ThingsKidsTests
     End Sub
 
     <Fact>
+    Public Sub TheFinalBugStaysOnlyWhileSeeFinalBugsIsChecked()
+        Dim f = Begin()
+        Try
+            ' Bugs are left on the canvas at full strength only, as the mouse wheel sets it.
+            ColorSoftValue = 255
+            f.mnuKidsBugsErase.PerformClick()
+            Assert.Equal(0, Paints(f, f.mnuThingsBeetle))
+            f.mnuKidsBugsVisible.PerformClick()
+            Assert.InRange(Paints(f, f.mnuThingsBeetle), 5, 2000)
+        Finally
+            f.Dispose()
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ARaceRunsToItsEndAndSaysWhoWon()
         Dim f = Begin()
         Try
