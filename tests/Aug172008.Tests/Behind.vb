@@ -57,14 +57,15 @@ Public Module Behind
 
     ''' <summary>
     ''' Runs act on the first modal window whose title holds titlePart once it opens, from a
-    ''' WinForms timer, so a ShowDialog or MsgBox that blocks the test is answered.
+    ''' WinForms timer, so a ShowDialog or MsgBox that blocks the test is answered; with Keep it goes
+    ''' on answering each such window until the timer is stopped.
     ''' </summary>
-    Public Function Answer(ByVal titlePart As String, ByVal act As Action(Of Form)) As Timer
+    Public Function Answer(ByVal titlePart As String, ByVal act As Action(Of Form), Optional ByVal Keep As Boolean = False) As Timer
         Dim T As New Timer With {.Interval = 100}
         AddHandler T.Tick, Sub()
                                For Each Open As Form In Application.OpenForms
                                    If Open.Visible AndAlso Open.Modal AndAlso Open.Text.Contains(titlePart) Then
-                                       T.Stop()
+                                       If Not Keep Then T.Stop()
                                        act(Open)
                                        Exit For
                                    End If
@@ -72,6 +73,11 @@ Public Module Behind
                            End Sub
         T.Start()
         Return T
+    End Function
+
+    ''' <summary>Presses the button with this text on the modal window titled titlePart, as Answer does.</summary>
+    Public Function Press(ByVal titlePart As String, ByVal Text As String, Optional ByVal Keep As Boolean = False) As Timer
+        Return Answer(titlePart, Sub(w) DirectCast(All(w).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Text), Button).PerformClick(), Keep)
     End Function
 
     ''' <summary>Every control on a window, nested ones included.</summary>
@@ -90,6 +96,21 @@ Public Module Behind
             If TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Text Then DirectCast(C, Button).PerformClick() : Return
         Next
         Throw New InvalidOperationException("no button " & Text & " on " & Window.Text)
+    End Sub
+
+    ''' <summary>
+    ''' A real left-button drag (xdotool) through these canvas points, the form handling its events
+    ''' meanwhile; one point is a click. The draw code reads Control.MouseButtons, the real button state.
+    ''' </summary>
+    Public Sub Drag(ByVal f As Form1, ByVal ParamArray Pts As Point())
+        Dim Args As New Text.StringBuilder
+        For Each Pt In Pts
+            Dim S = f.picDrawOn.PointToScreen(Pt)
+            Args.Append(" mousemove " & S.X & " " & S.Y & If(Args.Length = 0, " mousedown 1", "") & " sleep 0.03")
+        Next
+        Dim Run = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", Args.ToString() & " mouseup 1") With {.UseShellExecute = False})
+        While Not Run.HasExited : Application.DoEvents() : End While
+        For I = 1 To 40 : Application.DoEvents() : Threading.Thread.Sleep(5) : Next
     End Sub
 
     ''' <summary>Raises a mouse event on a control as the pointer would.</summary>

@@ -1,26 +1,12 @@
-Imports System.Diagnostics
-
 ''' <summary>
 ''' The DRAW menu's strokes. The draw code reads Control.MouseButtons, so each stroke is real X
 ''' input (xdotool) on the shown window, on the test run's display.
 ''' </summary>
 Public Class DrawTests
 
-    ''' <summary>A real left-button drag through these canvas points, the form handling its events meanwhile.</summary>
-    Private Shared Sub Stroke(ByVal f As Form1, ByVal ParamArray Pts As Point())
-        Dim Args As New Text.StringBuilder
-        For Each Pt In Pts
-            Dim S = f.picDrawOn.PointToScreen(Pt)
-            Args.Append(" mousemove " & S.X & " " & S.Y & If(Args.Length = 0, " mousedown 1", "") & " sleep 0.03")
-        Next
-        Dim Run = Process.Start(New ProcessStartInfo("xdotool", Args.ToString() & " mouseup 1") With {.UseShellExecute = False})
-        While Not Run.HasExited : Application.DoEvents() : End While
-        For I = 1 To 40 : Application.DoEvents() : Threading.Thread.Sleep(5) : Next
-    End Sub
-
     ''' <summary>A drag along a row from x 100 to 400, with a slight wave.</summary>
     Private Shared Sub Row(ByVal f As Form1, ByVal Y As Integer)
-        Stroke(f, New Point(100, Y), New Point(160, Y), New Point(220, Y + 5), New Point(280, Y + 10), New Point(340, Y + 10), New Point(400, Y))
+        Drag(f, New Point(100, Y), New Point(160, Y), New Point(220, Y + 5), New Point(280, Y + 10), New Point(340, Y + 10), New Point(400, Y))
     End Sub
 
     ''' <summary>The colours other than white in a box of the canvas.</summary>
@@ -45,7 +31,7 @@ Public Class DrawTests
         Try
             ' A stroke left by an earlier test in this process makes that press ask to save first.
             If Not IsSaved Then Answer("SCREEN WILL BE ERASED", Sub(w) ClickButton(w, "No"))
-            Stroke(f, New Point(1000, 900), New Point(1010, 900))
+            Drag(f, New Point(1000, 900), New Point(1010, 900))
             Job(f)
         Finally
             f.Dispose()
@@ -94,11 +80,11 @@ Public Class DrawTests
             Assert.True(f.mnuDrawingBlendDown.Checked And f.mnuDrawBlendSpeedFast.Checked)
             Dim Long1 As New List(Of Point)
             For X = 100 To 1000 Step 45 : Long1.Add(New Point(X, 300)) : Next
-            Stroke(f, Long1.ToArray())
+            Drag(f, Long1.ToArray())
             Assert.True(Px(f, 180, 300).R > Px(f, 900, 300).R + 50)
             ' Small to large: the line is thicker at its end.
             f.mnuDrawBlendTaper1.PerformClick()
-            Stroke(f, Long1.Select(Function(Pt) New Point(Pt.X, 500)).ToArray())
+            Drag(f, Long1.Select(Function(Pt) New Point(Pt.X, 500)).ToArray())
             Dim Thick = Function(X As Integer) Enumerable.Range(440, 120).Count(Function(Y) Px(f, X, Y).ToArgb() <> -1)
             Assert.True(Thick(900) > Thick(200) + 4)
             f.mnuDrawBlendSpeedSlow.PerformClick()
@@ -117,7 +103,7 @@ Public Class DrawTests
             For K = 0 To 3
                 Knives(K).PerformClick()
                 Dim Y = 100 + 100 * K
-                Stroke(f, New Point(200, Y), New Point(230, Y), New Point(260, Y))
+                Drag(f, New Point(200, Y), New Point(230, Y), New Point(260, Y))
                 For T = 0 To 3
                     Assert.Equal(T = K, Px(f, Tips(T).X, Y + Tips(T).Y).ToArgb() <> -1)
                 Next
@@ -164,14 +150,14 @@ Public Class DrawTests
     Public Sub DrawingWithTheCopiedImageStampsIt()
         Run(Sub(f)
             f.mnuDrawOn.PerformClick()
-            Stroke(f, New Point(100, 100), New Point(130, 100), New Point(160, 100))
+            Drag(f, New Point(100, 100), New Point(130, 100), New Point(160, 100))
             f.mnuEditSelectCopy.PerformClick()
-            Stroke(f, New Point(70, 70), New Point(120, 110), New Point(190, 130))
+            Drag(f, New Point(70, 70), New Point(120, 110), New Point(190, 130))
             For Each Item In {f.mnuDrawWithCopiedImage, f.mnuEditSwirlyDraw}
                 Item.PerformClick()
                 Dim Y = If(Item Is f.mnuDrawWithCopiedImage, 300, 600)
                 Assert.Empty(Inks(f, New Rectangle(300, Y, 400, 200)))
-                Stroke(f, New Point(300, Y), New Point(400, Y + 20), New Point(500, Y + 50), New Point(600, Y + 100))
+                Drag(f, New Point(300, Y), New Point(400, Y + 20), New Point(500, Y + 50), New Point(600, Y + 100))
                 Assert.Contains(PenColor.ToArgb(), Inks(f, New Rectangle(300, Y, 400, 200)))
             Next
             End Sub)
@@ -189,7 +175,7 @@ Public Class DrawTests
                 For A = 0 To 360 Step 10
                     Pts.Add(New Point(C.X + CInt(150 * Math.Cos(A * Math.PI / 180)), C.Y + CInt(100 * Math.Sin(A * Math.PI / 180))))
                 Next
-                Stroke(f, Pts.ToArray())
+                Drag(f, Pts.ToArray())
                 Dim Mid = Px(f, C.X, C.Y)
                 Dim Rim = Px(f, C.X - 110, C.Y)
                 Select Case K

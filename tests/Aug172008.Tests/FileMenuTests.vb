@@ -24,25 +24,6 @@ Public Class FileMenuTests
                           End Sub)
     End Sub
 
-    ''' <summary>
-    ''' Presses the button on the window titled titlePart, passing over the main window, whose title
-    ''' may hold it too; with Keep it goes on answering each such window until the test ends.
-    ''' </summary>
-    Private Shared Function Press(ByVal titlePart As String, ByVal Text As String, ByVal Main As Form, Optional ByVal Keep As Boolean = False) As Timer
-        Dim T As New Timer With {.Interval = 100}
-        AddHandler T.Tick, Sub()
-                               For Each Open As Form In Application.OpenForms
-                                   If Open IsNot Main AndAlso Open.Visible AndAlso Open.Text.Contains(titlePart) Then
-                                       If Not Keep Then T.Stop()
-                                       DirectCast(All(Open).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Text), Button).PerformClick()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        T.Start()
-        Return T
-    End Function
-
     Private Shared Function Picture(ByVal Folder As String, ByVal Name As String, ByVal Back As Color, ByVal W As Integer, ByVal H As Integer) As String
         Dim Bmp As New Bitmap(W, H)
         Using G = Graphics.FromImage(Bmp)
@@ -118,7 +99,7 @@ Public Class FileMenuTests
             Open(f.mnuFileOpenNoClipboard, Red)
             f.mnuOptionbmp.PerformClick()
             PickFile("Save As", Saved)
-            Press("saved.bmp", "OK", f)
+            Press("saved.bmp", "OK")
             f.mnuFileSaveAs.PerformClick()
             Open(f.mnuFileOpenNoClipboard, Green)
             Assert.Equal(Saved, File.ReadAllLines(Path.Combine(Folder, "NetDrawWorkFiles", "LastFileSaved.txt"))(1))
@@ -151,13 +132,13 @@ Public Class FileMenuTests
             Open(f.mnuFileOpenNoClipboard, Red)
             f.mnuOptionjpg.PerformClick()
             Answer("Enter Desired Width", Sub(w)
-                                              Press("INPUT DATA ERROR", "OK", f)
+                                              Press("INPUT DATA ERROR", "OK")
                                               TypeInto("Enter Desired Width", "150")
                                               DirectCast(All(w).First(Function(C) TypeOf C Is TextBox), TextBox).Text = "abc"
                                               DirectCast(All(w).First(Function(C) C.Text = "OK"), Button).PerformClick()
                                           End Sub)
             PickFile("Save As", Small)
-            Press("small.jpg", "OK", f)
+            Press("small.jpg", "OK")
             f.mnuFileSaveNewSize.PerformClick()
             Dim Bytes = File.ReadAllBytes(Small)
             Assert.Equal(&HFF, CInt(Bytes(0)))
@@ -178,7 +159,7 @@ Public Class FileMenuTests
         Dim Folder = NewWorkFolder()
         Dim Red = Picture(Folder, "red.bmp", Color.Red, 300, 200)
         Dim f = StartBehindLicense()
-        Dim No = Press("SCREEN WILL BE ERASED", "No", f, Keep:=True)
+        Dim No = Press("SCREEN WILL BE ERASED", "No", Keep:=True)
         Try
             Open(f.mnuFileOpenNoClipboard, Red)
             f.mnuFileHoldSwapping2.PerformClick()
@@ -205,7 +186,7 @@ Public Class FileMenuTests
     Public Sub BrowseShowsTheFolderWindow()
         NewWorkFolder()
         Dim f = StartBehindLicense()
-        Dim Shown = Press("Browse", "Cancel", f)
+        Dim Shown = Press("Browse", "Cancel")
         Try
             f.mnuBrozer.PerformClick()
             Assert.False(Shown.Enabled)

@@ -1,5 +1,3 @@
-Imports System.Diagnostics
-
 ''' <summary>
 ''' The PAINT menu. Its draw functions read Control.MouseButtons, so strokes are made with real X
 ''' input (xdotool) on the shown window, and the canvas pixels are read back.
@@ -8,17 +6,7 @@ Public Class PaintTests
 
     ''' <summary>Drags the pointer with the left button held from one canvas point to another.</summary>
     Private Shared Sub Drag(ByVal f As Form1, ByVal X0 As Integer, ByVal Y0 As Integer, ByVal X1 As Integer, ByVal Y1 As Integer)
-        Dim A = f.picDrawOn.PointToScreen(New Point(X0, Y0)), B = f.picDrawOn.PointToScreen(New Point(X1, Y1))
-        Dim Args As String = "mousemove " & A.X & " " & A.Y & " sleep 0.2 mousedown 1"
-        For I = 1 To 25
-            Args &= " sleep 0.03 mousemove " & (A.X + (B.X - A.X) * I \ 25) & " " & (A.Y + (B.Y - A.Y) * I \ 25)
-        Next
-        Dim X = Process.Start(New ProcessStartInfo("xdotool", Args & " sleep 0.1 mouseup 1 sleep 0.1") With {.UseShellExecute = False})
-        Do Until X.HasExited
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        Loop
-        Application.DoEvents()
+        Behind.Drag(f, Enumerable.Range(0, 26).Select(Function(I) New Point(X0 + (X1 - X0) * I \ 25, Y0 + (Y1 - Y0) * I \ 25)).ToArray())
     End Sub
 
     ''' <summary>The canvas pixels of a band of rows that are not the blank canvas colour.</summary>

@@ -11,7 +11,11 @@ Public Class ShapesTests
         Next
     End Sub
 
-    ''' <summary>Presses the left button at the first canvas point, moves through the rest and lets go.</summary>
+    ''' <summary>
+    ''' Presses the left button at the first canvas point, moves through the rest and lets go: one
+    ''' xdotool run a step, the events taken between (a triangle's corners need that time, which
+    ''' Behind.Drag does not give).
+    ''' </summary>
     Private Shared Sub Drag(ByVal f As Form1, ParamArray Points() As Point)
         Dim S = Function(Pt As Point) f.picDrawOn.PointToScreen(Pt).X & " " & f.picDrawOn.PointToScreen(Pt).Y
         X("mousemove " & S(Points(0)) & " mousedown 1")

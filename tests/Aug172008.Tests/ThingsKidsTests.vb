@@ -1,20 +1,9 @@
-Imports System.IO
 Imports System.Reflection
 
 Public Class ThingsKidsTests
 
     Private Shared Function Field(ByVal f As Form1, ByVal Name As String) As Object
         Return GetType(Form1).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-    End Function
-
-    ''' <summary>The text of all labels on a message box.</summary>
-    Private Shared Function Said(ByVal Box As Control) As String
-        Dim S As String = ""
-        For Each C As Control In Box.Controls
-            If Not TypeOf C Is Button Then S &= C.Text
-            S &= Said(C)
-        Next
-        Return S
     End Function
 
     ''' <summary>
@@ -55,11 +44,9 @@ Public Class ThingsKidsTests
         Return Missing
     End Function
 
-    Private Shared Folder As String
-
-    ''' <summary>Starts in a fresh work folder, which each test removes at its end, and leaves the intro screen.</summary>
+    ''' <summary>Starts in a fresh work folder and leaves the intro screen.</summary>
     Private Shared Function Begin() As Form1
-        Folder = NewWorkFolder()
+        NewWorkFolder()
         Dim f = StartBehindLicense()
         Mouse(f.picDrawOn, "MouseDown", 5, 5, MouseButtons.Left)
         Mouse(f.picDrawOn, "MouseUp", 5, 5, MouseButtons.Left)
@@ -72,7 +59,7 @@ Public Class ThingsKidsTests
         Mouse(f.picDrawOn, "MouseMove", Sx, Sy)
         Mouse(f.picDrawOn, "MouseDown", Sx, Sy, MouseButtons.Left)
         ' WinForms raises Click before MouseUp.
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.picDrawOn, {EventArgs.Empty})
+        Mouse(f.picDrawOn, "Click", Sx, Sy, MouseButtons.Left)
         Mouse(f.picDrawOn, "MouseUp", Sx, Sy, MouseButtons.Left)
         Application.DoEvents()
     End Sub
@@ -82,13 +69,7 @@ Public Class ThingsKidsTests
         Dim f = Begin()
         Try
             ' Each press on a cell marks the picture unsaved, so the clearing after it asks; No.
-            Dim T As New Timer With {.Interval = 100}
-            AddHandler T.Tick, Sub()
-                                   For Each Open As Form In Application.OpenForms
-                                       If Open.Visible AndAlso Open.Modal AndAlso Open.Text.Contains("SCREEN WILL BE ERASED") Then ClickButton(Open, "No") : Exit For
-                                   Next
-                               End Sub
-            T.Start()
+            Dim T = Press("SCREEN WILL BE ERASED", "No", Keep:=True)
             For Each Menu In {New With {.Item = f.mnuKidsMenu1, .X = 390, .Y = 210, .Tool = f.mnuThingsDecorations},
                               New With {.Item = f.mnuKidsMenu2, .X = 390, .Y = 340, .Tool = f.mnuThingsBlobs},
                               New With {.Item = f.mnuKidsMenu3, .X = 115, .Y = 80, .Tool = f.mnuShapesRectangleOutline}}
@@ -108,7 +89,6 @@ Public Class ThingsKidsTests
             T.Stop()
         Finally
             f.Dispose()
-            Directory.Delete(Folder, True)
         End Try
     End Sub
 
@@ -130,7 +110,6 @@ Public Class ThingsKidsTests
                 f.mnuThingsFuzzyWorm, f.mnuThingsFuzzy, f.mnuThingsBeetle, f.mnuThingsBeetleEater))
         Finally
             f.Dispose()
-            Directory.Delete(Folder, True)
         End Try
     End Sub
 
@@ -146,7 +125,6 @@ Public Class ThingsKidsTests
             Assert.InRange(Paints(f, f.mnuThingsBeetle), 5, 2000)
         Finally
             f.Dispose()
-            Directory.Delete(Folder, True)
         End Try
     End Sub
 
@@ -159,30 +137,23 @@ Public Class ThingsKidsTests
             Assert.True(CBool(Field(f, "TheRaces")))
             Assert.Equal(New Size(800, 553), f.picDrawOn.Image.Size)
             Dim Told As String = Nothing
-            ' One timer says No to the question after the race and to the clearing that follows.
-            Dim T As New Timer With {.Interval = 100}
-            AddHandler T.Tick, Sub()
-                                   For Each Open As Form In Application.OpenForms
-                                       If Open.Visible AndAlso Open.Modal Then
-                                           If Open.Text.Contains("NEXT RACE CONTROL") Then Told = SavedMsg
-                                           ClickButton(Open, "No")
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-            T.Start()
+            ' No to the question after the race, and to the clearing that follows.
+            Answer("NEXT RACE CONTROL", Sub(w)
+                                            Told = SavedMsg
+                                            ClickButton(w, "No")
+                                        End Sub)
+            Dim Clear = Press("SCREEN WILL BE ERASED", "No")
             ' A real click where the race keeps the pointer starts it (the race reads no event args).
-            Dim Click = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", "mousemove 640 420 sleep 0.5 click 1") With {.UseShellExecute = False})
+            Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", "mousemove 640 420 sleep 0.5 click 1") With {.UseShellExecute = False})
             Dim Took = Diagnostics.Stopwatch.StartNew()
             While Told Is Nothing And Took.Elapsed.TotalSeconds < 30
                 Application.DoEvents()
             End While
             Assert.Matches("Win = (Red|Blue|Black|Yellow|Snow|LimeGreen) .*Place = \w+ .*Show = \w+", Told)
             Assert.True(CBool(Field(f, "TheRacesFinished")))
-            T.Stop()
+            Clear.Stop()
         Finally
             f.Dispose()
-            Directory.Delete(Folder, True)
         End Try
     End Sub
 End Class
