@@ -157,6 +157,9 @@ Partial Public Class Form1
 
 
         If MyFill Then
+            ' The fill saved its own undo point: a move left from the stroke before must not make
+            ' the release save a second one.
+            DidMM = False
             Exit Sub
         End If
 

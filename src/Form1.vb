@@ -950,49 +950,6 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' The memory DC returned here starts with a one-pixel monochrome bitmap selected. A real
-    ''' bitmap must be selected into it before drawing. It is freed with DeleteDC, never ReleaseDC.
-    ''' A zero return means creation failed.
-    ''' </summary>
-    Private Declare Function CreateCompatibleDC Lib "GDI32" (ByVal hDC As IntPtr) As IntPtr
-    ''' <summary>
-    ''' The bitmap takes the colour format of the DC passed in. Passing a freshly made memory DC,
-    ''' rather than a window or screen DC, gives a monochrome bitmap. Free it with DeleteObject once
-    ''' no DC has it selected.
-    ''' </summary>
-    Private Declare Function CreateCompatibleBitmap Lib "GDI32" (ByVal hDC As IntPtr, ByVal nWidth As Integer, ByVal nHeight As Integer) As IntPtr
-    ''' <summary>
-    ''' Returns the handle that was selected before this call. Select that old handle back before
-    ''' DeleteDC so the new bitmap or brush can be deleted, because an object still selected into a
-    ''' DC cannot be deleted.
-    ''' </summary>
-    Private Declare Function SelectObject Lib "GDI32" (ByVal hDC As IntPtr, ByVal hObject As IntPtr) As IntPtr
-    ''' <summary>
-    ''' Returns zero on failure. Each DC from CreateCompatibleDC needs exactly one DeleteDC, or GDI
-    ''' handles pile up until the process reaches its handle limit.
-    ''' </summary>
-    Private Declare Function DeleteDC Lib "GDI32" (ByVal hDC As IntPtr) As Integer
-    ''' <summary>
-    ''' Returns zero if the handle is invalid or the object is still selected into a DC. This is for
-    ''' bitmaps and brushes, not for DCs.
-    ''' </summary>
-    Private Declare Function DeleteObject Lib "GDI32" (ByVal hObj As IntPtr) As Integer
-    ''' <summary>
-    ''' ExtFloodFill paints with whatever brush is currently selected into hdc, so a brush from
-    ''' CreateSolidBrush has to be selected first. With wFillType 0 it fills outward until it meets
-    ''' crColor as a border. With wFillType 1 it fills every connected pixel that already equals
-    ''' crColor. A zero return means nothing was filled, for example when the start point lies
-    ''' outside the clip area or does not meet the fill condition.
-    ''' </summary>
-    Private Declare Function ExtFloodFill Lib "gdi32" Alias "ExtFloodFill" (ByVal hdc As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal crColor As Integer, ByVal wFillType As Integer) As Integer
-    ''' <summary>
-    ''' crColor is a COLORREF laid out as 0x00BBGGRR, not the 0xAARRGGBB of Color.ToArgb. Pure red
-    ''' is &amp;HFF as a COLORREF but &amp;HFFFF0000 from ToArgb. ColorTranslator.ToWin32 gives the
-    ''' right form. Delete the brush with DeleteObject only after it is no longer selected into a
-    ''' DC.
-    ''' </summary>
-    Private Declare Function CreateSolidBrush Lib "gdi32" (ByVal crColor As Integer) As IntPtr
-    ''' <summary>
     ''' Shared members exist once for the whole Form1 class, not once per instance. Code outside the
     ''' form can reach these controls without a form reference. A second Form1 that assigns them
     ''' replaces the first one's references.

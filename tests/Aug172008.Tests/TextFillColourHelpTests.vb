@@ -139,6 +139,40 @@ Public Class TextFillColourHelpTests
     End Sub
 
     <Fact>
+    Public Sub FillClosedAreaFillsTheClickedAreaOnlyAndOneUndoTakesItBack()
+        NewWorkFolder()
+        Dim f = StartBehindLicense()
+        Try
+            ClickCanvas(f, 5, 5)
+            Using G = Graphics.FromImage(f.picDrawOn.Image)
+                G.FillRectangle(Brushes.Blue, 600, 300, 100, 100)
+                G.FillRectangle(Brushes.Red, 600, 300, 50, 100)
+            End Using
+            ColorSoftValue = 255
+            PenColor = Color.Red
+            f.mnuShapesRectangleOutline.PerformClick()
+            Drag(f, New Point(300, 300), New Point(305, 305), New Point(400, 375), New Point(500, 450))
+            PenColor = Color.Lime
+            f.mnuFillFill.PerformClick()
+            Drag(f, New Point(400, 375))
+            Dim Shot = Canvas(f)
+            Assert.Equal(Color.Lime.ToArgb(), Shot.GetPixel(400, 375).ToArgb())
+            Assert.Equal(Color.Red.ToArgb(), Shot.GetPixel(300, 375).ToArgb())
+            Assert.Equal(Color.White.ToArgb(), Shot.GetPixel(250, 375).ToArgb())
+            f.mnuCundo.PerformClick()
+            Assert.Equal(Color.White.ToArgb(), Canvas(f).GetPixel(400, 375).ToArgb())
+            PenColor = Color.Yellow
+            Drag(f, New Point(620, 350))
+            Shot = Canvas(f)
+            Assert.Equal(Color.Yellow.ToArgb(), Shot.GetPixel(649, 399).ToArgb())
+            Assert.Equal(Color.Blue.ToArgb(), Shot.GetPixel(650, 350).ToArgb())
+            Assert.Equal(Color.Red.ToArgb(), Shot.GetPixel(500, 375).ToArgb())
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ColourControlsSetTheColourWidthAndTransparency()
         NewWorkFolder()
         Dim f = StartBehindLicense()
