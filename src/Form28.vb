@@ -1,6 +1,7 @@
 Imports System.Drawing.Imaging
 Imports System.runtime.InteropServices
 Imports System.IO
+Imports BitMiracle.LibTiff.Classic
 
 Public Class Form28
 
@@ -148,48 +149,34 @@ Public Class Form28
         If listBox1.Items.Count > 1 Then
 
             ' This branch needs two or more pages. A single page is written with a plain TIFF Save
-            ' instead.
-            Dim imgItem As ImageItem2 = DirectCast(listBox1.Items(0), ImageItem2)
-
-            Dim info As Bitmap = imgItem.Image
-
-            Dim myEncoder As Imaging.Encoder = _
-                        System.Drawing.Imaging.Encoder.SaveFlag
-            Dim codec() As System.Drawing.Imaging.ImageCodecInfo = _
-             System.Drawing.Imaging.ImageCodecInfo.GetImageEncoders()
-            Dim myImageCodecInfo As System.Drawing.Imaging.ImageCodecInfo = Nothing
-            Dim Enc As ImageCodecInfo
-            For Each Enc In codec
-                ' The loop keeps the last encoder whose MIME type is image/tiff.
-                If Enc.MimeType = "image/tiff" Then
-                    myImageCodecInfo = Enc
-                End If
+            ' instead. libgdiplus has no SaveAdd, so LibTiff.NET writes the pages in the list's order,
+            ' one TIFF directory a page, each at its own size, as 8-bit RGB.
+            Dim tif As Tiff = Tiff.Open(DLG.FileName, "w")
+            Dim j, y, x As Integer
+            For j = 0 To listBox1.Items.Count - 1
+                Dim info As Bitmap = DirectCast(listBox1.Items(j), ImageItem2).Image
+                Dim bits As BitmapData = info.LockBits(New Rectangle(0, 0, info.Width, info.Height), ImageLockMode.ReadOnly, PixelFormat.Format24bppRgb)
+                tif.SetField(TiffTag.IMAGEWIDTH, info.Width)
+                tif.SetField(TiffTag.IMAGELENGTH, info.Height)
+                tif.SetField(TiffTag.SAMPLESPERPIXEL, 3)
+                tif.SetField(TiffTag.BITSPERSAMPLE, 8)
+                tif.SetField(TiffTag.PHOTOMETRIC, Photometric.RGB)
+                tif.SetField(TiffTag.PLANARCONFIG, PlanarConfig.CONTIG)
+                tif.SetField(TiffTag.SUBFILETYPE, FileType.PAGE)
+                tif.SetField(TiffTag.PAGENUMBER, j, listBox1.Items.Count)
+                Dim row(bits.Stride - 1) As Byte
+                For y = 0 To info.Height - 1
+                    ' GDI+ keeps each pixel as blue, green, red; TIFF wants red, green, blue.
+                    Marshal.Copy(bits.Scan0 + y * bits.Stride, row, 0, bits.Stride)
+                    For x = 0 To info.Width * 3 - 1 Step 3
+                        Dim b As Byte = row(x) : row(x) = row(x + 2) : row(x + 2) = b
+                    Next
+                    tif.WriteScanline(row, y)
+                Next
+                info.UnlockBits(bits)
+                tif.WriteDirectory()
             Next
-            Dim myEncoderParameters As New EncoderParameters(1)
-            Dim myEncoderParameter As EncoderParameter
-            ' Multi-page TIFF writing goes in this order: Save the first page with MultiFrame,
-            ' SaveAdd every further page with FrameDimensionPage, then a final SaveAdd with Flush
-            ' to close the file.
-            myEncoderParameter = New EncoderParameter(myEncoder, CLng(EncoderValue.MultiFrame))
-            myEncoderParameters.Param(0) = myEncoderParameter
-
-            ' Save the first page frame.
-            info.Save(DLG.FileName, myImageCodecInfo, myEncoderParameters)
-            Dim j As Integer
-
-            myEncoderParameter = New EncoderParameter(myEncoder, CLng(EncoderValue.FrameDimensionPage))
-            myEncoderParameters.Param(0) = myEncoderParameter
-
-            For j = 1 To listBox1.Items.Count - 1
-                Dim imgItem1 As ImageItem2 = DirectCast(listBox1.Items(j), ImageItem2)
-                info.SaveAdd(imgItem1.Image, myEncoderParameters)
-            Next
-
-            myEncoderParameter = New EncoderParameter(myEncoder, CLng(EncoderValue.Flush))
-            myEncoderParameters.Param(0) = myEncoderParameter
-
-            ' Close the multiple-frame image.
-            info.SaveAdd(myEncoderParameters)
+            tif.Close()
         Else
             'the listbox count is only 1
             DirectCast(listBox1.Items(0), ImageItem2).Image.Save(DLG.FileName, ImageFormat.Tiff)

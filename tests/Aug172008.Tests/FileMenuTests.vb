@@ -36,6 +36,18 @@ Public Class FileMenuTests
         Return P
     End Function
 
+    ''' <summary>Each page of a TIFF file as its size and middle colour.</summary>
+    Private Shared Function PagesOf(ByVal Name As String) As String
+        Dim Found As New List(Of String)
+        Using Written As New Bitmap(Name)
+            For i = 0 To Written.GetFrameCount(Imaging.FrameDimension.Page) - 1
+                Written.SelectActiveFrame(Imaging.FrameDimension.Page, i)
+                Found.Add(Written.Width & "x" & Written.Height & " " & Written.GetPixel(Written.Width \ 2, Written.Height \ 2).Name)
+            Next
+        End Using
+        Return String.Join(", ", Found)
+    End Function
+
     Private Shared Function Pixel(ByVal Box As PictureBox, ByVal X As Integer, ByVal Y As Integer) As Color
         Return DirectCast(Box.Image, Bitmap).GetPixel(X, Y)
     End Function
@@ -219,19 +231,20 @@ Public Class FileMenuTests
 
             DirectCast(Find("butInsert"), Button).PerformClick()
             Assert.Equal(4, Pages.Items.Count)
-            Assert.Equal(New Size(200, 150), DirectCast(Pages.Items(1), ImageItem2).Image.Size)
+            Assert.Equal("40x30 ffffff00, 200x150 ff00ffff, 40x30 ff00ffff, 40x30 ffff00ff", PagesOf(Tiff))
             DirectCast(Find("butRemove"), Button).PerformClick()
-            Assert.Equal(3, Pages.Items.Count)
+            Assert.Equal("40x30 ffffff00, 40x30 ff00ffff, 40x30 ffff00ff", PagesOf(Tiff))
             DirectCast(Find("butAdd"), Button).PerformClick()
             Assert.Equal(4, Pages.Items.Count)
-            Assert.Equal(New Size(500, 375), DirectCast(Pages.Items(3), ImageItem2).Image.Size)
+            Pages.SelectedIndex = 2
+            DirectCast(Find("butExtract"), Button).PerformClick()
+            Mouse(f.picDrawOn, "MouseMove", 10, 10)
+            Assert.Equal(Color.Magenta.ToArgb, Pixel(f.picDrawOn, 400, 300).ToArgb)
 
             Dim Saved = Path.Combine(Folder, "saved.tiff")
             PickFile("Save As", Saved)
             DirectCast(Find("butSaveFrame"), Button).PerformClick()
-            Using Written As New Bitmap(Saved)
-                Assert.Equal(Color.Yellow.ToArgb, Written.GetPixel(20, 15).ToArgb)
-            End Using
+            Assert.Equal("40x30 ffffff00, 40x30 ff00ffff, 40x30 ffff00ff, 500x375 ff00ffff", PagesOf(Saved))
         Finally
             f.Dispose()
         End Try
