@@ -480,7 +480,7 @@ Partial Public Class Form1
                     ' At most six entries are kept, in RecentPaths(1) to RecentPaths(6); index 0
                     ' is never filled.
                     If RecentCount > 6 Then GoTo RecentsDone
-                    RecentLine = LineInput(2)
+                    RecentLine = RTrim(LineInput(2))
                     RecentPaths(RecentCount) = RecentLine
                     NumberRecents = NumberRecents + 1
                 Loop

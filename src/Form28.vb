@@ -420,10 +420,10 @@ Public Class Form28
                 FileNameNewStartHold = "C:\TempTiff2.tiff"
                 ' If the record names a file that still exists, it is reopened with no dialog,
                 ' because FromLoad is True, and DirReset is taken from its folder.
-                If File.Exists(LastFilePath & "\NetDrawWorkFiles\LastTiffFileSaved.txt") Then
-                    FileOpen(1, LastFilePath & "\NetDrawWorkFiles\LastTiffFileSaved.txt", OpenMode.Input)
+                If File.Exists(LastFilePath & "\NetDrawWorkFiles\LasttiffFileSaved.txt") Then
+                    FileOpen(1, LastFilePath & "\NetDrawWorkFiles\LasttiffFileSaved.txt", OpenMode.Input)
                     Dim HoldPath As String
-                    HoldPath = LineInput(1)
+                    HoldPath = RTrim(LineInput(1))
 
                     If File.Exists(HoldPath) = False Then
 

@@ -117,6 +117,31 @@ Public Class FileMenuTests
             Mouse(f.picDrawOn, "MouseMove", 10, 10)
             Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
             Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+
+            ' The TIFF window also keeps the last TIFF it showed.
+            Dim Tiff = Path.Combine(Folder, "pages.tif")
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Pages.tif"), Tiff)
+            f.mnuViewLayersON.PerformClick()
+            PickFile("Open", Tiff)
+            DirectCast(frmLayers.Controls.Find("butShowFrame1", True)(0), Button).PerformClick()
+
+            ' Exit and start again in the same folder: the list comes back from RecentFiles.txt, and
+            ' the TIFF window shows that TIFF again by itself.
+            Press("FINAL CHANCE", "OK")
+            f.mnuFileExit.PerformClick()
+            FirstRecentsLoad = True
+            NumberRecents = 0
+            frmRecents = Nothing
+            frmLayers = New Form28
+            Directory.SetCurrentDirectory(Folder)
+            f = StartBehindLicense()
+            f.mnuFileOpenRecent.PerformClick()
+            Application.DoEvents()
+            DirectCast(frmRecents.Controls.Find("listBox1", True)(0), ListBox).SelectedIndex = 1
+            Mouse(f.picDrawOn, "MouseMove", 10, 10)
+            Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
+            f.mnuViewLayersON.PerformClick()
+            Assert.Equal(3, DirectCast(frmLayers.Controls.Find("listBox1", True)(0), ListBox).Items.Count)
         Finally
             f.Dispose()
         End Try
