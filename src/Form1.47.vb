@@ -537,12 +537,12 @@ Partial Public Class Form1
         OpenFileDialog1.InitialDirectory = FileNameIn
         OpenFileDialog1.Title = "             OPEN an Image File "
         OpenFileDialog1.Filter = "Images|*.GIF;*.TIF;*.TIFF;*.JPG;*.BMP"
-        OpenFileDialog1.ShowDialog()
+        ' A cancel leaves FileName as it was, so it is the dialog result that ends the open, and
+        ' it also resets MyClipBoard as a finished open does.
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then MyClipBoard = False : Exit Sub
 
 OpenIt:
 
-        ' The dialog result is not read, so a cancel is seen only as an empty FileName. The name
-        ' is cleared after each canvas load so a later cancel leaves it empty.
         If OpenFileDialog1.FileName = "" Then Exit Sub
         FirstFileOpen = False
         FileNameIn = OpenFileDialog1.FileName

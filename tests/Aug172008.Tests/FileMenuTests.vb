@@ -68,6 +68,10 @@ Public Class FileMenuTests
             Assert.Equal(New Size(120, 80), f.CopyHold.Image.Size)
             Dim Held = DirectCast(Aug_17_2008.Clipboard.GetDataObject().GetData(DataFormats.Bitmap), Bitmap)
             Assert.Equal(Color.Lime.ToArgb, Held.GetPixel(100, 70).ToArgb)
+            ' A cancel after either kind of open changes nothing, neither now nor the next open.
+            Open(f.mnuFileOpenNoClipboard, Nothing)
+            Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
+            Open(f.mnuFileOpenReplaceClipboardOnly, Nothing)
 
             Open(f.mnuFileOpenReplaceClipboard, Green)
             Assert.Equal(New Size(120, 80), f.picDrawOn.Size)
