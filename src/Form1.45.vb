@@ -661,9 +661,9 @@ DoneRect:       picDrawOn.Refresh()
         UndoImage = picDrawOn.Image
         SavePath = Directory.GetCurrentDirectory()
         SavePath = SaveCPath
-        ' With picNumber 3 this gives SaveCPath & "\TempUndo\Temp3.bmp"; the TempUndo folder must
+        ' With picNumber 3 this gives SaveCPath & "/TempUndo/Temp3.bmp"; the TempUndo folder must
         ' already exist under SaveCPath, or the save fails and On Error Resume Next skips it.
-        Dim UndoFile As String = SavePath & "\TempUndo\" & TempName & ".bmp"
+        Dim UndoFile As String = SavePath & "/TempUndo/" & TempName & ".bmp"
         UndoImage.Save(UndoFile)
     End Sub
 

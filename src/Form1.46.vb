@@ -701,8 +701,8 @@ AccessTest2:
             CurrentDirHold = MyOwnTextureCPath
         End If
         CurrentDirHold = SaveCPath
-        ' The file read has the form <dir>\TempUndo\TempN.bmp, where N is the new picNumber.
-        Dim FName As String = CurrentDirHold & "\TempUndo\" & TempName & ".bmp"
+        ' The file read has the form <dir>/TempUndo/TempN.bmp, where N is the new picNumber.
+        Dim FName As String = CurrentDirHold & "/TempUndo/" & TempName & ".bmp"
         Dim MyBitMap As New Bitmap(System.Drawing.Image.FromFile(FName), System.Drawing.Image.FromFile(FName).Width, System.Drawing.Image.FromFile(FName).Height)
         Dim MyRectangle As New Rectangle(0, 0, MyBitMap.Width, MyBitMap.Height)
         ' The canvas takes the saved bitmap's size before drawing, so undo also restores an
@@ -731,7 +731,7 @@ AccessTest2:
             CurrentDirHold = MyOwnTextureCPath
         End If
 
-        Dim FName As String = CurrentDirHold & "\TempUndo\" & TempName & ".bmp"
+        Dim FName As String = CurrentDirHold & "/TempUndo/" & TempName & ".bmp"
         Dim MyBitMap As New Bitmap(System.Drawing.Image.FromFile(FName), System.Drawing.Image.FromFile(FName).Width, System.Drawing.Image.FromFile(FName).Height)
         Dim MyRectangle As New Rectangle(0, 0, MyBitMap.Width, MyBitMap.Height)
         picDrawOn.Width = MyBitMap.Width

@@ -233,7 +233,7 @@ Partial Public Class Form1
         ' Menu pictures and the temp copy are found relative to the current directory, so they
         ' depend on what it is set to when this runs.
         Dim tx As String = Directory.GetCurrentDirectory()
-        Dim Sx As String = tx & "\netdrawworkfiles\QuickHold.bmp"
+        Dim Sx As String = tx & "/NetDrawWorkFiles/QuickHold.bmp"
 
         'Write the current picture to file
         KidsSave()
@@ -271,7 +271,7 @@ Partial Public Class Form1
 
         Dim MyHoldImage As System.Drawing.Image = picDrawOn.Image
         Dim tx As String = Directory.GetCurrentDirectory()
-        Dim Sx As String = tx & "\netdrawworkfiles\QuickHold.bmp"
+        Dim Sx As String = tx & "/NetDrawWorkFiles/QuickHold.bmp"
 
         'Write the current picture to file
         KidsSave()
@@ -302,7 +302,7 @@ Partial Public Class Form1
 
         Dim MyHoldImage As System.Drawing.Image = picDrawOn.Image
         Dim tx As String = Directory.GetCurrentDirectory()
-        Dim Sx As String = tx & "\netdrawworkfiles\QuickHold.bmp"
+        Dim Sx As String = tx & "/NetDrawWorkFiles/QuickHold.bmp"
 
         'Write the current picture to file
         KidsSave()

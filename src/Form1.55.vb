@@ -131,9 +131,9 @@ Partial Public Class Form1
         ' Scales the drawing to MyScreenWidth by MyScreenHeight.
         PictureHold = New System.Drawing.Bitmap(picDrawOn.Image, MyScreenWidth, MyScreenHeight)
         mydirectory = System.IO.Directory.GetCurrentDirectory
-        InputFile = mydirectory & "\netdrawworkfiles\QuickHoldPic.bmp"
+        InputFile = mydirectory & "/NetDrawWorkFiles/QuickHoldPic.bmp"
 
-        ' Writes to the netdrawworkfiles folder under the current directory. If the save fails, On
+        ' Writes to the NetDrawWorkFiles folder under the current directory. If the save fails, On
         ' Error Resume Next carries on regardless.
         PictureHold.Save(InputFile)
 

@@ -200,6 +200,9 @@ Public Class DrawTests
             Assert.Equal(PenColor.ToArgb(), Px(f, 190, 102).ToArgb())
             f.mnuCredo.PerformClick()
             Assert.Equal(PenColor.ToArgb(), Px(f, 190, 202).ToArgb())
+            ' The undo pictures stay in the work folder, none named like "<folder>\TempUndo\Temp1.bmp" beside it.
+            Dim Here = IO.Directory.GetCurrentDirectory()
+            Assert.Empty(IO.Directory.GetFiles(IO.Path.GetDirectoryName(Here)).Where(Function(Name) Name.Contains(IO.Path.GetFileName(Here) & "\")))
             End Sub)
     End Sub
 End Class
