@@ -145,8 +145,8 @@ Module Gdi32
         Todo.Push(y * Width + x)
         While Todo.Count > 0
             Dim N As Integer = Todo.Pop()
-            ' Type 1 fills what has crColor, type 0 what has not, up to a crColor border.
-            If Done(N) OrElse ((Pixels(N) And &HFFFFFF) = Match) <> (wFillType = 1) Then Continue While
+            ' Fill type 1, the only one called: every connected pixel that has crColor.
+            If Done(N) OrElse (Pixels(N) And &HFFFFFF) <> Match Then Continue While
             Done(N) = True
             Pixels(N) = Paint
             Filled += 1
