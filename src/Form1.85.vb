@@ -83,7 +83,7 @@ Partial Public Class Form1
 
         savecp = SaveCPath
         Dim myclipicfileName As String = System.IO.Directory.GetCurrentDirectory()
-        myclipicfileName = savecp & "\netdrawworkfiles\" & "TempPathFile.txt"
+        myclipicfileName = savecp & "\NetDrawWorkFiles\" & "TempPathFile.txt"
         If SaveOpenMove = True Then
             FileOpen(6, myclipicfileName, OpenMode.Input)
         Else
@@ -179,7 +179,7 @@ FinishRead:
 
 
         Dim myclipicfileName As String = System.IO.Directory.GetCurrentDirectory()
-        myclipicfileName = savecp & "\netdrawworkfiles\" & "TempPathFile.txt"
+        myclipicfileName = savecp & "\NetDrawWorkFiles\" & "TempPathFile.txt"
         ' Save and load use the same temp file when SaveOpenMove is set, so a moved path is read
         ' back from what was just written.
         If SaveOpenMove = True Then

@@ -175,6 +175,12 @@ Public Class ShapesTests
                 X("mousemove 720 720")
                 Assert.Equal(Keep, Painted(f, New Rectangle(800, 120, 420, 300)) > 50)
             Next
+            ' MOVE Path: a drag takes the curve to the pointer; Accept Curve draws it there.
+            frmClosedCurves.mnuFile32MovePath.PerformClick()
+            Drag(f, New Point(1000, 300), New Point(900, 400), New Point(800, 500), New Point(700, 600))
+            Press(frmClosedCurves, "butFinalize")
+            X("mousemove 710 710")
+            Assert.True(Painted(f, New Rectangle(700, 600, 420, 270)) > 50)
             ' Quick curves: a drag lays out three points, a click away draws the curve.
             f.mnuShapesQcurve3.PerformClick()
             Drag(f, New Point(100, 700), New Point(105, 700), New Point(250, 650), New Point(400, 700))
