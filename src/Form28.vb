@@ -376,7 +376,7 @@ Public Class Form28
         FromNewStart = False
 
         ' After a reset, the working file is TempTiff2.tiff in the last folder used.
-        FileNameNewStartHold = DirReset & "\TempTiff2.tiff"
+        FileNameNewStartHold = DirReset & "/TempTiff2.tiff"
 
         FileNameHold = FileNameNewStartHold
         CurrentFileName = FileNameHold

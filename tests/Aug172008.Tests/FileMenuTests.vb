@@ -274,6 +274,14 @@ Public Class FileMenuTests
             PickFile("Save As", Saved)
             DirectCast(Find("butSaveFrame"), Button).PerformClick()
             Assert.Equal("40x30 ffffff00, 40x30 ff00ffff, 40x30 ffff00ff, 500x375 ff00ffff", PagesOf(Saved))
+
+            ' New Screen Start: Add To End writes its pages to TempTiff2.tiff in the folder, none beside it.
+            DirectCast(Find("butNewScreenStart"), Button).PerformClick()
+            DirectCast(Find("butAdd"), Button).PerformClick()
+            Assert.Equal("500x375 ffff00ff", PagesOf(Path.Combine(Folder, "TempTiff2.tiff")))
+            DirectCast(Find("butAdd"), Button).PerformClick()
+            Assert.Equal("500x375 ffff00ff, 500x375 ffff00ff", PagesOf(Path.Combine(Folder, "TempTiff2.tiff")))
+            Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(Folder), Path.GetFileName(Folder) & "*"))
         Finally
             f.Dispose()
         End Try
