@@ -202,7 +202,7 @@ Public Class DrawTests
             Assert.Equal(PenColor.ToArgb(), Px(f, 190, 202).ToArgb())
             ' The undo pictures stay in the work folder, none named like "<folder>\TempUndo\Temp1.bmp" beside it.
             Dim Here = IO.Directory.GetCurrentDirectory()
-            Assert.Empty(IO.Directory.GetFiles(IO.Path.GetDirectoryName(Here)).Where(Function(Name) Name.Contains(IO.Path.GetFileName(Here) & "\")))
+            Assert.Empty(IO.Directory.GetFiles(IO.Path.GetDirectoryName(Here), IO.Path.GetFileName(Here) & "*"))
             End Sub)
     End Sub
 End Class
