@@ -649,9 +649,8 @@ Begin3:
         Dim NewPosition As Integer
         NewPosition = InStrRev(FileNameNewStartHold, "\")
         Me.Text = CStr(NewPosition) & CStr(Len(FileNameNewStartHold))
-        ' This is the folder part of the path. For example, C:\Pics\a.tif gives C:\Pics. The path
-        ' must contain a backslash.
-        FilePath = Strings.Left(FileNameNewStartHold, NewPosition - 1)
+        ' This is the folder part of the path. For example, C:\Pics\a.tif gives C:\Pics.
+        FilePath = Path.GetDirectoryName(FileNameNewStartHold)
         Me.Text = FilePath
         DirReset = FilePath
     End Sub

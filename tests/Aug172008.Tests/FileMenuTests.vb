@@ -134,8 +134,8 @@ Public Class FileMenuTests
             Assert.Equal(New Size(300, 200), f.picDrawOn.Size)
             Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
 
-            ' The TIFF window also keeps the last TIFF it showed.
-            Dim Tiff = Path.Combine(Folder, "pages.tif")
+            ' The TIFF window also keeps the last TIFF it showed, here in a folder of its own.
+            Dim Tiff = Path.Combine(Directory.CreateDirectory(Path.Combine(Folder, "pics")).FullName, "pages.tif")
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Pages.tif"), Tiff)
             f.mnuViewLayersON.PerformClick()
             PickFile("Open", Tiff)
@@ -158,6 +158,10 @@ Public Class FileMenuTests
             Assert.Equal(Color.Red.ToArgb, Pixel(f.picDrawOn, 250, 150).ToArgb)
             f.mnuViewLayersON.PerformClick()
             Assert.Equal(3, DirectCast(frmLayers.Controls.Find("listBox1", True)(0), ListBox).Items.Count)
+            ' New Screen Start then writes its working TIFF in that TIFF's folder.
+            DirectCast(frmLayers.Controls.Find("butNewScreenStart", True)(0), Button).PerformClick()
+            DirectCast(frmLayers.Controls.Find("butAdd", True)(0), Button).PerformClick()
+            Assert.Equal("300x200 ffffff00", PagesOf(Path.Combine(Folder, "pics", "TempTiff2.tiff")))
         Finally
             f.Dispose()
         End Try
