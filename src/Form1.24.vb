@@ -479,7 +479,7 @@ Partial Public Class Form1
                     RecentCount = RecentCount + 1
                     ' At most six entries are kept, in RecentPaths(1) to RecentPaths(6); index 0
                     ' is never filled.
-                    If RecentCount > 6 Then GoTo RecentsDone
+                    If RecentCount > 6 Then Exit Do
                     RecentLine = RTrim(LineInput(2))
                     RecentPaths(RecentCount) = RecentLine
                     NumberRecents = NumberRecents + 1

@@ -145,6 +145,8 @@ Public Class FileMenuTests
             ' the TIFF window shows that TIFF again by itself.
             Press("FINAL CHANCE", "OK")
             f.mnuFileExit.PerformClick()
+            ' More than six listed pictures: only six are read, and the list file is closed again.
+            File.AppendAllLines(Path.Combine(Folder, "NetDrawWorkFiles", "RecentFiles.txt"), {Green, Green, Green})
             FirstRecentsLoad = True
             NumberRecents = 0
             frmRecents = Nothing
@@ -162,6 +164,10 @@ Public Class FileMenuTests
             DirectCast(frmLayers.Controls.Find("butNewScreenStart", True)(0), Button).PerformClick()
             DirectCast(frmLayers.Controls.Find("butAdd", True)(0), Button).PerformClick()
             Assert.Equal("300x200 ffffff00", PagesOf(Path.Combine(Folder, "pics", "TempTiff2.tiff")))
+            PickFile("Save As", Path.Combine(Folder, "again.bmp"))
+            Press("again.bmp", "OK")
+            f.mnuFileSaveAs.PerformClick()
+            Assert.Equal(Path.Combine(Folder, "again.bmp"), File.ReadAllLines(Path.Combine(Folder, "NetDrawWorkFiles", "LastFileSaved.txt"))(1))
         Finally
             f.Dispose()
         End Try
