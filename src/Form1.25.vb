@@ -356,10 +356,14 @@ Continue_MD:
             ' CreateGraphics draws only to the screen. Refresh repaints from picDrawOn.Image and
             ' wipes the first draw, so only the second draw stays visible, and it is not part of
             ' the stored image.
-            picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, Xdown, Ydown)
+            Dim gRot As Graphics = picDrawOn.CreateGraphics
+            gRot.DrawImage(CopyHold.Image, Xdown, Ydown)
+            gRot.Dispose()
             picDrawOn.Refresh()
 
-            picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, Xdown, Ydown)
+            gRot = picDrawOn.CreateGraphics
+            gRot.DrawImage(CopyHold.Image, Xdown, Ydown)
+            gRot.Dispose()
         End If
     End Sub
 
@@ -481,16 +485,20 @@ Continue_MD:
             p1right(2) = New Point(Xdown - (16 * mod1), Ydown + (24 * mod1))
         End If
 
-        picDrawOn.CreateGraphics.DrawImage(picHold.Image, p1left)
-        picDrawOn.CreateGraphics.DrawImage(picHold.Image, p1left2)
-        picDrawOn.CreateGraphics.DrawImage(picHold.Image, p1right)
+        Dim gCube As Graphics = picDrawOn.CreateGraphics
+        gCube.DrawImage(picHold.Image, p1left)
+        gCube.DrawImage(picHold.Image, p1left2)
+        gCube.DrawImage(picHold.Image, p1right)
+        gCube.Dispose()
 
         picDrawOn.Refresh()
 
 
-        picDrawOn.CreateGraphics.DrawImage(picHold.Image, p1left)
-        picDrawOn.CreateGraphics.DrawImage(picHold.Image, p1left2)
-        picDrawOn.CreateGraphics.DrawImage(picHold.Image, p1right)
+        gCube = picDrawOn.CreateGraphics
+        gCube.DrawImage(picHold.Image, p1left)
+        gCube.DrawImage(picHold.Image, p1left2)
+        gCube.DrawImage(picHold.Image, p1right)
+        gCube.Dispose()
 
 
 
@@ -695,7 +703,9 @@ Continue_MD:
 
         Dim b As Bitmap
         Dim rBounds20 As Rectangle
-        b = New Bitmap(CType(System.Drawing.Image.FromHbitmap(hBMP), System.Drawing.Image))
+        Dim bSrc As System.Drawing.Image = System.Drawing.Image.FromHbitmap(hBMP)
+        b = New Bitmap(bSrc)
+        bSrc.Dispose()
         rBounds20 = New Rectangle(0, 0, b.Width, b.Height)
 
         picDrawOn.Width = b.Width
