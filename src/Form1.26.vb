@@ -39,9 +39,11 @@ Partial Public Class Form1
                         ' Drawings made through CreateGraphics are not kept in the box's Image.
                         ' Refresh repaints from the Image and wipes the previous preview, and the
                         ' second draw puts the current one back on top.
-                        picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, xmid, ymid)
+                        Dim gStamp As Graphics = picDrawOn.CreateGraphics
+                        gStamp.DrawImage(CopyHold.Image, xmid, ymid)
                         picDrawOn.Refresh()
-                        picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, xmid, ymid)
+                        gStamp.DrawImage(CopyHold.Image, xmid, ymid)
+                        gStamp.Dispose()
                     End If
                 End If
             End If
@@ -71,19 +73,21 @@ Partial Public Class Form1
                     sz1 = G.MeasureString(PrintString, picDrawOn.Font)
 
                     Dim sz2 As New PointF
-                    sz2.X = sz1.Width
-                    sz2.Y = sz1.Height
+                    sz2.X = pt1.X + sz1.Width
+                    sz2.Y = pt1.Y + sz1.Height
 
-                    ' The gradient shades from PenColor at pt1 to PrevColor at the point given by
+                    ' The gradient shades from PenColor at pt1 to PrevColor at pt1 offset by
                     ' the measured text size.
                     Dim myBrush As New Drawing2D.LinearGradientBrush _
                      (pt1, sz2, PenColor, PrevColor)
 
-                    picDrawOn.CreateGraphics.DrawString(PrintString, _
+                    Dim gText As Graphics = picDrawOn.CreateGraphics
+                    gText.DrawString(PrintString, _
                       picDrawOn.Font, myBrush, CSng(Xdown - 0.5 * Z), CSng(Ydown - Z))
                     picDrawOn.Refresh()
-                    picDrawOn.CreateGraphics.DrawString(PrintString, _
+                    gText.DrawString(PrintString, _
                       picDrawOn.Font, myBrush, CSng(Xdown - 0.5 * Z), CSng(Ydown - Z))
+                    gText.Dispose()
                     myBrush.Dispose()
                     MouseDidMove = True
                     xx = Xdown
@@ -92,11 +96,13 @@ Partial Public Class Form1
                 Else
                     Dim MyBrush As New SolidBrush(PenColor)
                     MyBrush.Color = PenColor
-                    picDrawOn.CreateGraphics.DrawString(PrintString, picDrawOn.Font, MyBrush, CSng(Xdown - 0.5 * Z), CSng(Ydown - Z))
+                    Dim gText As Graphics = picDrawOn.CreateGraphics
+                    gText.DrawString(PrintString, picDrawOn.Font, MyBrush, CSng(Xdown - 0.5 * Z), CSng(Ydown - Z))
                     ' This uses the same draw, refresh, draw order as the gradient branch, so only
                     ' the current preview stays on screen.
                     picDrawOn.Refresh()
-                    picDrawOn.CreateGraphics.DrawString(PrintString, picDrawOn.Font, MyBrush, CSng(Xdown - 0.5 * Z), CSng(Ydown - Z))
+                    gText.DrawString(PrintString, picDrawOn.Font, MyBrush, CSng(Xdown - 0.5 * Z), CSng(Ydown - Z))
+                    gText.Dispose()
                     MyBrush.Dispose()
                     MouseDidMove = True
                     xx = Xdown
@@ -139,9 +145,11 @@ Partial Public Class Form1
                 banner(1) = New Point(CInt(Xdown + (13.0! * MySize * PicHoldX)), CInt(Ydown - (2.0! * MySize * PicHoldY)))
                 banner(2) = New Point(CInt(Xdown - (13.0! * MySize * PicHoldX)), CInt(Ydown + (23.0! * MySize * PicHoldY)))
 
-                picDrawOn.CreateGraphics.DrawImage(picHold.Image, CType(banner, Point()))
+                Dim gSize As Graphics = picDrawOn.CreateGraphics
+                gSize.DrawImage(picHold.Image, CType(banner, Point()))
                 picDrawOn.Refresh()
-                picDrawOn.CreateGraphics.DrawImage(picHold.Image, CType(banner, Point()))
+                gSize.DrawImage(picHold.Image, CType(banner, Point()))
+                gSize.Dispose()
                 MouseDidMove = True
                 xx = Xdown
                 yy = Ydown
