@@ -343,17 +343,23 @@ Partial Public Class Form1
             P.Color = PenColor
             xmod = e.X - VB.Int(CopyHold.Width / 2)
             If xmod < 1 Then xmod = 1
-            picDrawOn.CreateGraphics.DrawLine(P, xmod, e.Y + 3, xmod, e.Y + 8)
-            picDrawOn.CreateGraphics.DrawLine(P, xmod, e.Y + 0 + CopyHold.Height, xmod, e.Y + 5 + CopyHold.Height)
+            Using CwGr As Graphics = picDrawOn.CreateGraphics
+                CwGr.DrawLine(P, xmod, e.Y + 3, xmod, e.Y + 8)
+                CwGr.DrawLine(P, xmod, e.Y + 0 + CopyHold.Height, xmod, e.Y + 5 + CopyHold.Height)
+            End Using
             xmod2 = e.X + VB.Int(CopyHold.Width / 2)
             If xmod2 < 1 Then xmod2 = 1
-            picDrawOn.CreateGraphics.DrawLine(P, xmod2, e.Y + 3, xmod2, e.Y + 8)
-            picDrawOn.CreateGraphics.DrawLine(P, xmod2, e.Y + 0 + CopyHold.Height, xmod2, e.Y + 5 + CopyHold.Height)
+            Using CwGr As Graphics = picDrawOn.CreateGraphics
+                CwGr.DrawLine(P, xmod2, e.Y + 3, xmod2, e.Y + 8)
+                CwGr.DrawLine(P, xmod2, e.Y + 0 + CopyHold.Height, xmod2, e.Y + 5 + CopyHold.Height)
+            End Using
             picDrawOn.Refresh()
-            picDrawOn.CreateGraphics.DrawLine(P, xmod, e.Y + 3, xmod, e.Y + 8)
-            picDrawOn.CreateGraphics.DrawLine(P, xmod2, e.Y + 3, xmod2, e.Y + 8)
-            picDrawOn.CreateGraphics.DrawLine(P, xmod, e.Y + 0 + CopyHold.Height, xmod, e.Y + 5 + CopyHold.Height)
-            picDrawOn.CreateGraphics.DrawLine(P, xmod2, e.Y + 0 + CopyHold.Height, xmod2, e.Y + 5 + CopyHold.Height)
+            Using CwGr As Graphics = picDrawOn.CreateGraphics
+                CwGr.DrawLine(P, xmod, e.Y + 3, xmod, e.Y + 8)
+                CwGr.DrawLine(P, xmod2, e.Y + 3, xmod2, e.Y + 8)
+                CwGr.DrawLine(P, xmod, e.Y + 0 + CopyHold.Height, xmod, e.Y + 5 + CopyHold.Height)
+                CwGr.DrawLine(P, xmod2, e.Y + 0 + CopyHold.Height, xmod2, e.Y + 5 + CopyHold.Height)
+            End Using
         End If
 
         If DoTrace = True Then
@@ -399,7 +405,9 @@ Partial Public Class Form1
                             G.SmoothingMode = SmoothingMode.AntiAlias
                         Else : G.SmoothingMode = SmoothingMode.HighSpeed
                         End If
-                        picDrawOn.CreateGraphics.DrawLine(P, xx, yy, xpos, ypos)
+                        Using PathGr As Graphics = picDrawOn.CreateGraphics
+                            PathGr.DrawLine(P, xx, yy, xpos, ypos)
+                        End Using
                         G.SmoothingMode = SmoothingMode.None
 
                         DidMM = True
