@@ -140,7 +140,8 @@ dnnt:
         P.Color = PenColor
 
         ' Drawn with CreateGraphics only, so this is a screen overlay and the image is unchanged.
-        picDrawOn.CreateGraphics.DrawBezier(P, P1, P2, P3, P4)
+        Dim RG As System.Drawing.Graphics = picDrawOn.CreateGraphics
+        RG.DrawBezier(P, P1, P2, P3, P4)
 
         Dim P1s As New Rectangle(pp1x, pp1y, p1wid, p1wid)
         Dim P2s As New Rectangle(pp2x, pp2y, p2wid, p2wid)
@@ -155,34 +156,35 @@ dnnt:
         Else
             Psolid.Color = PrevColor
         End If
-        picDrawOn.CreateGraphics.FillRectangle(Psolid, P1s)
+        RG.FillRectangle(Psolid, P1s)
         If P2on Then
             Psolid.Color = Color.ForestGreen
         Else
             Psolid.Color = PrevColor
         End If
-        picDrawOn.CreateGraphics.FillRectangle(Psolid, P2s)
+        RG.FillRectangle(Psolid, P2s)
         If P3on Then
             Psolid.Color = Color.ForestGreen
         Else
             Psolid.Color = PrevColor
         End If
-        picDrawOn.CreateGraphics.FillRectangle(Psolid, P3s)
+        RG.FillRectangle(Psolid, P3s)
         If P4on Then
             Psolid.Color = Color.ForestGreen
         Else
             Psolid.Color = PrevColor
         End If
-        picDrawOn.CreateGraphics.FillRectangle(Psolid, P4s)
+        RG.FillRectangle(Psolid, P4s)
+        RG.Dispose()
 
         Psolid.Color = PrevColor
 
         ' Moves the pointer once per GreenPoint request. Cursor.Position is in screen coordinates
-        ' and gets the handle position plus 10 and 50.
+        ' and gets the window position plus the handle position plus 10 and 50.
         If GreenPoint = True Then
             Dim TP As New Point
-            TP.X = xx + 10
-            TP.Y = yy + 50
+            TP.X = Me.Left + xx + 10
+            TP.Y = Me.Top + yy + 50
             Cursor.Position = TP
             GreenPoint = False
         End If
@@ -274,8 +276,9 @@ dnnt:
 
         ' CreateGraphics drawing is on screen only and is wiped by the next Refresh. G draws into
         ' the image when MyBezier3D is set.
+        Dim BG As System.Drawing.Graphics = picDrawOn.CreateGraphics
         If MyBezier1D = True Then
-            picDrawOn.CreateGraphics.DrawBezier(P, P1, P2, P3, P4)
+            BG.DrawBezier(P, P1, P2, P3, P4)
             If MyBezier3D = True Then G.DrawBezier(P, P1, P2, P3, P4)
             LLI = CurrentWidthIndex
             LLW = PenWidth
@@ -288,13 +291,13 @@ dnnt:
         P.Width = 1
 
         Psolid.Color = PrevColor
-        picDrawOn.CreateGraphics.FillRectangle(Psolid, P1s)
-        picDrawOn.CreateGraphics.FillRectangle(Psolid, P2s)
-        picDrawOn.CreateGraphics.FillRectangle(Psolid, P3s)
-        picDrawOn.CreateGraphics.FillRectangle(Psolid, P4s)
+        BG.FillRectangle(Psolid, P1s)
+        BG.FillRectangle(Psolid, P2s)
+        BG.FillRectangle(Psolid, P3s)
+        BG.FillRectangle(Psolid, P4s)
         ' Guide lines join each endpoint to its control point: P1 to P2 and P4 to P3.
-        picDrawOn.CreateGraphics.DrawLine(P, p1x, p1y, p2x, p2y)
-        picDrawOn.CreateGraphics.DrawLine(P, p4x, p4y, p3x, p3y)
+        BG.DrawLine(P, p1x, p1y, p2x, p2y)
+        BG.DrawLine(P, p4x, p4y, p3x, p3y)
 
         ' Refresh erases the preview above. The curve is then drawn again on top, along with the
         ' handles and guide lines while MyBezierSetting is off.
@@ -304,23 +307,25 @@ dnnt:
         P.Width = PenWidth
 
         If MyBezier1D = True Then
-            picDrawOn.CreateGraphics.DrawBezier(P, P1, P2, P3, P4)
+            BG.DrawBezier(P, P1, P2, P3, P4)
         End If
         If MyBezier3D = True Then G.DrawBezier(P, P1, P2, P3, P4)
 
         If MyBezierSetting = False Then
 
             ' Psolid still holds PrevColor from above.
-            picDrawOn.CreateGraphics.FillRectangle(Psolid, P1s)
-            picDrawOn.CreateGraphics.FillRectangle(Psolid, P2s)
-            picDrawOn.CreateGraphics.FillRectangle(Psolid, P3s)
-            picDrawOn.CreateGraphics.FillRectangle(Psolid, P4s)
+            BG.FillRectangle(Psolid, P1s)
+            BG.FillRectangle(Psolid, P2s)
+            BG.FillRectangle(Psolid, P3s)
+            BG.FillRectangle(Psolid, P4s)
 
             P.Color = PrevColor
             P.Width = 1
-            picDrawOn.CreateGraphics.DrawLine(P, p1x, p1y, p2x, p2y)
-            picDrawOn.CreateGraphics.DrawLine(P, p4x, p4y, p3x, p3y)
+            BG.DrawLine(P, p1x, p1y, p2x, p2y)
+            BG.DrawLine(P, p4x, p4y, p3x, p3y)
         End If
+
+        BG.Dispose()
 
         HideCursor()
 
@@ -386,13 +391,13 @@ dnnt:
                         ' Alpha falls by BlendFactor per step and stops stepping once it is 4 or
                         ' less. From 255 with a factor of 4 it reaches 3 after 63 steps.
                         If ColorSoftValue > 4 Then
-                            ColorSoftValue -= BlendFactor
+                            ColorSoftValue = Math.Max(ColorSoftValue - BlendFactor, 0)
                         End If
                         pencolortemp = Color.FromArgb(ColorSoftValue, pencolortemp)
                     End If
                     If BlendToCurrent = True Then
                         If ColorSoftValue > 4 Then
-                            ColorSoftValue -= BlendFactor
+                            ColorSoftValue = Math.Max(ColorSoftValue - BlendFactor, 0)
                         End If
                         prevcolortemp = Color.FromArgb(ColorSoftValue, prevcolortemp)
                     End If
