@@ -39,7 +39,7 @@ Partial Public Class Form1
                 LOBI = CurrentWidthIndex
                 LOBW = PenWidth
                 LOBCC = PenColor
-                LSPPC = LOBPC
+                LOBPC = PrevColor
                 LOBT = ColorSoftValue
 
 
