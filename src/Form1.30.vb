@@ -26,15 +26,14 @@ Partial Public Class Form1
             ShowCursor()
 
             ' Pwidth and Pheight here still hold the values from the previous call, because they
-            ' are recomputed further down. For example, Xdown = 100, a drag left to xx = 60 and a
-            ' stored Pwidth of 38 give Xstart = 62.
+            ' are recomputed further down, so the current drag distances are used instead.
             If xx - Xdown < 0 Then
-                Xstart = Xdown - Pwidth
+                Xstart = Xdown - Math.Abs(xx - Xdown)
             Else
                 Xstart = Xdown
             End If
             If yy - Ydown < 0 Then
-                Ystart = Ydown - Pheight
+                Ystart = Ydown - Math.Abs(yy - Ydown)
             Else
                 Ystart = Ydown
             End If
@@ -93,7 +92,9 @@ Partial Public Class Form1
             ' Width and height are both Pwidth, so the diameter is the horizontal drag distance.
             ' The vertical drag only decides whether the circle extends up or down.
             If MyCircle And (MySolidCircle Or MySolids) Then
-                picDrawOn.CreateGraphics.FillEllipse(Psolid, Xstart, Ystart, Pwidth, Pwidth)
+                Using gfx As Graphics = picDrawOn.CreateGraphics
+                    gfx.FillEllipse(Psolid, Xstart, Ystart, Pwidth, Pwidth)
+                End Using
             ElseIf MyCircle And MyOutline And MyEllipse = False Then
                 picDrawOn.CreateGraphics.DrawEllipse(P, Xstart, Ystart, Pwidth, Pwidth)
             Else
@@ -542,7 +543,7 @@ Partial Public Class Form1
             P.Color = Color.FromArgb(TempSoft, h4, h5, h6)
             If I = 1 Then G.DrawLine(P, xx - xmod, yy + ymod, xx, yy)
 
-            If I = 10 Then I = 1
+            If I >= 10 Then I = 1
 
             PenColor = HoldColor
 
@@ -593,7 +594,7 @@ Partial Public Class Form1
                 ' P is shared and keeps DashDotDot. Neither MM_Circles nor MM_Clouds sets
                 ' DashStyle, so their strokes use whatever style P holds.
                 P.DashStyle = Drawing2D.DashStyle.DashDotDot
-                picDrawOn.CreateGraphics.DrawRectangle(P, Xdown, Ydown, xx - Xdown, yy - Ydown)
+                picDrawOn.CreateGraphics.DrawRectangle(P, Math.Min(Xdown, xx), Math.Min(Ydown, yy), Math.Abs(xx - Xdown), Math.Abs(yy - Ydown))
 
                 PXdown = Xdown
                 PYdown = Ydown
