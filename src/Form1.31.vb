@@ -90,9 +90,13 @@ Partial Public Class Form1
             ' Refresh repaints the box from its image and wipes anything drawn through
             ' CreateGraphics, so the preview is drawn again afterwards. None of it goes into the
             ' image itself.
-            picDrawOn.CreateGraphics.DrawImage(picHold.Image, WarpPoints)
+            Dim WarpGraphics As Graphics = picDrawOn.CreateGraphics
+            WarpGraphics.DrawImage(picHold.Image, WarpPoints)
+            WarpGraphics.Dispose()
             picDrawOn.Refresh()
-            picDrawOn.CreateGraphics.DrawImage(picHold.Image, WarpPoints)
+            WarpGraphics = picDrawOn.CreateGraphics
+            WarpGraphics.DrawImage(picHold.Image, WarpPoints)
+            WarpGraphics.Dispose()
 
         End If
 
@@ -155,13 +159,17 @@ Oops:
 
 
             ' Same draw, refresh, draw order as MM_CopyWarp, for the front, top and side faces.
-            picDrawOn.CreateGraphics.DrawImage(picHold.Image, CubePoints)
-            picDrawOn.CreateGraphics.DrawImage(picHold.Image, CubeJetPoints)
-            picDrawOn.CreateGraphics.DrawImage(picHold.Image, CubeJet2Points)
+            Dim CubeGraphics As Graphics = picDrawOn.CreateGraphics
+            CubeGraphics.DrawImage(picHold.Image, CubePoints)
+            CubeGraphics.DrawImage(picHold.Image, CubeJetPoints)
+            CubeGraphics.DrawImage(picHold.Image, CubeJet2Points)
+            CubeGraphics.Dispose()
             picDrawOn.Refresh()
-            picDrawOn.CreateGraphics.DrawImage(picHold.Image, CubePoints)
-            picDrawOn.CreateGraphics.DrawImage(picHold.Image, CubeJetPoints)
-            picDrawOn.CreateGraphics.DrawImage(picHold.Image, CubeJet2Points)
+            CubeGraphics = picDrawOn.CreateGraphics
+            CubeGraphics.DrawImage(picHold.Image, CubePoints)
+            CubeGraphics.DrawImage(picHold.Image, CubeJetPoints)
+            CubeGraphics.DrawImage(picHold.Image, CubeJet2Points)
+            CubeGraphics.Dispose()
 
             PenColor = HoldColor
 
