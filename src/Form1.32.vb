@@ -52,11 +52,13 @@ Partial Public Class Form1
 
             ' The outline goes only to the screen surface through CreateGraphics, never into G, so
             ' it marks the eraser without becoming part of the picture.
-            picDrawOn.CreateGraphics.DrawRectangle(P, WeX, WeY, Er, Er)
+            Dim sg As Graphics = picDrawOn.CreateGraphics
+            sg.DrawRectangle(P, WeX, WeY, Er, Er)
             picDrawOn.Refresh()
             ' The Refresh above repaints the control and wipes what CreateGraphics drew, so the
             ' outline is drawn again to stay visible until the next repaint.
-            picDrawOn.CreateGraphics.DrawRectangle(P, WeX, WeY, Er, Er)
+            sg.DrawRectangle(P, WeX, WeY, Er, Er)
+            sg.Dispose()
 
         End If
 
@@ -106,6 +108,7 @@ Partial Public Class Form1
             If PenWidth > 5 Then rmod = Int(PenWidth * Rnd() + 5)
             '**** full paint
             M = New SolidBrush(Color.Blue)
+            Dim sg As Graphics = picDrawOn.CreateGraphics
 
             'EYE
             '****************************************
@@ -144,8 +147,8 @@ Partial Public Class Form1
             End If
             ' The eyes go only to the screen surface, not into G, so they follow the pointer and
             ' are wiped by the next Refresh.
-            picDrawOn.CreateGraphics.FillEllipse(M, xx + kkk + EyeXdiff, yy - kk + EyeYdiff, iter, iter)
-            picDrawOn.CreateGraphics.FillEllipse(M, xx + kkk + EyeX2diff, yy - (3 * kk) + EyeY2diff, iter, iter)
+            sg.FillEllipse(M, xx + kkk + EyeXdiff, yy - kk + EyeYdiff, iter, iter)
+            sg.FillEllipse(M, xx + kkk + EyeX2diff, yy - (3 * kk) + EyeY2diff, iter, iter)
 
             'eye shine
             Dim N2 As SolidBrush
@@ -157,8 +160,8 @@ Partial Public Class Form1
             Else
                 minus = 0
             End If
-            picDrawOn.CreateGraphics.FillEllipse(N2, xx + kkk + EyeXdiff, yy - kk + EyeYdiff + minus, iter, iter)
-            picDrawOn.CreateGraphics.FillEllipse(N2, xx + kkk + EyeX2diff, yy - (3 * kk) + EyeY2diff + minus, iter, iter)
+            sg.FillEllipse(N2, xx + kkk + EyeXdiff, yy - kk + EyeYdiff + minus, iter, iter)
+            sg.FillEllipse(N2, xx + kkk + EyeX2diff, yy - (3 * kk) + EyeY2diff + minus, iter, iter)
             N2.Dispose()
             '****************************************
 
@@ -167,32 +170,32 @@ Partial Public Class Form1
 
             If Not mnuThingsFuzzy.Checked Then
                 ' NOT fuzzy, ie solid line
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + xmod, yy - ymod, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - xmod, yy - ymod, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - xmod2, yy - ymod2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + xmod2, yy - ymod2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - Move3, yy - Move4, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + Move3, yy - Move4, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - Move1, yy - Move2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + Move1, yy - Move2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - MouseMove1, yy - MouseMove2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + MouseMove1, yy - MouseMove2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + xmod, yy - ymod, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - xmod, yy - ymod, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - xmod2, yy - ymod2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + xmod2, yy - ymod2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - Move3, yy - Move4, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + Move3, yy - Move4, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - Move1, yy - Move2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + Move1, yy - Move2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - MouseMove1, yy - MouseMove2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + MouseMove1, yy - MouseMove2, PaintThickness, PaintThickness)
 
                 ' Refresh wipes screen-only drawing, so the dots are repeated to keep a copy
                 ' visible; in this branch they never reach G, so the next Refresh removes them
                 ' too.
                 picDrawOn.Refresh()
 
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + xmod, yy - ymod, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - xmod, yy - ymod, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - xmod2, yy - ymod2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + xmod2, yy - ymod2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - Move3, yy - Move4, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + Move3, yy - Move4, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - Move1, yy - Move2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + Move1, yy - Move2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx - MouseMove1, yy - MouseMove2, PaintThickness, PaintThickness)
-                picDrawOn.CreateGraphics.FillEllipse(h, xx + MouseMove1, yy - MouseMove2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + xmod, yy - ymod, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - xmod, yy - ymod, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - xmod2, yy - ymod2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + xmod2, yy - ymod2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - Move3, yy - Move4, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + Move3, yy - Move4, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - Move1, yy - Move2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + Move1, yy - Move2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx - MouseMove1, yy - MouseMove2, PaintThickness, PaintThickness)
+                sg.FillEllipse(h, xx + MouseMove1, yy - MouseMove2, PaintThickness, PaintThickness)
 
             Else
 
@@ -225,8 +228,9 @@ Partial Public Class Form1
             '****************************************
             'EYE
             '***************************************
-            picDrawOn.CreateGraphics.FillEllipse(M, xx + kkk + EyeXdiff, yy - kk + EyeYdiff, iter, iter)
-            picDrawOn.CreateGraphics.FillEllipse(M, xx + kkk + EyeX2diff, yy - (3 * kk) + EyeY2diff, iter, iter)
+            iter = (4 * PaintThickness)
+            sg.FillEllipse(M, xx + kkk + EyeXdiff, yy - kk + EyeYdiff, iter, iter)
+            sg.FillEllipse(M, xx + kkk + EyeX2diff, yy - (3 * kk) + EyeY2diff, iter, iter)
 
             M.Dispose()
             h.Dispose()
@@ -248,19 +252,19 @@ Partial Public Class Form1
 
                 If Not mnuThingsFuzzy.Checked AndAlso Not mnuThingsFuzzyWorm.Checked Then
                     If PrevXX > xx Then
-                        picDrawOn.CreateGraphics.DrawLine(P, xx + kkk, yy - kk, xx - 10 * Xpos2, yy + (7 * Ypos2))
-                        picDrawOn.CreateGraphics.DrawLine(P, xx + kkk, yy - (2 * kk), xx - 10 * Xpos2, yy - (7 * Ypos2) - c)
+                        sg.DrawLine(P, xx + kkk, yy - kk, xx - 10 * Xpos2, yy + (7 * Ypos2))
+                        sg.DrawLine(P, xx + kkk, yy - (2 * kk), xx - 10 * Xpos2, yy - (7 * Ypos2) - c)
 
                     Else
-                        picDrawOn.CreateGraphics.DrawLine(P, xx + kkk, yy - kk, xx + 10 * Xpos2, yy + (7 * Ypos2))
-                        picDrawOn.CreateGraphics.DrawLine(P, xx + kkk, yy - (2 * kk), xx + 10 * Xpos2, yy - (7 * Ypos2) - c)
+                        sg.DrawLine(P, xx + kkk, yy - kk, xx + 10 * Xpos2, yy + (7 * Ypos2))
+                        sg.DrawLine(P, xx + kkk, yy - (2 * kk), xx + 10 * Xpos2, yy - (7 * Ypos2) - c)
                     End If
 
-                    picDrawOn.CreateGraphics.DrawLine(P, xx - Xpos1, yy - Ypos1, xx - Xpos2, yy - Ypos2)
-                    picDrawOn.CreateGraphics.DrawLine(P, xx + Xpos1, yy - Ypos1, xx + Xpos2, yy - Ypos2)
+                    sg.DrawLine(P, xx - Xpos1, yy - Ypos1, xx - Xpos2, yy - Ypos2)
+                    sg.DrawLine(P, xx + Xpos1, yy - Ypos1, xx + Xpos2, yy - Ypos2)
 
-                    picDrawOn.CreateGraphics.DrawLine(P, xx - Xpos1, yy + Ypos1 - c, xx - Xpos2, yy + Ypos2 - c)
-                    picDrawOn.CreateGraphics.DrawLine(P, xx + Xpos1, yy + Ypos1 - c, xx + Xpos2, yy + Ypos2 - c)
+                    sg.DrawLine(P, xx - Xpos1, yy + Ypos1 - c, xx - Xpos2, yy + Ypos2 - c)
+                    sg.DrawLine(P, xx + Xpos1, yy + Ypos1 - c, xx + Xpos2, yy + Ypos2 - c)
 
                 Else
                     'fuzzy
@@ -294,12 +298,12 @@ Partial Public Class Form1
                 End If
                 '*************************************
 
-                PrevXX = xx
-                PrevYY = yy
-
                 BugsReady = True
 
             Next
+            PrevXX = xx
+            PrevYY = yy
+            sg.Dispose()
         End If
     End Sub
 
