@@ -155,11 +155,15 @@ nomore4:
                 LLCC = ColorFadeColor
                 LLPC = ColorFadePrevious
             End If
-            picDrawOn.CreateGraphics.DrawLine(P, xx, yy, LastXdown, LastYdown)
+            Dim previewG As Graphics = picDrawOn.CreateGraphics
+            previewG.DrawLine(P, xx, yy, LastXdown, LastYdown)
+            previewG.Dispose()
             picDrawOn.Refresh()
             ' This is drawn on the control surface, not on G. Refresh wipes the previous preview,
             ' and this second DrawLine puts the line back after the repaint.
-            picDrawOn.CreateGraphics.DrawLine(P, xx, yy, LastXdown, LastYdown)
+            previewG = picDrawOn.CreateGraphics
+            previewG.DrawLine(P, xx, yy, LastXdown, LastYdown)
+            previewG.Dispose()
 nomore3:
         End If
     End Sub
