@@ -56,10 +56,11 @@ Partial Public Class Form1
                 G.SmoothingMode = Drawing2D.SmoothingMode.HighSpeed
             End If
             picDrawOn.Refresh()
+            Dim pg As Graphics = picDrawOn.CreateGraphics
             If OneColorLine = True Then
                 P.Color = PenColor
                 P.Width = PenWidth
-                picDrawOn.CreateGraphics.DrawLine(P, xx, yy, Xdown, Ydown)
+                pg.DrawLine(P, xx, yy, Xdown, Ydown)
             End If
             ' A full-width PrevColor line gets a PenColor line a third as wide on top, so PenWidth
             ' 9 gives a 3-pixel centre. Each style resets the width first because this narrows the
@@ -67,20 +68,20 @@ Partial Public Class Form1
             If TwoColorLine = True Then
                 P.Color = PrevColor
                 P.Width = PenWidth
-                picDrawOn.CreateGraphics.DrawLine(P, xx, yy, Xdown, Ydown)
+                pg.DrawLine(P, xx, yy, Xdown, Ydown)
                 P.Color = PenColor
                 P.Width = P.Width / 3
-                picDrawOn.CreateGraphics.DrawLine(P, xx, yy, Xdown, Ydown)
+                pg.DrawLine(P, xx, yy, Xdown, Ydown)
             End If
             If SoftLine = True Then
                 P.Width = PenWidth
                 ' Alpha is 80% of ColorSoftValue, so 200 gives 160. FromArgb needs 0–255, which
                 ' holds for ColorSoftValue 0 to 319.
                 P.Color = Color.FromArgb(CInt(4 * (ColorSoftValue / 5)), PenColor)
-                picDrawOn.CreateGraphics.DrawLine(P, xx, yy, Xdown, Ydown)
+                pg.DrawLine(P, xx, yy, Xdown, Ydown)
                 P.Color = PenColor
                 P.Width = P.Width / 3
-                picDrawOn.CreateGraphics.DrawLine(P, xx, yy, Xdown, Ydown)
+                pg.DrawLine(P, xx, yy, Xdown, Ydown)
             End If
             If SurroundLine = True Then
                 If mnuShapesLineArrow.Checked = True Then
@@ -95,7 +96,7 @@ Partial Public Class Form1
                 End If
                 ' The colour here is always PenColor, since every block above ends with it.
                 P.Width = PenWidth
-                picDrawOn.CreateGraphics.DrawLine(P, xx, yy, Xdown, Ydown)
+                pg.DrawLine(P, xx, yy, Xdown, Ydown)
                 ' The length is shown on Button2: (0,0) to (30,40) gives 50.
                 Dim dist = Int(Math.Sqrt(((xx - Xdown) ^ 2) + (yy - Ydown) ^ 2))
                 Button2.Text = dist
@@ -183,13 +184,14 @@ Partial Public Class Form1
                 MyTrace2.SurroundColors = surroundColors
                 MyTracePath.CloseAllFigures()
 
-                picDrawOn.CreateGraphics.FillPath(MyTrace2, MyTracePath)
+                pg.FillPath(MyTrace2, MyTracePath)
 
                 ' The shared path is emptied so the next call starts with no points.
                 MyTrace2.Dispose()
                 MyTracePath.Reset()
                 NumOfPoints = 0
             End If
+            pg.Dispose()
             Pxx = 0 : Pyy = 0 : PXdown = 0 : PYdown = 0
             G.SmoothingMode = Drawing2D.SmoothingMode.None
 
@@ -424,6 +426,7 @@ ENDD:
                 ' Clear the destination Bitmap.
                 gr.Clear(m_DestBackColor)
                 gr.DrawImage(m_SourceBm, srcCorners)
+                gr.Dispose()
 
 
                 CopyHold.Image = m_DestBm
@@ -436,7 +439,7 @@ ENDD:
                 If MoveWhileRotating = False Then G.DrawImage(CopyHold.Image, xmid, ymid)
                 picDrawOn.Refresh()
 
-                If MoveWhileRotating = True Then picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, xmid, ymid)
+                If MoveWhileRotating = True Then DrawCopyOnScreen(xmid, ymid)
                 CopyHold.Refresh()
                 myMatrix.Reset()
                 CenterX = xx
@@ -464,14 +467,20 @@ ENDD:
                 ' Preview only: the refresh removes the earlier screen-only copy, and the picture
                 ' itself is untouched.
                 If FromMyLoad = True Then Exit Sub
-                picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, xmid, ymid)
+                DrawCopyOnScreen(xmid, ymid)
                 picDrawOn.Refresh()
-                picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, xmid, ymid)
+                DrawCopyOnScreen(xmid, ymid)
 
             End If
 
         End If
 
+    End Sub
+
+    Private Sub DrawCopyOnScreen(ByVal x As Single, ByVal y As Single)
+        Using sg As Graphics = picDrawOn.CreateGraphics
+            sg.DrawImage(CopyHold.Image, x, y)
+        End Using
     End Sub
 
 
