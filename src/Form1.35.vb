@@ -287,8 +287,12 @@ Partial Public Class Form1
                     End If
                     Dim swingVal As Integer
                     swingVal = Int(ColorSoftValue * Rnd())
-                    If rr > 255 Then rr = 255 : If gg > 255 Then gg = 255 : If bb > 255 Then bb = 255
-                    If rr < 0 Then rr = 0 : If gg < 0 Then gg = 0 : If bb < 0 Then bb = 0
+                    If rr > 255 Then rr = 255
+                    If gg > 255 Then gg = 255
+                    If bb > 255 Then bb = 255
+                    If rr < 0 Then rr = 0
+                    If gg < 0 Then gg = 0
+                    If bb < 0 Then bb = 0
                     Dim tempColor As Color
                     tempColor = Color.FromArgb(swingVal, rr, gg, bb)
                     BlobColor = Color.FromArgb(ColorSoftValue, tempColor)
