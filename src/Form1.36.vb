@@ -358,8 +358,8 @@ Partial Public Class Form1
     ''' clipboard.
     ''' </summary>
     Private Sub ReHeartsAndStars()
-        ' If the clone fails, execution carries on, and both picture boxes and the clipboard get
-        ' whatever cloneBitmap held before.
+        ' If the clone fails, the sub returns and the picture boxes and the clipboard are left as
+        ' they were.
         On Error Resume Next
         PXdownHearts = Int(LeftXhearts)
         PYdownHearts = Int(TopYhearts)
@@ -371,7 +371,9 @@ Partial Public Class Form1
         Pheight = BottomYhearts - TopYhearts
 
         ' This outline is drawn on the screen only, not into the image.
-        holdCurrentBitMap.CreateGraphics.DrawRectangle(P, LeftXhearts, TopYhearts, Pwidth, Pheight)
+        Using hg As Graphics = holdCurrentBitMap.CreateGraphics
+            hg.DrawRectangle(P, LeftXhearts, TopYhearts, Pwidth, Pheight)
+        End Using
         holdCurrentBitMap.Refresh()
 
         Dim w As Integer = Pwidth
@@ -389,8 +391,12 @@ Partial Public Class Form1
 
         ' Clone a portion of the Bitmap object.
         Dim pf As PixelFormat = MyImage.PixelFormat
-        cloneBitmap = MyImage.Clone(ImageSize, pf)
+        Dim newClone As Bitmap = Nothing
+        newClone = MyImage.Clone(ImageSize, pf)
         MyImage.Dispose()
+        If newClone Is Nothing Then Exit Sub
+        If cloneBitmap IsNot Nothing Then cloneBitmap.Dispose()
+        cloneBitmap = newClone
 
         ' picHold and CopyHold share the same cloneBitmap object, so a change to its pixels shows
         ' in both.
@@ -458,13 +464,16 @@ Partial Public Class Form1
         P.Width = 5
 
         ' The 5-pixel outline goes to the screen only, not into the image.
-        picDrawOn.CreateGraphics.DrawPath(P, MyTracePath)
+        Using dg As Graphics = picDrawOn.CreateGraphics
+            dg.DrawPath(P, MyTracePath)
+        End Using
         picDrawOn.Refresh()
 
 
         Dim MyBitMap As Bitmap
         Dim CurrentBitMap As Bitmap = picCurrent.Image.Clone
         Dim pp As Graphics = Graphics.FromImage(CurrentBitMap)
+        pp.Dispose()
 
 
         ' The new bitmap has the same size as picCurrent's image, so the path coordinates line up.
@@ -476,9 +485,10 @@ Partial Public Class Form1
         ' The clip limits DrawImage to the inside of the star.
         MyGraphics.SetClip(MyTracePath)
         MyGraphics.DrawImage(picCurrent.Image, 0, 0)
+        MyGraphics.Dispose()
 
 
-        holdCurrentBitMap.Image = MyBitMap
+        holdCurrentBitMap.Image = CType(MyBitMap.Clone(), Image)
         holdCurrentBitMap.Refresh()
 
         ' ReHeartsAndStars crops holdCurrentBitMap.Image, so it must run after that image is set.
