@@ -71,16 +71,18 @@ Partial Public Class Form1
         ' transparency, which must be 0 to 255.
         P.Color = System.Drawing.Color.FromArgb(ColorSoftValue, PenColor)
         
-        picDrawOn.CreateGraphics.DrawLine(P, XX, YY, XX + px, YY)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + px, YY, XX + py, YY - py1)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + py, YY - py1, XX + px2, YY)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + px2, YY, XX + PenWidth, YY)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + PenWidth, YY, XX + py3, YY + px3)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + py3, YY + px3, XX + py4, YY + py)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + py4, YY + py, XX + py, YY + py1)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + py, YY + py1, XX + px3, YY + py)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + px3, YY + py, XX + py1, YY + px3)
-        picDrawOn.CreateGraphics.DrawLine(P, XX + py1, YY + px3, XX, YY)
+        Dim gStar As System.Drawing.Graphics = picDrawOn.CreateGraphics
+        gStar.DrawLine(P, XX, YY, XX + px, YY)
+        gStar.DrawLine(P, XX + px, YY, XX + py, YY - py1)
+        gStar.DrawLine(P, XX + py, YY - py1, XX + px2, YY)
+        gStar.DrawLine(P, XX + px2, YY, XX + PenWidth, YY)
+        gStar.DrawLine(P, XX + PenWidth, YY, XX + py3, YY + px3)
+        gStar.DrawLine(P, XX + py3, YY + px3, XX + py4, YY + py)
+        gStar.DrawLine(P, XX + py4, YY + py, XX + py, YY + py1)
+        gStar.DrawLine(P, XX + py, YY + py1, XX + px3, YY + py)
+        gStar.DrawLine(P, XX + px3, YY + py, XX + py1, YY + px3)
+        gStar.DrawLine(P, XX + py1, YY + px3, XX, YY)
+        gStar.Dispose()
         
         picDrawOn.Refresh()
         ' The path gets the same ten edges as the lines drawn above, so later fills match the
@@ -233,16 +235,18 @@ Partial Public Class Form1
                             P.Width = FrameHearts
                             P.Color = System.Drawing.Color.FromArgb(ColorSoftValue, PenColor)
                             picDrawOn.Refresh()
-                            picDrawOn.CreateGraphics.DrawLine(P, XX, YY, XX + px, YY)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + px, YY, XX + p9, YY - py1)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + p9, YY - py1, XX + px2, YY)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + px2, YY, XX + PenWidth, YY)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + PenWidth, YY, XX + py3, YY + px3)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + py3, YY + px3, XX + py4, YY + p9)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + py4, YY + p9, XX + p9, YY + py1)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + p9, YY + py1, XX + px3, YY + p9)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + px3, YY + p9, XX + py1, YY + px3)
-                            picDrawOn.CreateGraphics.DrawLine(P, XX + py1, YY + px3, XX, YY)
+                            Dim gStar As System.Drawing.Graphics = picDrawOn.CreateGraphics
+                            gStar.DrawLine(P, XX, YY, XX + px, YY)
+                            gStar.DrawLine(P, XX + px, YY, XX + p9, YY - py1)
+                            gStar.DrawLine(P, XX + p9, YY - py1, XX + px2, YY)
+                            gStar.DrawLine(P, XX + px2, YY, XX + PenWidth, YY)
+                            gStar.DrawLine(P, XX + PenWidth, YY, XX + py3, YY + px3)
+                            gStar.DrawLine(P, XX + py3, YY + px3, XX + py4, YY + p9)
+                            gStar.DrawLine(P, XX + py4, YY + p9, XX + p9, YY + py1)
+                            gStar.DrawLine(P, XX + p9, YY + py1, XX + px3, YY + p9)
+                            gStar.DrawLine(P, XX + px3, YY + p9, XX + py1, YY + px3)
+                            gStar.DrawLine(P, XX + py1, YY + px3, XX, YY)
+                            gStar.Dispose()
                         ElseIf MySolidStars Or MyMultiStars Then
                             picDrawOn.Refresh()
                             MyTracePath.Reset()
@@ -292,15 +296,15 @@ Partial Public Class Form1
                     If MyTwoColorText Then
                         ' The text is placed half a font size to the left and one font size above
                         ' the point. For size 12 that is 6 pixels left and 12 up.
-                        Dim myPoint As New System.Drawing.PointF(Xdown - 0.5 * ps, Ydown - ps)
+                        Dim myPoint As New System.Drawing.PointF(XX - 0.5 * ps, YY - ps)
                         Dim myBrush As System.Drawing.Drawing2D.LinearGradientBrush
                         Dim mySizeF As New System.Drawing.SizeF()
                         mySizeF = G.MeasureString(PrintString, picDrawOn.Font)
                         Dim myPoint2 As New System.Drawing.PointF()
-                        myPoint2.X = mySizeF.Width
-                        myPoint2.Y = mySizeF.Height
-                        ' The gradient runs from PenColor at myPoint to PrevColor at a point whose
-                        ' coordinates equal the measured text width and height.
+                        myPoint2.X = myPoint.X + mySizeF.Width
+                        myPoint2.Y = myPoint.Y + mySizeF.Height
+                        ' The gradient runs from PenColor at myPoint to PrevColor at the far corner
+                        ' of the measured text.
                         myBrush = New System.Drawing.Drawing2D.LinearGradientBrush(myPoint, myPoint2, PenColor, PrevColor)
                         picDrawOn.CreateGraphics.DrawString(PrintString, picDrawOn.Font, myBrush, XX - 0.5 * ps, YY - ps)
                         ' Refresh clears the previous preview; the copy drawn after it stays
