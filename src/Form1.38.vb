@@ -43,17 +43,16 @@ Partial Public Class Form1
                 P.Width = 3
                 ' MM_SnowFlakes also reads TpenWidth, to restore PenWidth in kaleidoscope mode.
                 TpenWidth = PenWidth
-                ' Xstart and Ystart use the Pwidth and Pheight left by the previous move, since
-                ' those are updated only below, so each rectangle has the size from one move
-                ' earlier. Example: Xdown 100 and an earlier xx of 60 left Pwidth 40, so dragging
-                ' left gives Xstart 60.
+                ' Xstart and Ystart use the size of the current move, so each rectangle ends at
+                ' the down point. Example: Xdown 100 and xx 60 give Pwidth 40, so dragging left
+                ' gives Xstart 60.
                 If (xx - Xdown) < 0 Then
-                    Xstart = Xdown - Pwidth
+                    Xstart = Xdown - Math.Abs(xx - Xdown)
                 Else
                     Xstart = Xdown
                 End If
                 If (yy - Ydown) < 0 Then
-                    Ystart = Ydown - Pheight
+                    Ystart = Ydown - Math.Abs(yy - Ydown)
                 Else
                     Ystart = Ydown
                 End If
@@ -66,12 +65,13 @@ Partial Public Class Form1
                 P.Color = PenColor
                 P.Width = PenWidth
                 Psolid.Color = PenColor
+                Dim RectGraphics As Graphics = picDrawOn.CreateGraphics
 
                 If MySolids = True Or MySolidRectangle = True Then
-                    picDrawOn.CreateGraphics.FillRectangle(Psolid, Xstart, Ystart, Pwidth, Pheight)
+                    RectGraphics.FillRectangle(Psolid, Xstart, Ystart, Pwidth, Pheight)
 
                 ElseIf MyOutline = True Then
-                    picDrawOn.CreateGraphics.DrawRectangle(P, Xstart, Ystart, Pwidth, Pheight)
+                    RectGraphics.DrawRectangle(P, Xstart, Ystart, Pwidth, Pheight)
                 Else
                     If MyTwoColor = True Then
                         Dim TCpencolor As Color, TCprevcolor As Color
@@ -84,7 +84,7 @@ Partial Public Class Form1
                             Dim TwocolorImage As New Rectangle(Xstart, Ystart, Pwidth, Pheight)
                             Dim TwocolorPath As New System.Drawing.Rectangle(TwocolorImage.Left, TwocolorImage.Top, TwocolorImage.Width, TwocolorImage.Height)
                             Dim TwocolorBrush As New Drawing2D.LinearGradientBrush(TwocolorPath, TC1pencolor, TC1prevcolor, MyLGM)
-                            picDrawOn.CreateGraphics.FillRectangle(TwocolorBrush, TwocolorPath)
+                            RectGraphics.FillRectangle(TwocolorBrush, TwocolorPath)
                             TwocolorBrush.Dispose()
                         End If
                         If MyStripes = True Then
@@ -96,15 +96,15 @@ Partial Public Class Form1
                             ' When LGMH and LGMV hold the same mode, only this first branch runs.
                             If MyLGM = LGMH Then
                                 Dim TwocolorVerticalBrush As New Drawing2D.LinearGradientBrush(LGPH, TC1pencolor, TC1prevcolor, MyLGM)
-                                picDrawOn.CreateGraphics.FillRectangle(TwocolorVerticalBrush, Xstart, Ystart, Pwidth, Pheight)
+                                RectGraphics.FillRectangle(TwocolorVerticalBrush, Xstart, Ystart, Pwidth, Pheight)
                                 TwocolorVerticalBrush.Dispose()
                             ElseIf MyLGM = LGMV Then
                                 Dim TwocolorVerticalBrush As New Drawing2D.LinearGradientBrush(LGPV, TC1pencolor, TC1prevcolor, MyLGM)
-                                picDrawOn.CreateGraphics.FillRectangle(TwocolorVerticalBrush, Xstart, Ystart, Pwidth, Pheight)
+                                RectGraphics.FillRectangle(TwocolorVerticalBrush, Xstart, Ystart, Pwidth, Pheight)
                                 TwocolorVerticalBrush.Dispose()
                             ElseIf MyRectangle = True Then
                                 Dim TwocolorVerticalBrush As New Drawing2D.LinearGradientBrush(LGPH, TC1pencolor, TC1prevcolor, MyLGM)
-                                picDrawOn.CreateGraphics.FillRectangle(TwocolorVerticalBrush, Xstart, Ystart, Pwidth, Pheight)
+                                RectGraphics.FillRectangle(TwocolorVerticalBrush, Xstart, Ystart, Pwidth, Pheight)
                                 TwocolorVerticalBrush.Dispose()
                             End If
                         End If
@@ -126,10 +126,12 @@ Partial Public Class Form1
                         QuadBrush.CenterColor = PenColor
                         Dim Colors As Color() = {PrevColor}
                         QuadBrush.SurroundColors = Colors
-                        picDrawOn.CreateGraphics.FillPath(QuadBrush, QuadPath)
+                        RectGraphics.FillPath(QuadBrush, QuadPath)
                         QuadBrush.Dispose()
+                        QuadPath.Dispose()
                     End If
                 End If
+                RectGraphics.Dispose()
             End If
         End If
     End Sub
@@ -166,11 +168,13 @@ Partial Public Class Form1
                 PointsA(0) = New Point(xx - (13 * mx) * myscale1, yy - (2 * mx) * myscale2)
                 PointsA(1) = New Point(xx + (13 * mx) * myscale1, yy - (2 * mx) * myscale2)
                 PointsA(2) = New Point(xx - (13 * mx) * myscale1, yy + (23 * mx) * myscale2)
-                picDrawOn.CreateGraphics.DrawImage(picHold.Image, PointsA)
+                Dim ResizeGraphics As Graphics = picDrawOn.CreateGraphics
+                ResizeGraphics.DrawImage(picHold.Image, PointsA)
                 ' The repaint clears earlier frames, and the second draw puts the current one
                 ' back.
                 picDrawOn.Refresh()
-                picDrawOn.CreateGraphics.DrawImage(picHold.Image, PointsA)
+                ResizeGraphics.DrawImage(picHold.Image, PointsA)
+                ResizeGraphics.Dispose()
             End If
         End If
     End Sub
@@ -211,6 +215,7 @@ Partial Public Class Form1
                 ' screen, so the copy is drawn again to stay visible.
                 picDrawOn.Refresh()
                 myGraphic.DrawImage(CopyHold.Image, rotatePoint)
+                myGraphic.Dispose()
             End If
 
         End If
@@ -537,8 +542,8 @@ Partial Public Class Form1
                         P.DashStyle = Drawing2D.DashStyle.Solid
                     End If
 
-                    ' The outline has the same one-move lag as in MM_Rectangle, because Pwidth and
-                    ' Pheight are updated only after drawing.
+                    ' The outline lags one move, because Pwidth and Pheight are updated only after
+                    ' drawing.
                     If (xx - Xdown) < 0 Then
                         Xstart = Xdown - Pwidth
                     Else
