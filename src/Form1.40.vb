@@ -75,7 +75,8 @@ Partial Public Class Form1
 
                 ' CreateGraphics paints straight onto the control surface, so this curve is lost
                 ' on the next repaint. The MyBezier3D path draws into G instead.
-                If MyBezier1D = True Then picDrawOn.CreateGraphics.DrawBezier(P, P1, P2, P3, P4)
+                Dim cg As Graphics = picDrawOn.CreateGraphics
+                If MyBezier1D = True Then cg.DrawBezier(P, P1, P2, P3, P4)
                 If MyBezier3D = True Then
                     G.DrawBezier(P, P1, P2, P3, P4)
                 End If
@@ -87,18 +88,19 @@ Partial Public Class Form1
                 ' Each handle square has its top-left corner on the point, so it is not centred on
                 ' it.
                 Dim l As New Rectangle(p1x, p1y, i, i)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, l)
+                cg.FillRectangle(Psolid, l)
                 Dim m2 As New Rectangle(p2x, p2y, j, j)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, m2)
+                cg.FillRectangle(Psolid, m2)
                 Dim n As New Rectangle(p3x, p3y, k, k)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, n)
+                cg.FillRectangle(Psolid, n)
                 Dim o As New Rectangle(p4x, p4y, m, m)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, o)
+                cg.FillRectangle(Psolid, o)
 
                 ' The guide lines join P1 to P2 and P4 to P3, the two tangent handles of the
                 ' curve.
-                picDrawOn.CreateGraphics.DrawLine(P, p1x, p1y, p2x, p2y)
-                picDrawOn.CreateGraphics.DrawLine(P, p4x, p4y, p3x, p3y)
+                cg.DrawLine(P, p1x, p1y, p2x, p2y)
+                cg.DrawLine(P, p4x, p4y, p3x, p3y)
+                cg.Dispose()
                 frmCurve1.Visible = True
             End If
         End If
@@ -113,7 +115,9 @@ Partial Public Class Form1
                 p1x = Xup
                 p1y = Yup
                 Dim l As New Rectangle(p1x, p1y, 7, 7)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, l)
+                Dim cg As Graphics = picDrawOn.CreateGraphics
+                cg.FillRectangle(Psolid, l)
+                cg.Dispose()
             End If
 
             If Bcount = 1 And KidsSingleCurve = True Or Kids3DCurve = True Then
@@ -126,9 +130,11 @@ Partial Public Class Form1
                 p2x = Xup
                 p2y = Yup
                 Dim r As New Rectangle(p1x, p1y, 7, 7)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, r)
+                Dim cg As Graphics = picDrawOn.CreateGraphics
+                cg.FillRectangle(Psolid, r)
                 Dim rr As New Rectangle(p2x, p2y, 7, 7)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, rr)
+                cg.FillRectangle(Psolid, rr)
+                cg.Dispose()
 
             End If
 
@@ -136,11 +142,13 @@ Partial Public Class Form1
                 p3x = Xup
                 p3y = Yup
                 Dim s As New Rectangle(p1x, p1y, 7, 7)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, s)
+                Dim cg As Graphics = picDrawOn.CreateGraphics
+                cg.FillRectangle(Psolid, s)
                 Dim ss As New Rectangle(p2x, p2y, 7, 7)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, ss)
+                cg.FillRectangle(Psolid, ss)
                 Dim t As New Rectangle(p3x, p3y, 7, 7)
-                picDrawOn.CreateGraphics.FillRectangle(Psolid, t)
+                cg.FillRectangle(Psolid, t)
+                cg.Dispose()
 
             End If
 
@@ -169,7 +177,9 @@ Partial Public Class Form1
 
                 SetEnds()
 
-                picDrawOn.CreateGraphics.DrawBezier(P, P1, P2, P3, P4)
+                Dim cg As Graphics = picDrawOn.CreateGraphics
+                cg.DrawBezier(P, P1, P2, P3, P4)
+                cg.Dispose()
                 CurveReady = True
                 If frmCurve1 Is Nothing Then
 
@@ -681,6 +691,7 @@ Partial Public Class Form1
         flip = False
 
         Dim PPBBrush As New PathGradientBrush(MyTracePath)
+        PPBBrush.Dispose()
 
     End Sub
 
