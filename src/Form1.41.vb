@@ -331,7 +331,9 @@ Partial Public Class Form1
 			If (KidsMenu1 = True And (MyCropCircles = False And ShadowDraw = False And CartoonClouds = False And SmoothCircleIII = False And OutlinedCircle = False)) Then
 				KidsMenu1 = False
 			Else
-				picDrawOn.CreateGraphics.DrawRectangle(P, Xdown, Ydown, Pwidth, Pheight)
+				Using markGraphics As Graphics = picDrawOn.CreateGraphics
+					markGraphics.DrawRectangle(P, Xdown, Ydown, Pwidth, Pheight)
+				End Using
 				PXdown = Xdown
 				PYdown = Ydown
 				Pwidth = xx - Xdown + 0
