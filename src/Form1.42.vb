@@ -88,8 +88,8 @@ Partial Public Class Form1
                         G.DrawLine(P, xx + Xpos1, yy - Ypos1, xx + Xpos2, yy - Ypos2)
                         G.DrawLine(P, xx - Xpos1, yy + Ypos1 - Ypos6, xx - Xpos2, yy + Ypos2 - Ypos6)
                         G.DrawLine(P, xx + Xpos1, yy + Ypos1 - Ypos6, xx + Xpos2, yy + Ypos2 - Ypos6)
-                        PrevXX = xx
                     Next I
+                    PrevXX = xx
                 End If
             End If
         End If
