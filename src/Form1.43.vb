@@ -202,6 +202,7 @@ Partial Public Class Form1
                 ' The traced path has four points, so surroundColors must not hold more than four
                 ' colors or setting SurroundColors fails.
                 Dim pthGrBrush As New PathGradientBrush(MyTracePath)
+                surroundColors(0) = PenColor
                 surroundColors(1) = PenColor
                 surroundColors(2) = PenColor
                 surroundColors(3) = PenColor
