@@ -213,6 +213,7 @@ Partial Public Class Form1
                     PenColor = MyColorEntryA
                     PrevColor = MyColorStopA
                     picDrawOn.Refresh()
+                    G.SmoothingMode = Drawing2D.SmoothingMode.None
                     Exit Sub
                 End If
 
@@ -252,6 +253,7 @@ Partial Public Class Form1
                     MyTracePath.Reset()
                     SB.Dispose()
                     picDrawOn.Refresh()
+                    G.SmoothingMode = Drawing2D.SmoothingMode.None
                     Exit Sub
 
                 End If
@@ -314,6 +316,7 @@ Partial Public Class Form1
                     PenColor = MyColorEntry
                     PrevColor = MyColorStop
                     picDrawOn.Refresh()
+                    G.SmoothingMode = Drawing2D.SmoothingMode.None
                     Exit Sub
                 End If
 
