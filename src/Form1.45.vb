@@ -270,13 +270,12 @@ Partial Public Class Form1
             PrevColor = FallColor(rst)
             PrevColor = Color.FromArgb(ColorSoftValue, FallColor(rst))
             HoldPrevious = PrevColor
+            Exit Sub
         ElseIf RockColors = False Then
             Exit Sub
         End If
 
-        ' Reached for RockColors and also after the FallColors branch, which has no Exit Sub.
-        ' There j was just reset, so it becomes 1 here, and the rock colours below are picked only
-        ' when MyOil is set.
+        ' Reached only for RockColors.
         j += 1
         If j < 20 And MyOil = False Then Exit Sub
         j = 0
@@ -349,12 +348,12 @@ Partial Public Class Form1
             If MyTwoColorText Then
                 ' Text is drawn half a font size left of and one font size above the point. With
                 ' size 20 at (100,100) it starts at (90,80).
-                Dim FPS As New PointF(Xdown - (0.5 * FontSize), Ydown - FontSize)
+                Dim FPS As New PointF(xx - (0.5 * FontSize), yy - FontSize)
                 Dim SX As SizeF = Nothing
                 SX = G.MeasureString(PrintString, picDrawOn.Font)
                 Dim SXX As New PointF
-                SXX.X = SX.Width
-                SXX.Y = SX.Height
+                SXX.X = FPS.X + SX.Width
+                SXX.Y = FPS.Y + SX.Height
                 Dim B As LinearGradientBrush
                 B = New LinearGradientBrush(FPS, SXX, PenColor, PrevColor)
                 G.DrawString(PrintString, picDrawOn.Font, B, xx - (0.5 * FontSize), yy - FontSize)
@@ -521,6 +520,7 @@ Partial Public Class Form1
 
                     G.FillPath(PathBrush, gpB)
                     PathBrush.Dispose()
+                    gpB.Dispose()
                     picDrawOn.Refresh()
                 End If
 DoneRect:       picDrawOn.Refresh()
@@ -658,6 +658,7 @@ DoneRect:       picDrawOn.Refresh()
         If MyOwnTexture Then SavePath = MyOwnTextureCPath
         Button4.Text = SavePath
 
+        UndoImage.Dispose()
         UndoImage = picDrawOn.Image
         SavePath = Directory.GetCurrentDirectory()
         SavePath = SaveCPath

@@ -70,6 +70,13 @@ Public Class OptionsTests
             f.mnuPaintingColorsRocks.PerformClick()
             Stroke(f, 20)
             Assert.NotEqual(Color.LightGray.ToArgb() And &HFFFFFF, PenColor.ToArgb() And &HFFFFFF)
+            ' The oil brush takes a new colour at every press, and with Fall it is a fall colour.
+            f.mnuDrawOil1.PerformClick()
+            f.mnuPaintingColorsFall.PerformClick()
+            Mouse(f.picDrawOn, "MouseDown", 100, 300, MouseButtons.Left)
+            Mouse(f.picDrawOn, "MouseUp", 100, 300, MouseButtons.Left)
+            Assert.Contains(PenColor.ToArgb() And &HFFFFFF, {Color.OrangeRed, Color.DarkOrange, Color.Goldenrod, Color.Firebrick, Color.SaddleBrown, Color.Peru, Color.Chocolate, Color.DarkRed, Color.Olive, Color.Sienna}.Select(Function(C) C.ToArgb() And &HFFFFFF))
+            f.mnuDrawOn.PerformClick()
 
             f.mnuPaintingColorNormal.PerformClick()
             f.mnuOptionsDarkenFast.PerformClick()
