@@ -342,7 +342,7 @@ Partial Public Class Form1
 		Common2ColorPaintBrush()
 		MediumPB = True
 		WidthMsg = "  Width = Medium Brush"
-		PaintThickness = 2
+		PaintThickness = 3
 		SprayLoops = 15
 		mnuPaintBrush2Medium.Checked = True
 		mnuPaintBrush2Medium.DefaultItem = True
@@ -358,7 +358,7 @@ Partial Public Class Form1
 		Common2ColorPaintBrush()
 		LargePB = True
 		WidthMsg = "  Width = Large Brush"
-		PaintThickness = 2
+		PaintThickness = 4
 		SprayLoops = 15
 		mnuPaintBrush2Large.Checked = True
 		mnuPaintBrush2Large.DefaultItem = True
@@ -377,7 +377,7 @@ Partial Public Class Form1
 		LargePB = True
 		LargerPB = True
 		WidthMsg = "  Width = Large Brush"
-		PaintThickness = 2
+		PaintThickness = 5
 		SprayLoops = 15
 		mnuPaintBrush2Larger.Checked = True
 		mnuPaintBrush2Larger.DefaultItem = True
