@@ -366,6 +366,7 @@ PaintScreen:
         dr1 = New Rectangle(0, 0, MyScreenWidth, MyScreenHeight)
         sb = New SolidBrush(PenColor)
         G.FillRectangle(sb, dr1)
+        sb.Dispose()
         picDrawOn.Refresh()
 
         ' This runs after the fill and refresh, so it sees the cleared canvas.
