@@ -550,7 +550,11 @@ Partial Public Class Form1
         ' Xdown or Ydown lies outside the bitmap.
         Dim tempb As Bitmap = New Bitmap(picDrawOn.Image)
         Dim temp As Color
-        temp = tempb.GetPixel(Xdown, Ydown)
+        Try
+            temp = tempb.GetPixel(Xdown, Ydown)
+        Finally
+            tempb.Dispose()
+        End Try
         HardPrevColorValChange = False
         HardCurColorValChange = False
         If AutoPrev = True Then 'during draw sequence, color keys change currentcolor & press mouse assigns prevcolor
@@ -577,7 +581,7 @@ Partial Public Class Form1
                 End If
                 PenColor = Color.FromArgb(ColorSoftValue, temp)
                 HoldColor = PenColor
-                pencolortemp = PrevColor
+                pencolortemp = PenColor
                 ToneHoldColor = PenColor
                 HardCurColorValChange = True
                 tempb.Dispose()
@@ -653,7 +657,9 @@ Partial Public Class Form1
 
         ' The file named by FileNameIn is drawn onto G at the top left, at the image's own size.
         ' Image.FromFile throws if the file is missing.
-        G.DrawImage(Image.FromFile(FileNameIn), New PointF(0, 0))
+        Using img As Image = Image.FromFile(FileNameIn)
+            G.DrawImage(img, New PointF(0, 0))
+        End Using
         picDrawOn.Refresh()
 
     End Sub
@@ -741,6 +747,7 @@ Partial Public Class Form1
             APictureExists = True
 
             SmallBitmap = New Bitmap(picDrawOn.Width, picDrawOn.Height)
+            SmallBitmap.Dispose()
 
             SmallBitmap = picDrawOn.Image
             picturecopy.Dispose()
