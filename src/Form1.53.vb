@@ -247,8 +247,8 @@ Partial Public Class Form1
         ' Image.FromFile keeps the gif file locked while the picture uses it. If the file cannot
         ' be loaded, the error is skipped and the cleared screen stays.
         picDrawOn.Image = Image.FromFile(Sx)
-        Me.Text = " This is MENU ONE "
         picDrawOn.Refresh()
+        Me.Text = " This is MENU ONE "
         mnuKidsMenu1.Checked = True
     End Sub
 
@@ -279,8 +279,8 @@ Partial Public Class Form1
 
         Sx = tx & "/NetDrawWorkFiles/Menu2.gif"
         picDrawOn.Image = Image.FromFile(Sx)
-        Me.Text = " This is MENU TWO "
         picDrawOn.Refresh()
+        Me.Text = " This is MENU TWO "
     End Sub
 
     Private Sub mnuKidsMenu3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuKidsMenu3.Click
@@ -310,8 +310,8 @@ Partial Public Class Form1
 
         Sx = tx & "/NetDrawWorkFiles/Menu3.gif"
         picDrawOn.Image = Image.FromFile(Sx)
-        Me.Text = " This is MENU THREE "
         picDrawOn.Refresh()
+        Me.Text = " This is MENU THREE "
     End Sub
 
     Private Sub KidsSave()
