@@ -339,7 +339,8 @@ Partial Public Class Form1
                         xmod = DX * PenWidth
                         ymod = DY * PenWidth
                     Next
-
+                    G.DrawImage(tempSBitmap, 0, 0, tempSBitmap.Width, tempSBitmap.Height)
+                    tempSBitmap.Dispose()
 
                     P.Width = 3
                     P.Color = Color.BlueViolet
@@ -467,6 +468,7 @@ Partial Public Class Form1
                 If MyNumericWidth > 0 And MyNumericWidth < 601 Then
                     PenWidth = MyNumericWidth
                     WidthMsg = "  Width = " & PenWidth
+                    MyStringWidth = ""
                 Else
                     MyStringWidth = ""
                 End If
@@ -546,6 +548,8 @@ Partial Public Class Form1
             Clipboard.SetDataObject(CType(CopyHold.Image.Clone, Bitmap), True)
             FromPathCopy = True   'TURN ON PASTE ABILITY
             Call mnuEditMove_Click(sender, e)
+            CurrentG.Dispose()
+            PathG.Dispose()
             tmpBitmapCurrent.Dispose()
             tmpBmpCopy2.Dispose()
 
@@ -589,7 +593,9 @@ Partial Public Class Form1
         Pheight = BottomY - TopY
         ' CreateGraphics draws on the control's surface, not into its Image, so this rectangle
         ' does not end up in MyImage.
-        holdCurrentBitMap.CreateGraphics.DrawRectangle(P, LeftX, TopY, Pwidth, Pheight)
+        Dim RG As Graphics = holdCurrentBitMap.CreateGraphics
+        RG.DrawRectangle(P, LeftX, TopY, Pwidth, Pheight)
+        RG.Dispose()
         holdCurrentBitMap.Refresh()
         Dim MyImage As New Bitmap(holdCurrentBitMap.Image)
         R4Width = Pwidth
@@ -675,10 +681,14 @@ Partial Public Class Form1
                 PathColor = 0
             End If
             P.Width = 3
-            picDrawOn.CreateGraphics.DrawLine(P, xx, yy, Xdown, Ydown)  'Draw Current Line
+            Dim MG As Graphics = picDrawOn.CreateGraphics
+            MG.DrawLine(P, xx, yy, Xdown, Ydown)  'Draw Current Line
+            MG.Dispose()
             picDrawOn.Refresh()
 
-            picDrawOn.CreateGraphics.DrawLine(P, xx, yy, Xdown, Ydown)  'Draw Current Line
+            MG = picDrawOn.CreateGraphics
+            MG.DrawLine(P, xx, yy, Xdown, Ydown)  'Draw Current Line
+            MG.Dispose()
             ' Straight-line length in pixels, for example a = 30 and b = 40 give 50.
             a = Math.Abs(xx - Xdown)
             b = Math.Abs(yy - Ydown)
