@@ -99,45 +99,50 @@ Partial Public Class Form1
 				EyeY2diff = 0
 			End If
 		End If
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush, xx + Xpos + EyeXdiff, yy - Ypos + EyeYdiff, Thickness, Thickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush, xx + Xpos + EyeX2diff, yy - 3 * Ypos + EyeY2diff, Thickness, Thickness)
+		Dim ScreenG As Graphics = Me.picDrawOn.CreateGraphics
+		ScreenG.FillEllipse(MyBrush, xx + Xpos + EyeXdiff, yy - Ypos + EyeYdiff, Thickness, Thickness)
+		ScreenG.FillEllipse(MyBrush, xx + Xpos + EyeX2diff, yy - 3 * Ypos + EyeY2diff, Thickness, Thickness)
 		MyBrush2 = New System.Drawing.SolidBrush(Color.Yellow)
 		Thickness = 2 * PaintThickness
 		' Moving down shifts the yellow highlights 5 pixels lower.
 		If yy > PrevYY Then K = 5 Else K = 0
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush2, xx + Xpos + EyeXdiff, yy - Ypos + EyeYdiff + K, Thickness, Thickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush2, xx + Xpos + EyeX2diff, yy - 3 * Ypos + EyeY2diff + K, Thickness, Thickness)
-		MyBrush2.Dispose()
+		ScreenG.FillEllipse(MyBrush2, xx + Xpos + EyeXdiff, yy - Ypos + EyeYdiff + K, Thickness, Thickness)
+		ScreenG.FillEllipse(MyBrush2, xx + Xpos + EyeX2diff, yy - 3 * Ypos + EyeY2diff + K, Thickness, Thickness)
 		
 		MyBrush3 = New System.Drawing.SolidBrush(PenColor)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + xmod, yy - ymod, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - xmod, yy - ymod, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - xmod2, yy - ymod2, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + xmod2, yy - ymod2, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + xmod, yy - ymod, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - xmod, yy - ymod, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - xmod2, yy - ymod2, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + xmod2, yy - ymod2, PaintThickness, PaintThickness)
 		
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - PointPosX, yy - PointPosY, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + PointPosX, yy - PointPosY, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - PointPos1X, yy - PointPos1Y, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + PointPos1X, yy - PointPos1Y, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - PointPos2X, yy - PointPos2Y, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + PointPos2X, yy - PointPos2Y, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - PointPosX, yy - PointPosY, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + PointPosX, yy - PointPosY, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - PointPos1X, yy - PointPos1Y, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + PointPos1X, yy - PointPos1Y, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - PointPos2X, yy - PointPos2Y, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + PointPos2X, yy - PointPos2Y, PaintThickness, PaintThickness)
 		' Refresh repaints the box and wipes anything drawn with CreateGraphics, so the body dots
 		' and eyes are drawn again after it to stay on screen.
 		picDrawOn.Refresh()
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + xmod, yy - ymod, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - xmod, yy - ymod, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - xmod2, yy - ymod2, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + xmod2, yy - ymod2, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + xmod, yy - ymod, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - xmod, yy - ymod, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - xmod2, yy - ymod2, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + xmod2, yy - ymod2, PaintThickness, PaintThickness)
 		
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - PointPosX, yy - PointPosY, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + PointPosX, yy - PointPosY, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - PointPos1X, yy - PointPos1Y, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + PointPos1X, yy - PointPos1Y, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx - PointPos2X, yy - PointPos2Y, PaintThickness, PaintThickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush3, xx + PointPos2X, yy - PointPos2Y, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - PointPosX, yy - PointPosY, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + PointPosX, yy - PointPosY, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - PointPos1X, yy - PointPos1Y, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + PointPos1X, yy - PointPos1Y, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx - PointPos2X, yy - PointPos2Y, PaintThickness, PaintThickness)
+		ScreenG.FillEllipse(MyBrush3, xx + PointPos2X, yy - PointPos2Y, PaintThickness, PaintThickness)
 		
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush, xx + Xpos + EyeXdiff, yy - Ypos + EyeYdiff, Thickness, Thickness)
-		Me.picDrawOn.CreateGraphics.FillEllipse(MyBrush, xx + Xpos + EyeX2diff, yy - 3 * Ypos + EyeY2diff, Thickness, Thickness)
+		Thickness = 4 * PaintThickness
+		ScreenG.FillEllipse(MyBrush, xx + Xpos + EyeXdiff, yy - Ypos + EyeYdiff, Thickness, Thickness)
+		ScreenG.FillEllipse(MyBrush, xx + Xpos + EyeX2diff, yy - 3 * Ypos + EyeY2diff, Thickness, Thickness)
+		Thickness = 2 * PaintThickness
+		ScreenG.FillEllipse(MyBrush2, xx + Xpos + EyeXdiff, yy - Ypos + EyeYdiff + K, Thickness, Thickness)
+		ScreenG.FillEllipse(MyBrush2, xx + Xpos + EyeX2diff, yy - 3 * Ypos + EyeY2diff + K, Thickness, Thickness)
+		MyBrush2.Dispose()
 		MyBrush.Dispose()
 		MyBrush3.Dispose()
 		
@@ -154,18 +159,18 @@ Partial Public Class Form1
 			P.Width = 1
 			P.Color = Color.Red
 			If PrevXX > xx Then
-				Me.picDrawOn.CreateGraphics.DrawLine(P, xx + Xpos, yy - Ypos, xx - 10 * Xpos2, yy + 7 * Ypos2)
-				Me.picDrawOn.CreateGraphics.DrawLine(P, xx + Xpos, yy - 2 * Ypos, xx - 10 * Xpos2, yy - 7 * Ypos2 - Offset)
+				ScreenG.DrawLine(P, xx + Xpos, yy - Ypos, xx - 10 * Xpos2, yy + 7 * Ypos2)
+				ScreenG.DrawLine(P, xx + Xpos, yy - 2 * Ypos, xx - 10 * Xpos2, yy - 7 * Ypos2 - Offset)
 			Else
-				Me.picDrawOn.CreateGraphics.DrawLine(P, xx + Xpos, yy - Ypos, xx + 10 * Xpos2, yy + 7 * Ypos2)
-				Me.picDrawOn.CreateGraphics.DrawLine(P, xx + Xpos, yy - 2 * Ypos, xx + 10 * Xpos2, yy - 7 * Ypos2 - Offset)
+				ScreenG.DrawLine(P, xx + Xpos, yy - Ypos, xx + 10 * Xpos2, yy + 7 * Ypos2)
+				ScreenG.DrawLine(P, xx + Xpos, yy - 2 * Ypos, xx + 10 * Xpos2, yy - 7 * Ypos2 - Offset)
 			End If
 			' The red legs are drawn with CreateGraphics, so they are on screen only and vanish at
 			' the next Refresh; the same legs in PenColor go through G below.
-			Me.picDrawOn.CreateGraphics.DrawLine(P, xx - Xpos1, yy - Ypos1, xx - Xpos2, yy - Ypos2)
-			Me.picDrawOn.CreateGraphics.DrawLine(P, xx + Xpos1, yy - Ypos1, xx + Xpos2, yy - Ypos2)
-			Me.picDrawOn.CreateGraphics.DrawLine(P, xx - Xpos1, yy + Ypos1 - Offset, xx - Xpos2, yy + Ypos2 - Offset)
-			Me.picDrawOn.CreateGraphics.DrawLine(P, xx + Xpos1, yy + Ypos1 - Offset, xx + Xpos2, yy + Ypos2 - Offset)
+			ScreenG.DrawLine(P, xx - Xpos1, yy - Ypos1, xx - Xpos2, yy - Ypos2)
+			ScreenG.DrawLine(P, xx + Xpos1, yy - Ypos1, xx + Xpos2, yy - Ypos2)
+			ScreenG.DrawLine(P, xx - Xpos1, yy + Ypos1 - Offset, xx - Xpos2, yy + Ypos2 - Offset)
+			ScreenG.DrawLine(P, xx + Xpos1, yy + Ypos1 - Offset, xx + Xpos2, yy + Ypos2 - Offset)
 			
 			P.Color = PenColor
 			G.DrawLine(P, xx - Xpos1, yy - Ypos1, xx - Xpos2, yy - Ypos2)
@@ -311,6 +316,7 @@ Partial Public Class Form1
 			j = 0
 		End If
 		PenWidth = 5
+		ScreenG.Dispose()
 	End Sub
 	Private Sub mnuDrawingOptionsSquare_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDrawingOptionsSquare.Click
 		SquarePen = True
@@ -412,6 +418,7 @@ Partial Public Class Form1
 		' If TempUndo is missing or the save fails, the error is skipped and the resize goes on
 		' without a new bitmap.
 		MyNewFile.Save(PathAndFile, System.Drawing.Imaging.ImageFormat.Bmp)
+		MyNewFile.Dispose()
 		Dim SavedImage As Image
 		SavedImage = System.Drawing.Image.FromFile(PathAndFile)
 		' Image.FromFile keeps the file locked until disposed; copying into a new Bitmap first
