@@ -384,6 +384,7 @@ Partial Public Class Form1
         G.DrawImage(mybitmap, rect)
         APictureExists = True
         Dim myNewBitmap As Image = New Bitmap(picDrawOn.Width, picDrawOn.Height) ' WILL be same as original bit map
+        myNewBitmap.Dispose()
         myNewBitmap = picDrawOn.Image
         ' The copy is disposed only after it has been drawn.
         mybitmap.Dispose()
@@ -401,7 +402,9 @@ Partial Public Class Form1
         SaveCPath = oldDir
         Dim my2savebitmap As Bitmap
         Dim MyPath As String = CStr(filepath)
-        my2savebitmap = New Bitmap(System.Drawing.Image.FromFile(MyPath))
+        Using srcImage As Image = System.Drawing.Image.FromFile(MyPath)
+            my2savebitmap = New Bitmap(srcImage)
+        End Using
         Dim rect As New Rectangle(0, 0, my2savebitmap.Width, my2savebitmap.Height)
         ' The box takes the picture's size so the picture is drawn at 1:1 into rect.
         picDrawOn.Width = my2savebitmap.Width
@@ -459,7 +462,7 @@ Partial Public Class Form1
 
         LastMenu = 3
 
-        LastFunction = 22
+        LastFunction = 15
     End Sub
     Private Sub mnuPaintingKnife90_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPaintingKnife90.Click
         CommonSpray1ColorPainting()
@@ -473,7 +476,7 @@ Partial Public Class Form1
         LastFunction = 16
 
         LastMenu = 3 ' Painting Spray
-        LastFunction = 23
+        LastFunction = 16
     End Sub
     ''' <summary>
     ''' Starts the flat drawing knife with the pen width, colours, transparency and width index kept
