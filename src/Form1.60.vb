@@ -97,8 +97,8 @@ Partial Public Class Form1
         Dim rrTarget, ggTarget, bbTarget As Integer
 
         ' Starting at 2 leaves rows and columns 0 and 1 as copied.
-        For I = 2 To MaxYY
-            For j = 2 To MaxXX
+        For I = 2 To MaxYY - 1
+            For j = 2 To MaxXX - 1
 
                 CurPixel = BlackWhiteDone.GetPixel(j, I)
                 TargetPixel = BlackWhiteDone.GetPixel(j + 1, I + 1)
@@ -157,6 +157,8 @@ Partial Public Class Form1
             End If
         Next I
 
+        BlackWhiteDone.Dispose()
+
         If SeeForm22 = True Then
             If frmBWcontrols Is Nothing = True Then
                 Dim NewBWcontrols As New Form22
@@ -189,6 +191,8 @@ Partial Public Class Form1
                 ' offset is 0 to 3 and the source pixel lies at or below and right of the target.
                 xmod = Rnd() * 3
                 ymod = Rnd() * 3
+                If j + xmod > MaxXX Then xmod = MaxXX - j
+                If I + ymod > MaxYY Then ymod = MaxYY - I
                 BlurPixel = BlackWhiteDone.GetPixel(j + xmod, I + ymod)
 
                 tTrans = Int(BlurPixel.A)
@@ -302,7 +306,15 @@ Partial Public Class Form1
                     Bsameness = ((Int(BlackWhiteDone.GetPixel(j, I).B) - Int(BlackWhiteDone.GetPixel(j - 1, I - 1).B)) / 2)
                     bb = BfocusNow + Bsameness
 
-                    ' This write does not clamp, so the sum must stay within 0 to 255.
+                    If rr > 255 Then rr = 255
+                    If gg > 255 Then gg = 255
+                    If bb > 255 Then bb = 255
+
+                    If rr < 0 Then rr = 0
+                    If gg < 0 Then gg = 0
+                    If bb < 0 Then bb = 0
+
+                    ' The sum is clamped to 0 to 255 before this write.
                     MyCopyHoldBitMap.SetPixel(j, I, Color.FromArgb(rr, gg, bb))
 
                 End If
