@@ -523,6 +523,7 @@ Partial Public Class Form1
            e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(System.Drawing.Brushes.LightYellow, RectF)
         e.Graphics.DrawString("     **  LINE   DRAWING  **", myFont, System.Drawing.Brushes.Red, RectF)
+        myFont.Dispose()
 
     End Sub
 
@@ -533,6 +534,7 @@ Partial Public Class Form1
     Private Sub mnuBasicDrawHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuBasicDrawHeading.MeasureItem
         Dim myFont As System.Drawing.Font = New System.Drawing.Font("     **  LINE   DRAWING  **", 8, System.Drawing.FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("     **  LINE   DRAWING  **", myFont)
+        myFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
