@@ -21,6 +21,7 @@ Partial Public Class Form1
         ' outside it. If the bounds come out narrower than the measured text, for example after
         ' rounding down, the last word can move to a second line that is cut off.
         e.Graphics.DrawString("+ GLOBAL OPTIONS FORM +", mcolor, Brushes.Black, rec)
+        mcolor.Dispose()
 		
 	End Sub
 	''' <summary>
@@ -93,6 +94,7 @@ Partial Public Class Form1
         Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  PAINT  BRUSHES ***", 8, FontStyle.Bold)
 		
 		controlsSize = e.Graphics.MeasureString("***  PAINT  BRUSHES ***", mcolor)
+		mcolor.Dispose()
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -109,6 +111,7 @@ Partial Public Class Form1
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
         e.Graphics.DrawString("***  PAINT  BRUSHES ***", mcolor, Brushes.Red, rec)
+        mcolor.Dispose()
 	End Sub
 	Private Sub mnuSprayHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuSprayHeading.MeasureItem
         Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*** SPRAY  PAINTS ***", 8, FontStyle.Bold)
