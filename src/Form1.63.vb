@@ -19,6 +19,7 @@ Partial Public Class Form1
         ' measured last. MeasureString counts leading spaces but, by default, leaves out trailing
         ' ones.
         controlsSize = e.Graphics.MeasureString(" * PIC SIZE and RESOLUTION*", drawFont)
+        drawFont.Dispose()
         ' CInt rounds to the nearest whole pixel and sends halves to the even number. A measured
         ' 18.4 gives 18, 18.6 gives 19, and 18.5 gives 18. The height from MeasureString is the
         ' font's full line height, so a single line of text fits the band.
@@ -44,6 +45,7 @@ Partial Public Class Form1
         ' Brushes.LightYellow and Brushes.Red are shared brushes owned by the library. They must
         ' not be disposed, or every later paint in the program that uses them fails.
         e.Graphics.DrawString(" * PIC SIZE and RESOLUTION*", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditTraceHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditTraceHeading.MeasureItem
@@ -52,6 +54,7 @@ Partial Public Class Form1
         ' DrawItem text must keep it too.
         drawFont = New System.Drawing.Font("***  TRACE PATH OF IMAGE TO BE COPIED ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***  TRACE PATH OF IMAGE TO BE COPIED ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -65,12 +68,14 @@ Partial Public Class Form1
         ' This text must be character-for-character the same as in MeasureItem, double space
         ' included.
         e.Graphics.DrawString("***  TRACE PATH OF IMAGE TO BE COPIED ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditClipHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("*** MOVE LAST SAVED COPY  PATH ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** MOVE LAST SAVED COPY  PATH ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -82,12 +87,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("*** MOVE LAST SAVED COPY  PATH ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditCursorHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("***  USEFUL FOR PRECISE TRACING ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***  USEFUL FOR PRECISE TRACING ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -99,6 +106,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("***  USEFUL FOR PRECISE TRACING ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditCutHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditCutHeading.MeasureItem
@@ -107,6 +115,7 @@ Partial Public Class Form1
         ' widest measured item, changing this string changes the width of its whole menu.
         drawFont = New System.Drawing.Font("***  REPLACE CUT AREA WITH PREVIOUS COLOR ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***  REPLACE CUT AREA WITH PREVIOUS COLOR ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -118,12 +127,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("***  REPLACE CUT AREA WITH PREVIOUS COLOR ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditAnchorHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditAnchorHeading.MeasureItem
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("*** ANCHORED POINT REMAINS STILL ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** ANCHORED POINT REMAINS STILL ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -135,12 +146,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("*** ANCHORED POINT REMAINS STILL ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditResizeHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("*** CHANGE PEN WIDTH TO CHANGE SIZE ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** CHANGE PEN WIDTH TO CHANGE SIZE ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -152,6 +165,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("*** CHANGE PEN WIDTH TO CHANGE SIZE ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditWarp1Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
@@ -160,6 +174,7 @@ Partial Public Class Form1
         ' is dropped from the measurement by default but still sits in the drawn string.
         drawFont = New System.Drawing.Font("***  Warping Will NOT BLANK SCREEN  ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***  Warping Will NOT BLANK SCREEN  ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -171,6 +186,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("***  Warping Will NOT BLANK SCREEN  ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditStretchHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
@@ -179,6 +195,7 @@ Partial Public Class Form1
         ' spaces are not measured by default.
         drawFont = New System.Drawing.Font("***  Stretching Will BLANK SCREEN  ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***  Stretching Will BLANK SCREEN  ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -190,12 +207,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("***  Stretching Will BLANK SCREEN  ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuEditCubeHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("***  Makes A 3 Sided Image BLOCK  ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***  Makes A 3 Sided Image BLOCK  ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -207,6 +226,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("***  Makes A 3 Sided Image BLOCK  ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuOptions1Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuOptions1Heading.MeasureItem
@@ -215,6 +235,7 @@ Partial Public Class Form1
         ' change there.
         drawFont = New System.Drawing.Font("**  OPTIONS Remain ON **", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("**  OPTIONS Remain ON **", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -226,6 +247,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("**  OPTIONS Remain ON **", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuOptions2Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuOptions2Heading.MeasureItem
@@ -235,6 +257,7 @@ Partial Public Class Form1
         ' sentence: options remain on until clicked off.
         drawFont = New System.Drawing.Font("           Untill Clicked OFF", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("           Untill Clicked OFF", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -248,12 +271,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("           Untill Clicked OFF", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuFileOpenHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFileOpenHeading.MeasureItem
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("***  USE FILE IMAGE OPTIONS ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***  USE FILE IMAGE OPTIONS ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -265,12 +290,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("***  USE FILE IMAGE OPTIONS ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuFileSwitchHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFileSwitchHeading.MeasureItem
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("*** SWITCH Screen and Temp Screen ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** SWITCH Screen and Temp Screen ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -282,12 +309,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("*** SWITCH Screen and Temp Screen ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuFileSaveHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFileSaveHeading.MeasureItem
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("*** NORMAL SAVE - Current Screen ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** NORMAL SAVE - Current Screen ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -299,12 +328,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("*** NORMAL SAVE - Current Screen ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuFileResizeHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFileResizeHeading.MeasureItem
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("*** Proportional Height SAVE ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** Proportional Height SAVE ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -316,6 +347,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("*** Proportional Height SAVE ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuThingsBushHeading1_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuThingsBushHeading1.MeasureItem
@@ -324,6 +356,7 @@ Partial Public Class Form1
         ' color, leaves use the current one.
         drawFont = New System.Drawing.Font("*Branches/Limbs=Previous Color*", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*Branches/Limbs=Previous Color*", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -335,6 +368,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("*Branches/Limbs=Previous Color*", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuThingsBushHeading2_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuThingsBushHeading2.MeasureItem
@@ -343,6 +377,7 @@ Partial Public Class Form1
         ' its band. It follows on from the Bush heading above it in wording.
         drawFont = New System.Drawing.Font(" Leaves/Flowers = Current Color", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString(" Leaves/Flowers = Current Color", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -354,12 +389,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString(" Leaves/Flowers = Current Color", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuThingsCloudHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuThingsCloudHeading.MeasureItem
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("* Cloud Colors Are Fixed *", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("* Cloud Colors Are Fixed *", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -371,12 +408,14 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("* Cloud Colors Are Fixed *", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuThingsGrassHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuThingsGrassHeading.MeasureItem
         Dim drawFont As Font
         drawFont = New System.Drawing.Font("* Uses Current Color Only *", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("* Uses Current Color Only *", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -388,6 +427,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("* Uses Current Color Only *", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuThingsWWHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuThingsWWHeading.MeasureItem
@@ -396,6 +436,7 @@ Partial Public Class Form1
         ' width is taken from the string.
         drawFont = New System.Drawing.Font("* Uses Curr / Previous Colors *", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("* Uses Curr / Previous Colors *", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -407,6 +448,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("* Uses Curr / Previous Colors *", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuPrintEnterHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuPrintEnterHeading.MeasureItem
@@ -415,6 +457,7 @@ Partial Public Class Form1
         ' widest measured item, so lengthening it widens the whole menu.
         drawFont = New System.Drawing.Font("*** TEXT Will Remain Until Replaced ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** TEXT Will Remain Until Replaced ***", drawFont)
+        drawFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -426,6 +469,7 @@ Partial Public Class Form1
         drawRectangle = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, drawRectangle)
         e.Graphics.DrawString("*** TEXT Will Remain Until Replaced ***", drawFont, Brushes.Red, drawRectangle)
+        drawFont.Dispose()
     End Sub
 
 End Class
