@@ -16,6 +16,7 @@ Partial Public Class Form1
         ' menu is measured it holds only the size of the last item measured, so it can't be read
         ' as the size of any one row.
         controlsSize = e.Graphics.MeasureString("*** MOVE MOUSE TO PRINT ***", f)
+        f.Dispose()
         ' CInt rounds to the nearest whole pixel, with halves going to even. A measured 13.6 by
         ' 187.4 becomes a row 14 high and 187 wide.
         e.ItemHeight = CInt(controlsSize.Height)
@@ -39,11 +40,13 @@ Partial Public Class Form1
         ' This string must match the one in the MeasureItem above character for character,
         ' including spaces. Otherwise the row is sized for different text than it shows.
         e.Graphics.DrawString("*** MOVE MOUSE TO PRINT ***", f, Brushes.Red, backBrsh)
+        f.Dispose()
     End Sub
 
     Private Sub mnuPrintDrawHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuPrintDrawHeading.MeasureItem
         Dim f As New Font("*** MAKE YOUR OWN BRUSHES ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** MAKE YOUR OWN BRUSHES ***", f)
+        f.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -53,11 +56,13 @@ Partial Public Class Form1
         Dim backBrsh As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh)
         e.Graphics.DrawString("*** MAKE YOUR OWN BRUSHES ***", f, Brushes.Red, backBrsh)
+        f.Dispose()
     End Sub
 
     Private Sub mnuPrintFontHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuPrintFontHeading.MeasureItem
         Dim f As New Font("*** CALLS STANDARD FONT FORMS ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** CALLS STANDARD FONT FORMS ***", f)
+        f.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -67,11 +72,13 @@ Partial Public Class Form1
         Dim backBrsh As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh)
         e.Graphics.DrawString("*** CALLS STANDARD FONT FORMS ***", f, Brushes.Red, backBrsh)
+        f.Dispose()
     End Sub
 
     Private Sub mnuPrintWidthHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuPrintWidthHeading.MeasureItem
         Dim f As New Font("*** CHANGE PEN WIDTH FIRST ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** CHANGE PEN WIDTH FIRST ***", f)
+        f.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -81,6 +88,7 @@ Partial Public Class Form1
         Dim backBrsh As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh)
         e.Graphics.DrawString("*** CHANGE PEN WIDTH FIRST ***", f, Brushes.Red, backBrsh)
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -103,6 +111,7 @@ Partial Public Class Form1
     Private Sub mnuFillTot1Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFillTot1Heading.MeasureItem
         Dim TDfont2 As New Font(" ***  Screen and BackGround Are ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString(" ***  Screen and BackGround Are ***", TDfont2)
+        TDfont2.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -112,6 +121,7 @@ Partial Public Class Form1
         Dim backBrsh1 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh1)
         e.Graphics.DrawString(" ***  Screen and BackGround Are ***", TDfont2, Brushes.Red, backBrsh1)
+        TDfont2.Dispose()
     End Sub
 
     ''' <summary>
@@ -121,6 +131,7 @@ Partial Public Class Form1
     Private Sub mnuFillTot2Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFillTot2Heading.MeasureItem
         Dim TDfont4 As New Font("** Changed To The  Current Color**", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("** Changed To The  Current Color**", TDfont4)
+        TDfont4.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -130,6 +141,7 @@ Partial Public Class Form1
         Dim backBrsh3 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh3)
         e.Graphics.DrawString("** Changed To The  Current Color**", TDfont4, Brushes.Red, backBrsh3)
+        TDfont4.Dispose()
     End Sub
 
     ''' <summary>
@@ -139,6 +151,7 @@ Partial Public Class Form1
     Private Sub mnuFillTot3Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFillTot3Heading.MeasureItem
         Dim TDfont5 As New Font(" * CLICK  Anywhere On The Screen*", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString(" * CLICK  Anywhere On The Screen*", TDfont5)
+        TDfont5.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -148,6 +161,7 @@ Partial Public Class Form1
         Dim backBrsh4 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh4)
         e.Graphics.DrawString(" * CLICK  Anywhere On The Screen*", TDfont5, Brushes.Red, backBrsh4)
+        TDfont5.Dispose()
     End Sub
 
     Private Sub mnuFillSome2Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFillSome2Heading.MeasureItem
@@ -155,6 +169,7 @@ Partial Public Class Form1
         ' clipping it.
         Dim TDfont2 As New Font("  ** Change Color Clicked To Current Colpr**", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("  ** Change Color Clicked To Current Colpr**", TDfont2)
+        TDfont2.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -164,11 +179,13 @@ Partial Public Class Form1
         Dim backBrsh1 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh1)
         e.Graphics.DrawString("  ** Change Color Clicked To Current Colpr**", TDfont2, Brushes.Red, backBrsh1)
+        TDfont2.Dispose()
     End Sub
 
     Private Sub mnuFillPath1Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFillPath1Heading.MeasureItem
         Dim TDfont2 As New Font("*** Trace Path To Fill With Current Color ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** Trace Path To Fill With Current Color ***", TDfont2)
+        TDfont2.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -178,6 +195,7 @@ Partial Public Class Form1
         Dim backBrsh1 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh1)
         e.Graphics.DrawString("*** Trace Path To Fill With Current Color ***", TDfont2, Brushes.Red, backBrsh1)
+        TDfont2.Dispose()
     End Sub
 
     Private Sub mnuFillPath2Heading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFillPath2Heading.MeasureItem
@@ -185,6 +203,7 @@ Partial Public Class Form1
         ' toward the middle of the band, so removing the spaces narrows this row.
         Dim TDfont3 As New Font("                 ** Fill Closed Area**", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("                 ** Fill Closed Area**", TDfont3)
+        TDfont3.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -194,11 +213,13 @@ Partial Public Class Form1
         Dim backBrsh2 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh2)
         e.Graphics.DrawString("                 ** Fill Closed Area**", TDfont3, Brushes.Red, backBrsh2)
+        TDfont3.Dispose()
     End Sub
 
     Private Sub mnuEditAlterHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditAlterHeading.MeasureItem
         Dim TDfont5 As New Font("***ALTER/SHOW HOLD AREA IMAGE***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***ALTER/SHOW HOLD AREA IMAGE***", TDfont5)
+        TDfont5.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -208,11 +229,13 @@ Partial Public Class Form1
         Dim backBrsh4 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh4)
         e.Graphics.DrawString("***ALTER/SHOW HOLD AREA IMAGE***", TDfont5, Brushes.Red, backBrsh4)
+        TDfont5.Dispose()
     End Sub
 
     Private Sub mnuEditSpinHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditSpinHeading.MeasureItem
         Dim TDfont9 As New Font("*** For Precise Positioning ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** For Precise Positioning ***", TDfont9)
+        TDfont9.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -222,11 +245,13 @@ Partial Public Class Form1
         Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
         e.Graphics.DrawString("*** For Precise Positioning ***", TDfont9, Brushes.Red, backBrsh8)
+        TDfont9.Dispose()
     End Sub
 
     Private Sub mnuEditSpinHeading2_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditSpinHeading2.MeasureItem
         Dim TDfont9 As New Font("*** SPINS Just For Fun ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("*** SPINS Just For Fun ***", TDfont9)
+        TDfont9.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -236,6 +261,7 @@ Partial Public Class Form1
         Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
         e.Graphics.DrawString("*** SPINS Just For Fun ***", TDfont9, Brushes.Red, backBrsh8)
+        TDfont9.Dispose()
     End Sub
 
     ''' <summary>
@@ -244,6 +270,7 @@ Partial Public Class Form1
     Private Sub mnuTraceHeading1_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuTraceHeading1.MeasureItem
         Dim TDfont6 As New Font("***SCREEN BECOMES TRANSPARENT AND***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***SCREEN BECOMES TRANSPARENT AND***", TDfont6)
+        TDfont6.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -253,6 +280,7 @@ Partial Public Class Form1
         Dim backBrsh5 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh5)
         e.Graphics.DrawString("***SCREEN BECOMES TRANSPARENT AND***", TDfont6, Brushes.Red, backBrsh5)
+        TDfont6.Dispose()
     End Sub
 
     ''' <summary>
@@ -262,6 +290,7 @@ Partial Public Class Form1
     Private Sub mnuTraceHeading2_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuTraceHeading2.MeasureItem
         Dim TDfont7 As New Font("   **PICTURE BENEATH CAN BE TRACED**", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("   **PICTURE BENEATH CAN BE TRACED**", TDfont7)
+        TDfont7.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -271,6 +300,7 @@ Partial Public Class Form1
         Dim backBrsh6 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh6)
         e.Graphics.DrawString("   **PICTURE BENEATH CAN BE TRACED**", TDfont7, Brushes.Red, backBrsh6)
+        TDfont7.Dispose()
     End Sub
 
     Private Sub mnuTraceHeading3_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuTraceHeading3.MeasureItem
@@ -278,6 +308,7 @@ Partial Public Class Form1
         ' trace menu.
         Dim TDfont8 As New Font("***USE TO OBTAIN ACCESS TO TRACE IMAGE***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***USE TO OBTAIN ACCESS TO TRACE IMAGE***", TDfont8)
+        TDfont8.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -287,11 +318,13 @@ Partial Public Class Form1
         Dim backBrsh7 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh7)
         e.Graphics.DrawString("***USE TO OBTAIN ACCESS TO TRACE IMAGE***", TDfont8, Brushes.Red, backBrsh7)
+        TDfont8.Dispose()
     End Sub
 
     Private Sub mnuTraceHeading32_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuTraceHeading32.MeasureItem
         Dim TDfont89 As New Font("**CHANGE IMAGE SEEN BEHIND TRACE IMAGE**", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("**CHANGE IMAGE SEEN BEHIND TRACE IMAGE**", TDfont89)
+        TDfont89.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -301,6 +334,7 @@ Partial Public Class Form1
         Dim backBrsh89 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh89)
         e.Graphics.DrawString("**CHANGE IMAGE SEEN BEHIND TRACE IMAGE**", TDfont89, Brushes.Red, backBrsh89)
+        TDfont89.Dispose()
     End Sub
 
     Private Sub mnuTraceHeading4_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuTraceHeading4.MeasureItem
@@ -308,6 +342,7 @@ Partial Public Class Form1
         ' row and spread the words across it.
         Dim TDfont89 As New Font("**RETURN    TO   REGULAR   SCREEN   DRAWING**", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("**RETURN    TO   REGULAR   SCREEN   DRAWING**", TDfont89)
+        TDfont89.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -317,11 +352,13 @@ Partial Public Class Form1
         Dim backBrsh89 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh89)
         e.Graphics.DrawString("**RETURN    TO   REGULAR   SCREEN   DRAWING**", TDfont89, Brushes.Red, backBrsh89)
+        TDfont89.Dispose()
     End Sub
 
     Private Sub mnuPicSeeThroughHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuPicSeeThroughHeading.MeasureItem
         Dim TDfont89 As New Font("***ADJUST OPACITY FOR TRACING***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("***ADJUST OPACITY FOR TRACING***", TDfont89)
+        TDfont89.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -331,6 +368,7 @@ Partial Public Class Form1
         Dim backBrsh89 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh89)
         e.Graphics.DrawString("***ADJUST OPACITY FOR TRACING***", TDfont89, Brushes.Red, backBrsh89)
+        TDfont89.Dispose()
     End Sub
     ''' <summary>
     ''' The order of handlers in the file doesn't matter. The menu raises MeasureItem for a row
@@ -343,12 +381,14 @@ Partial Public Class Form1
         Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
         e.Graphics.DrawString("         *** Select Image To Change ***", TDfont9, Brushes.Red, backBrsh8)
+        TDfont9.Dispose()
 
     End Sub
 
     Private Sub mnuEditSelectAreaHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditSelectAreaHeading.MeasureItem
         Dim TDfont9 As New Font("         *** Select Image To Change ***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("         *** Select Image To Change ***", TDfont9)
+        TDfont9.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
 
@@ -359,6 +399,7 @@ Partial Public Class Form1
         ' DrawItem below.
         Dim TDfont9 As New Font("         *** BLUR The Focus of the Image***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("         *** BLUR The Focus of the Image***", TDfont9)
+        TDfont9.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
 
@@ -369,6 +410,7 @@ Partial Public Class Form1
         Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
         e.Graphics.DrawString("         *** BLUR The Focus of the Image***", TDfont9, Brushes.Red, backBrsh8)
+        TDfont9.Dispose()
 
     End Sub
 
@@ -381,12 +423,14 @@ Partial Public Class Form1
         Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
         e.Graphics.DrawString("         *** Brighten / Darken the Image***", TDfont9, Brushes.Red, backBrsh8)
+        TDfont9.Dispose()
 
     End Sub
 
     Private Sub mnuEffectsBrightHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEffectsBrightHeading.MeasureItem
         Dim TDfont9 As New Font("         *** Brighten / Darken the Image***", 8, FontStyle.Bold)
         controlsSize = e.Graphics.MeasureString("         *** Brighten / Darken the Image***", TDfont9)
+        TDfont9.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
 
