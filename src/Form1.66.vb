@@ -21,6 +21,7 @@ Partial Public Class Form1
         ' controlsSize is a shared field that each MeasureItem overwrites, so it holds only the
         ' last header measured.
         controlsSize = e.Graphics.MeasureString("DRAW ", mnuFont)
+        mnuFont.Dispose()
         e.ItemHeight = CInt(controlsSize.Height)
         e.ItemWidth = CInt(controlsSize.Width)
     End Sub
@@ -55,6 +56,7 @@ Partial Public Class Form1
         ' The hot-key letter is drawn in the same rectangle as the word, so it lands exactly on
         ' top of the first black letter and hides it in red.
         e.Graphics.DrawString("D", DrawItems, Brushes.Red, rec)
+        DrawItems.Dispose()
     End Sub
     Private Sub mnuPainting_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuPainting.MeasureItem
         Dim mnuFont As New Font("PAINT", 8, FontStyle.Italic)
