@@ -404,6 +404,7 @@ Partial Public Class Form1
         e.Graphics.DrawString("Effects", MyFont, Brushes.Black, drawrect)
         ' The red "E" is drawn in the same rectangle and font, over the first letter of "Effects".
         e.Graphics.DrawString("E", MyFont, Brushes.Red, drawrect)
+        MyFont.Dispose()
     End Sub
 
     Private Sub mnuEdit2_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEdit2.MeasureItem
