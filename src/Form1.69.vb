@@ -32,6 +32,7 @@ Partial Public Class Form1
         Dim RectangleBounds As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(Brushes.LightYellow, RectangleBounds)
         e.Graphics.DrawString(Stng, drawFont, Brushes.Red, RectangleBounds)
+        drawFont.Dispose()
     End Sub
 
     Private Sub mnuCrulerHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuCrulerHeading.MeasureItem
