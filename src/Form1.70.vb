@@ -265,8 +265,8 @@ New Rectangle(0, 0, my_bm.Width, my_bm.Height)
         Dim color_matrix As Object = New Imaging.ColorMatrix()
         Dim Trans As Integer
 
-        ' Softness maps inversely to the alpha factor: 200 gives 55, 0 gives 250 after clamping,
-        ' and 255 gives 1. The factor is kept between 1 and 250.
+        ' Softness maps inversely to the alpha level: 200 gives 55, 0 gives 250 after clamping,
+        ' and 255 gives 1. The level is kept between 1 and 250 and applied as a fraction of 255.
         Trans = Math.Abs(ColorSoftValue - 255)
         If Trans = 0 Then
             Trans = 1
@@ -275,7 +275,7 @@ New Rectangle(0, 0, my_bm.Width, my_bm.Height)
             Trans = 250
         End If
 
-        color_matrix.Matrix33 = Trans
+        color_matrix.Matrix33 = Trans / 255.0F
         img_attr.SetColorMatrix(color_matrix)
 
         G99 = GetGRaphicsObject(CopyHold)
@@ -310,6 +310,7 @@ New Rectangle(0, 0, my_bm.Width, my_bm.Height)
         CopyHold.Width = width1
         CopyHold.Height = height1
 
+        G99.Dispose()
         G99 = GetGRaphicsObject(CopyHold)
 
         G99.DrawImage(my_bm2, rc2)
