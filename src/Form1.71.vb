@@ -562,6 +562,7 @@ jumpHere:
         'Draw the item
         e.Graphics.FillRectangle(Brushes.LightYellow, itemBkgndBrush)
         e.Graphics.DrawString("** TEXTURED DRAWING  TOOLS **", HeadingFont, Brushes.Red, itemBkgndBrush)
+        HeadingFont.Dispose()
 
     End Sub
     Private Sub mnuDrawHeading2_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawHeading2.MeasureItem
@@ -570,6 +571,7 @@ jumpHere:
         Dim HeadingFont As New Font("** TEXTURED DRAWING  TOOLS **", 8, FontStyle.Bold)
         'How Long In Characters & Height Are The Strings?....
         controlsSize = e.Graphics.MeasureString("** TEXTURED DRAWING  TOOLS **", HeadingFont)
+        HeadingFont.Dispose()
         'Set Height
         e.ItemHeight = controlsSize.Height
         'Set Width
@@ -587,6 +589,7 @@ jumpHere:
         'Draw the item
         e.Graphics.FillRectangle(Brushes.LightYellow, itemBkgndBrush)
         e.Graphics.DrawString("** SPECIALIZED DRAWING TOOLS **", HeadingFont, Brushes.Red, itemBkgndBrush)
+        HeadingFont.Dispose()
 
     End Sub
     Private Sub mnuDrawHeadingSpecialized_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawHeadingSpecialized.MeasureItem
@@ -594,6 +597,7 @@ jumpHere:
         Dim HeadingFont As New Font("** SPECIALIZED DRAWING TOOLS **", 8, FontStyle.Bold)
         'How Long In Characters & Height Are The Strings?....
         controlsSize = e.Graphics.MeasureString("** SPECIALIZED DRAWING TOOLS **", HeadingFont)
+        HeadingFont.Dispose()
         'Set Height
         e.ItemHeight = controlsSize.Height
         'Set Width
