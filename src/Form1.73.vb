@@ -396,6 +396,7 @@ Partial Public Class Form1
 		' Drawing into the item bounds clips the label to the height and width that MeasureItem
 		' reported.
 		e.Graphics.DrawString("  * ^ TRANSPARENCY *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	''' <summary>
@@ -408,6 +409,7 @@ Partial Public Class Form1
 		' controlsSize is a form field, so every heading measurement overwrites it. Only the most
 		' recent measurement is held there.
 		controlsSize = e.Graphics.MeasureString("  * ^ TRANSPARENCY *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
@@ -420,11 +422,13 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString("* FOR MORE TEXTURE *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	Private Sub mnuDrawHeading2Oil2_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawHeading2Oil2.MeasureItem
 		Dim toFont As Font = New Font("* FOR MORE TEXTURE *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString("* FOR MORE TEXTURE *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
@@ -439,11 +443,13 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString("             *APPEARANCE *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	Private Sub mnuDrawHeading3Oil2_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawHeading3Oil2.MeasureItem
 		Dim toFont As Font = New Font("             *APPEARANCE *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString("             *APPEARANCE *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
@@ -461,12 +467,14 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString("  * ^ TRANSPARENCY *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	
 	Private Sub mnuDrawOilHeading1_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawOilHeading1.MeasureItem
 		Dim toFont As Font = New Font("  * ^ TRANSPARENCY *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString("  * ^ TRANSPARENCY *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 		
@@ -479,11 +487,13 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString("* FOR MORE TEXTURE *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	Private Sub mnuDrawOilHeading2_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawOilHeading2.MeasureItem
 		Dim toFont As Font = New Font("* FOR MORE TEXTURE *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString("* FOR MORE TEXTURE *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
@@ -496,11 +506,13 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString("             *APPEARANCE *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	Private Sub mnuDrawOilHeading3_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawOilHeading3.MeasureItem
 		Dim toFont As Font = New Font("             *APPEARANCE *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString("             *APPEARANCE *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
@@ -513,11 +525,13 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString("* LESS TRANSPARENCY *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	Private Sub mnuDrawOilHeading4_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawOilHeading4.MeasureItem
 		Dim toFont As Font = New Font("* LESS TRANSPARENCY *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString("* LESS TRANSPARENCY *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
@@ -530,11 +544,13 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString(" * FOR MORE SPARKLE *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	Private Sub mnuDrawOilHeading5_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawOilHeading5.MeasureItem
 		Dim toFont As Font = New Font(" * FOR MORE SPARKLE *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString(" * FOR MORE SPARKLE *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
@@ -547,11 +563,13 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString("* LESS TRANSPARENCY *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	Private Sub mnuDrawHeading4Oil2_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawHeading4Oil2.MeasureItem
 		Dim toFont As Font = New Font("* LESS TRANSPARENCY *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString("* LESS TRANSPARENCY *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
@@ -564,11 +582,13 @@ Partial Public Class Form1
 		
 		
 		e.Graphics.DrawString(" * FOR MORE SPARKLE *", myFont, Brushes.Red, oItemBounds)
+		myFont.Dispose()
 		
 	End Sub
 	Private Sub mnuDrawHeading5Oil2_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDrawHeading5Oil2.MeasureItem
 		Dim toFont As Font = New Font(" * FOR MORE SPARKLE *", 8, FontStyle.Bold)
 		controlsSize = e.Graphics.MeasureString(" * FOR MORE SPARKLE *", toFont)
+		toFont.Dispose()
 		e.ItemHeight = CInt(controlsSize.Height)
 		e.ItemWidth = CInt(controlsSize.Width)
 	End Sub
