@@ -42,7 +42,9 @@ Partial Public Class Form1
             If PathColor > 4 Then PathColor = 0
             P.Width = 3
             P.DashStyle = Drawing2D.DashStyle.DashDotDot
-            picDrawOn.CreateGraphics.DrawEllipse(P, Xdown, Ydown, xx - Xdown, yy - Ydown)
+            Dim gEllipse As Drawing.Graphics = picDrawOn.CreateGraphics
+            gEllipse.DrawEllipse(P, Xdown, Ydown, xx - Xdown, yy - Ydown)
+            gEllipse.Dispose()
 
             PXdown = Xdown
             PYdown = Ydown
@@ -93,6 +95,9 @@ Partial Public Class Form1
             ' keeps the picture's coordinates and LeftX and TopY still locate it.
             gClip.SetClip(gp)
             gClip.DrawImage(picCurrent.Image, 0, 0)
+            gClip.Dispose()
+            gg.Dispose()
+            bmpSave.Dispose()
             holdCurrentBitMap.Image = Hold
             holdCurrentBitMap.Refresh()
 
@@ -121,12 +126,19 @@ Partial Public Class Form1
             bmp = New Bitmap(holdCurrentBitMap.Image)
 
 
-            CloneRect = New RectangleF(LeftX, TopY, width1, height1)
+            CloneRect = New RectangleF(Math.Min(Xdown, xx), Math.Min(Ydown, yy), width1, height1)
 
             cloneFormat = bmp.PixelFormat
-            ' Clone throws if CloneRect reaches outside bmp. With On Error Resume Next,
-            ' cloneBitmap then keeps its earlier value.
+            ' Clone throws if CloneRect reaches outside bmp. The copy is then abandoned so
+            ' the earlier cloneBitmap is not used.
+            Err.Clear()
             cloneBitmap = bmp.Clone(CloneRect, cloneFormat)
+            If Err.Number <> 0 Then
+                bmp.Dispose()
+                Hold.Dispose()
+                picDrawOn.Refresh()
+                Exit Sub
+            End If
 
             bmp.Dispose()
             Hold.Dispose()
@@ -189,6 +201,7 @@ Partial Public Class Form1
         vnrectText = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.FillRectangle(System.Drawing.Brushes.LightYellow, vnrectText)
         e.Graphics.DrawString("***  EXIT REPEATING FUNCTIONS ***", MyFont, System.Drawing.Brushes.Red, vnrectText)
+        MyFont.Dispose()
     End Sub
 
     Private Sub mnuEditResumeHdg_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditResumeHdg.MeasureItem
@@ -336,7 +349,7 @@ Partial Public Class Form1
         mnuDrawBlendTaper1.DefaultItem = True
         mnuDrawTaperedLines.DefaultItem = True
         mnuThingsTaperedBlend.DefaultItem = True
-        mnuThingsTaperedBlendSlow.DefaultItem = True
+        mnuThingsTaperedBlendMedium.DefaultItem = True
         mnuThingsTaperedBlendMedium.Checked = True
         LastMenu = 2
         LastFunction = 25
@@ -355,7 +368,7 @@ Partial Public Class Form1
         mnuDrawBlendTaper1.DefaultItem = True
         mnuDrawTaperedLines.DefaultItem = True
         mnuThingsTaperedBlend.DefaultItem = True
-        mnuThingsTaperedBlendSlow.DefaultItem = True
+        mnuThingsTaperedBlendFast.DefaultItem = True
         mnuThingsTaperedBlendFast.Checked = True
         LastMenu = 2
         LastFunction = 26
