@@ -13,6 +13,7 @@ Partial Public Class Form1
         ' The bitmap's own Graphics is replaced on the next line, so drawing goes to CopyHold.
         Dim bm As New Bitmap(CopyHold.Image)
         Dim gra As Graphics = Graphics.FromImage(bm)
+        gra.Dispose()
         gra = GetGRaphicsObject(CopyHold)
         ' The rectangle takes CopyHold's size before the 10% growth below, so the image is drawn
         ' at the old size. For example, 200 px wide becomes a 220 px box.
@@ -20,6 +21,7 @@ Partial Public Class Form1
         CopyHold.Width = Int(bm.Width * 1.1)
         CopyHold.Height = Int(bm.Height * 1.1)
         gra.DrawImage(bm, rec)
+        gra.Dispose()
         bm.Dispose()
         CopyHold.Refresh()
 
@@ -319,6 +321,7 @@ SkipVal:
 
             Dim bm As Bitmap = New Bitmap(picDrawOn.Image)
             Dim col As Color = bm.GetPixel(xx, yy)
+            bm.Dispose()
             ' Low alpha of 20 so the picked-up colour blends into what it is drawn over.
             PenColor = System.Drawing.Color.FromArgb(20, col)
             PrevColor = PenColor
@@ -405,7 +408,7 @@ SkipVal:
                         Else
                         End If
 
-                    Else
+                    ElseIf Not HorizontalLines Then
                         RightPush = False
                         LeftPush = False
                         UpPush = True
@@ -587,11 +590,15 @@ SkipVal:
             xmod = CopyHold.Width / 2
             ymod = CopyHold.Height / 2
             rotatePoint = New PointF(Xdown + xmod, Ydown + ymod)
-            picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, Xdown, Ydown)
+            Dim gr As Graphics = picDrawOn.CreateGraphics
+            gr.DrawImage(CopyHold.Image, Xdown, Ydown)
+            gr.Dispose()
             ' Refresh repaints the box and wipes what CreateGraphics drew, so the image is drawn
             ' again afterwards.
             picDrawOn.Refresh()
-            picDrawOn.CreateGraphics.DrawImage(CopyHold.Image, Xdown, Ydown)
+            gr = picDrawOn.CreateGraphics
+            gr.DrawImage(CopyHold.Image, Xdown, Ydown)
+            gr.Dispose()
         End If
 
     End Sub

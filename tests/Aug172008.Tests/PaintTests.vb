@@ -138,11 +138,12 @@ Public Class PaintTests
             Assert.True(Blue(Ink(f, 400, 500)) > 3000)
             Paint(f, f.mnuPaintingSoftSquare, 600)
             Assert.True(Blue(Ink(f, 560, 640)) > 3000)
-            ' Smudging below the oil paint pulls its red down onto the blank canvas.
+            ' Smudging to the right towards the oil paint picks up its red ahead of the stroke and
+            ' lays it on the blank canvas before the paint.
             f.mnuPaintSmudge.PerformClick()
-            Dim Before = Red(Ink(f, 185, 230, 500, 780))
-            Drag(f, 500, 205, 780, 205)
-            Assert.True(Red(Ink(f, 185, 230, 500, 780)) > Before + 100)
+            Dim Before = Red(Ink(f, 100, 200, 300, 470))
+            Drag(f, 300, 125, 520, 125)
+            Assert.True(Red(Ink(f, 100, 200, 300, 470)) > Before + 100)
         Finally
             f.Dispose()
         End Try
