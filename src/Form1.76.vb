@@ -262,7 +262,7 @@ Partial Public Class Form1
 
             ' Writes the current settings back to the mode's slot, so the menu handler restores
             ' them the next time the mode is picked.
-            If MyDecorationsI = True Then
+            If MyDecorationsI = True And MyDecorationsII = False Then
                 LDHDCC = PenColor
                 LDHDPC = PrevColor
                 LDHDI = CurrentWidthIndex
@@ -431,8 +431,8 @@ Label1:
     Private Sub mnuThingsDecorationsII_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuThingsDecorationsII.Click
 
         ' Called first so that the slot-2 values and MyDecorationsII set below overwrite what it
-        ' loads. MyDecorationsI stays True from that call, so in this mode MM_CircleOfLines writes
-        ' the settings to both the LDHD and LDHD2 slots.
+        ' loads. MyDecorationsI stays True from that call, but in this mode MM_CircleOfLines writes
+        ' the settings to the LDHD2 slot only.
         mnuThingsDecorations_Click(sender, e)
         mnuThingsDecorations.DefaultItem = False
         mnuThingsDecorations.Checked = False
