@@ -200,9 +200,8 @@ Partial Public Class Form1
                         Dim Temp As Int32
                         If ColorSoftValue > 36 Then
                             Temp = 36
-                        End If
                         ' Clouds never draw with an alpha below 12.
-                        If Not MySoftBrush And ColorSoftValue < 12 Then
+                        ElseIf Not MySoftBrush And ColorSoftValue < 12 Then
                             Temp = 12
                         Else
                             Temp = ColorSoftValue
