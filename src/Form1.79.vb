@@ -42,6 +42,7 @@ Partial Public Class Form1
                 ElseIf MySolidStars Then
                     Dim PthGrBrush As New SolidBrush(PenColor)
                     G.FillPath(PthGrBrush, MyTracePath)
+                    PthGrBrush.Dispose()
                 Else
                     Dim PthGrBrush As New PathGradientBrush(MyTracePath)
                     If MyMultiStars And Not MyTwoColorStars Then
@@ -157,12 +158,16 @@ Partial Public Class Form1
                 SetHeartsPath()
                 P.Color = PrevColor
                 P.Width = FrameHearts
-                picDrawOn.CreateGraphics.DrawPath(P, MyTracePath)
+                Dim Gv As Graphics = picDrawOn.CreateGraphics
+                Gv.DrawPath(P, MyTracePath)
                 If MySolidStars Then
                     Dim PthGrBrush2 As New SolidBrush(PenColor)
-                    picDrawOn.CreateGraphics.FillPath(PthGrBrush2, MyTracePath)
+                    Gv.FillPath(PthGrBrush2, MyTracePath)
+                    PthGrBrush2.Dispose()
                 End If
                 Dim PthGrBrush As New PathGradientBrush(MyTracePath)
+                PthGrBrush.Dispose()
+                Gv.Dispose()
             End If
         End If
 	End Sub
@@ -207,7 +212,9 @@ Partial Public Class Form1
                 picDrawOn.Refresh()
                 ' Tension 0.7 rounds the curve between points. Refresh above clears the previous
                 ' frame first.
-                picDrawOn.CreateGraphics.DrawCurve(P, pp, 0.7)
+                Dim Gb As Graphics = picDrawOn.CreateGraphics
+                Gb.DrawCurve(P, pp, 0.7)
+                Gb.Dispose()
             End If
         End If
 	End Sub
