@@ -35,17 +35,17 @@ Partial Public Class Form1
             P.LineJoin = LineJoin.Round
             P.StartCap = LineCap.Round
             P.EndCap = LineCap.Round
-            ' The current width, colours and transparency are saved into the LHC fields. With
+            ' The current width, colours and transparency are saved into the LBH fields. With
             ' ColorFade on, the fade values are saved instead.
-            LHCW = PenWidth
-            LHCI = CurrentWidthIndex
-            LHCCC = PenColor
-            LHCPC = PrevColor
-            LHCT = ColorSoftValue
+            LBHW = PenWidth
+            LBHI = CurrentWidthIndex
+            LBHCC = PenColor
+            LBHPC = PrevColor
+            LBHT = ColorSoftValue
             If ColorFade Then
-                LHCT = ColorFadeTrans
-                LHCCC = ColorFadeColor
-                LHCPC = ColorFadePrevious
+                LBHT = ColorFadeTrans
+                LBHCC = ColorFadeColor
+                LBHPC = ColorFadePrevious
             End If
 
             ' Every offset scales with PenWidth. With PenWidth 100 the side points sit at (±25,
@@ -117,6 +117,7 @@ REMOVEMe1:
                 newColor = Color.FromArgb(ColorSoftValue, PrevColor)
                 fillBrush = New SolidBrush(newColor)
                 G.FillClosedCurve(fillBrush, heartPoints, fillStyle, tension)
+                fillBrush.Dispose()
             Next I
             ' Unless solid mode is set, a gradient is laid over the base fill. Its path joins the
             ' same nine points with straight lines, so the gradient covers the polygon inside the
@@ -210,7 +211,9 @@ REMOVE22222:
             If MyClosedCurves = False Then SetHeartsPath()
             P.Color = PrevColor
             P.Width = 5
-            picDrawOn.CreateGraphics.DrawPath(P, MyTracePath)
+            Using picGraphics As Graphics = picDrawOn.CreateGraphics
+                picGraphics.DrawPath(P, MyTracePath)
+            End Using
             picDrawOn.Refresh()
 
             Dim MyScreenDrawing As Bitmap = picCurrent.Image.Clone
@@ -225,6 +228,7 @@ REMOVE22222:
             clipGraphics.Clear(Color.FromArgb(0, 0, 0, 0))
             clipGraphics.SetClip(MyTracePath)
             clipGraphics.DrawImage(picCurrent.Image, 0, 0)
+            clipGraphics.Dispose()
             holdCurrentBitMap.Image = bm
             holdCurrentBitMap.Refresh()
 
@@ -237,6 +241,7 @@ REMOVE22222:
             If MyClosedCurves = False Then FromPathCopy = True
             mnuEditMove_Click(sender, e)
 
+            MyScreenDrawingGRAPHICS.Dispose()
             MyScreenDrawing.Dispose()
             bm.Dispose()
 
