@@ -117,7 +117,9 @@ Partial Public Class Form1
                 If MyClosedCurves = True Then
                     ' CCtension is the cardinal-spline tension: 0 draws straight segments between
                     ' points, and larger values bend the curve more.
-                    picDrawOn.CreateGraphics.DrawClosedCurve(Ppp, SelPoint, CCtension, System.Drawing.Drawing2D.FillMode.Alternate)
+                    Dim gr As Graphics = picDrawOn.CreateGraphics
+                    gr.DrawClosedCurve(Ppp, SelPoint, CCtension, System.Drawing.Drawing2D.FillMode.Alternate)
+                    gr.Dispose()
                 End If
                 If MyOpenCurves = True Then
                     P.Width = PenWidth
