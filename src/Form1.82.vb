@@ -32,6 +32,7 @@ Partial Public Class Form1
                 End If
 
                 Dim MyPen As New Pen(PenColor, PenWidth)
+                Dim CurveGraphics As Graphics = picDrawOn.CreateGraphics()
                 Dim MyFillMode As Drawing2D.FillMode
 
                 Dim MypathBrush2 As Drawing2D.PathGradientBrush
@@ -40,7 +41,7 @@ Partial Public Class Form1
 
                     ' CCtension sets how far the curve bends between points. At 0 the points are
                     ' joined by straight lines.
-                    picDrawOn.CreateGraphics.DrawCurve(MyPen, SelPoint, CCtension)
+                    CurveGraphics.DrawCurve(MyPen, SelPoint, CCtension)
 
                     If CCoutline32 = True Then
 
@@ -50,7 +51,7 @@ Partial Public Class Form1
                         P.Width = PenWidth
                         P.Color = PenColor
                         SetEnds()
-                        picDrawOn.CreateGraphics.DrawCurve(P, SelPoint, CCtension)
+                        CurveGraphics.DrawCurve(P, SelPoint, CCtension)
 
                     End If
 
@@ -66,10 +67,10 @@ Partial Public Class Form1
                         MyTracePath.CloseFigure()
                         ' FillClosedCurve joins the last point to the first, so an open curve in
                         ' this style is filled as a closed shape.
-                        picDrawOn.CreateGraphics.FillClosedCurve(myBrush, SelPoint, MyFillMode, CCtension)
+                        CurveGraphics.FillClosedCurve(myBrush, SelPoint, MyFillMode, CCtension)
                         myBrush.Dispose()
                         MyPen.Color = PrevColor
-                        picDrawOn.CreateGraphics.DrawClosedCurve(MyPen, SelPoint, CCtension, Drawing2D.FillMode.Alternate)
+                        CurveGraphics.DrawClosedCurve(MyPen, SelPoint, CCtension, Drawing2D.FillMode.Alternate)
 
                     Else
 
@@ -83,7 +84,7 @@ Partial Public Class Form1
                             Dim myBrush2 As Brush = New SolidBrush(newColor)
                             MyTracePath.CloseFigure()
 
-                            picDrawOn.CreateGraphics.FillClosedCurve(myBrush2, SelPoint, MyFillMode2, CCtension)
+                            CurveGraphics.FillClosedCurve(myBrush2, SelPoint, MyFillMode2, CCtension)
                             myBrush2.Dispose()
 
                         End If
@@ -122,7 +123,7 @@ Partial Public Class Form1
                             MypathBrush2.SurroundColors = MycolorBlend
 
                             MyTracePath.CloseFigure()
-                            picDrawOn.CreateGraphics.FillPath(MypathBrush2, MyTracePath)
+                            CurveGraphics.FillPath(MypathBrush2, MyTracePath)
 
                             MyTracePath.Reset()
                             MypathBrush2.Dispose()
@@ -137,7 +138,7 @@ Partial Public Class Form1
 
                     If CCoutline32 = True Or CopyCurveNow = True Then
 
-                        picDrawOn.CreateGraphics.SmoothingMode = 4
+                        CurveGraphics.SmoothingMode = 4
 
                         MyTracePath.FillMode = Drawing2D.FillMode.Winding
 
@@ -161,7 +162,7 @@ Partial Public Class Form1
                         NumOfPoints = NumberOfPoints
 
                         MyTracePath.AddCurve(SelPoint, CCtension)
-                        picDrawOn.CreateGraphics.DrawClosedCurve(MyPen, SelPoint, CCtension, Drawing2D.FillMode.Alternate)
+                        CurveGraphics.DrawClosedCurve(MyPen, SelPoint, CCtension, Drawing2D.FillMode.Alternate)
 
                     End If
 
@@ -172,10 +173,10 @@ Partial Public Class Form1
                         newColor = (Color.FromArgb(ColorSoftValue, PenColor))
                         Dim myBrush As Brush = New SolidBrush(newColor)
 
-                        picDrawOn.CreateGraphics.FillClosedCurve(myBrush, SelPoint, MyFillMode, CCtension)
+                        CurveGraphics.FillClosedCurve(myBrush, SelPoint, MyFillMode, CCtension)
                         myBrush.Dispose()
                         MyPen.Color = PrevColor
-                        picDrawOn.CreateGraphics.DrawClosedCurve(MyPen, SelPoint, CCtension, Drawing2D.FillMode.Alternate)
+                        CurveGraphics.DrawClosedCurve(MyPen, SelPoint, CCtension, Drawing2D.FillMode.Alternate)
 
                     Else
 
@@ -187,7 +188,7 @@ Partial Public Class Form1
 
                             newColor = (Color.FromArgb(ColorSoftValue, PrevColor))
                             Dim myBrush2 As Brush = New SolidBrush(newColor)
-                            picDrawOn.CreateGraphics.FillClosedCurve(myBrush2, SelPoint, MyFillMode2, CCtension)
+                            CurveGraphics.FillClosedCurve(myBrush2, SelPoint, MyFillMode2, CCtension)
                             myBrush2.Dispose()
 
                         End If
@@ -197,7 +198,7 @@ Partial Public Class Form1
                             Dim i As Integer
                             MypathBrush2 = New Drawing2D.PathGradientBrush(SelPoint)
 
-                            picDrawOn.CreateGraphics.SmoothingMode = 4
+                            CurveGraphics.SmoothingMode = 4
 
                             MyTracePath.FillMode = Drawing2D.FillMode.Winding
 
@@ -226,7 +227,7 @@ Partial Public Class Form1
 
                             MypathBrush2.SurroundColors = MycolorBlend
 
-                            picDrawOn.CreateGraphics.FillPath(MypathBrush2, MyTracePath)
+                            CurveGraphics.FillPath(MypathBrush2, MyTracePath)
                             MypathBrush2.Dispose()
 
                         End If
@@ -238,6 +239,7 @@ Partial Public Class Form1
                     ' This is reached whenever closed-curve mode is off, including right after an
                     ' open curve was drawn above. So the point markers, the undo save and the copy
                     ' step below run only for closed curves.
+                    CurveGraphics.Dispose()
                     Exit Sub
 
                 End If
@@ -256,18 +258,18 @@ Partial Public Class Form1
                     For i As Integer = 0 To NumberOfPoints - 1
 
                         If i = 0 Then
-                            picDrawOn.CreateGraphics.FillRectangle(System.Drawing.Brushes.Yellow, SelPoint(i).X - 3, SelPoint(i).Y - 3, 5, 5)
+                            CurveGraphics.FillRectangle(System.Drawing.Brushes.Yellow, SelPoint(i).X - 3, SelPoint(i).Y - 3, 5, 5)
                         End If
 
                         If i = NumberOfPoints - 1 Then
-                            picDrawOn.CreateGraphics.FillRectangle(System.Drawing.Brushes.LawnGreen, SelPoint(i).X - 3, SelPoint(i).Y - 3, 5, 5)
+                            CurveGraphics.FillRectangle(System.Drawing.Brushes.LawnGreen, SelPoint(i).X - 3, SelPoint(i).Y - 3, 5, 5)
                         End If
 
                         If i <> NumberOfPoints - 1 And i <> 0 Then
-                            picDrawOn.CreateGraphics.FillRectangle(System.Drawing.Brushes.Magenta, SelPoint(i).X - 3, SelPoint(i).Y - 3, 5, 5)
+                            CurveGraphics.FillRectangle(System.Drawing.Brushes.Magenta, SelPoint(i).X - 3, SelPoint(i).Y - 3, 5, 5)
                         End If
 
-                        picDrawOn.CreateGraphics.DrawRectangle(System.Drawing.Pens.Black, SelPoint(i).X - 3, SelPoint(i).Y - 3, 5, 5)
+                        CurveGraphics.DrawRectangle(System.Drawing.Pens.Black, SelPoint(i).X - 3, SelPoint(i).Y - 3, 5, 5)
 
                     Next
 
@@ -282,24 +284,25 @@ Partial Public Class Form1
                             ' it sits above-left of the point rather than centred on it. For a
                             ' point at (100, 50) it covers 97 to 100. The large 5 x 5 square
                             ' covers 97 to 102.
-                            picDrawOn.CreateGraphics.FillRectangle(System.Drawing.Brushes.Yellow, SelPoint(i).X - 3, SelPoint(i).Y - 3, 3, 3)
+                            CurveGraphics.FillRectangle(System.Drawing.Brushes.Yellow, SelPoint(i).X - 3, SelPoint(i).Y - 3, 3, 3)
                         End If
 
                         If i = NumberOfPoints - 1 Then
-                            picDrawOn.CreateGraphics.FillRectangle(System.Drawing.Brushes.LawnGreen, SelPoint(i).X - 3, SelPoint(i).Y - 3, 3, 3)
+                            CurveGraphics.FillRectangle(System.Drawing.Brushes.LawnGreen, SelPoint(i).X - 3, SelPoint(i).Y - 3, 3, 3)
                         End If
 
                         If i <> NumberOfPoints - 1 And i <> 0 Then
-                            picDrawOn.CreateGraphics.FillRectangle(System.Drawing.Brushes.Magenta, SelPoint(i).X - 3, SelPoint(i).Y - 3, 3, 3)
+                            CurveGraphics.FillRectangle(System.Drawing.Brushes.Magenta, SelPoint(i).X - 3, SelPoint(i).Y - 3, 3, 3)
                         End If
 
-                        picDrawOn.CreateGraphics.DrawRectangle(System.Drawing.Pens.Black, SelPoint(i).X - 3, SelPoint(i).Y - 3, 3, 3)
+                        CurveGraphics.DrawRectangle(System.Drawing.Pens.Black, SelPoint(i).X - 3, SelPoint(i).Y - 3, 3, 3)
 
                     Next
 
                 End If
 
                 MyPen.Dispose()
+                CurveGraphics.Dispose()
 
 
             End If
@@ -369,12 +372,14 @@ Partial Public Class Form1
         ' holdCurrentBitMap.Image in place.
         Dim SourceImage As New Bitmap(holdCurrentBitMap.Image)
         Dim currRectangle As New RectangleF(LeftXhearts, TopYhearts, Width, Height)
+        currRectangle.Intersect(New RectangleF(0, 0, SourceImage.Width, SourceImage.Height))
 
         Dim currPixelFormat As Imaging.PixelFormat = SourceImage.PixelFormat
 
-        ' The rectangle must lie inside the image. If Clone fails, On Error Resume Next skips the
-        ' assignment, so cloneBitmap keeps its previous bitmap, and that bitmap is then shown and
-        ' copied.
+        ' The rectangle is trimmed to the image above, since Clone needs it to lie inside the image.
+        ' If Clone still fails, On Error Resume Next skips the assignment, so cloneBitmap keeps its
+        ' previous bitmap, and that bitmap is then shown and copied.
+        Dim oldClone As Image = cloneBitmap
         cloneBitmap = SourceImage.Clone(currRectangle, currPixelFormat)
         SourceImage.Dispose()
 
@@ -389,6 +394,7 @@ Partial Public Class Form1
 
         CopyHold.Image = cloneBitmap
         CopyHold.Refresh()
+        If oldClone IsNot Nothing AndAlso oldClone IsNot cloneBitmap Then oldClone.Dispose()
 
         ' The clipboard gets its own clone, separate from the bitmap that picHold and CopyHold
         ' share. True keeps the data on the clipboard after the program exits.
@@ -577,10 +583,7 @@ Partial Public Class Form1
 
                         Else
 
-                            ' This is reached after any open curve. The refresh, the undo save and
-                            ' the state reset at the end of the method then run only for closed
-                            ' curves.
-                            Exit Sub
+                            ' This is reached after any open curve, which was already drawn above.
 
                         End If
 
