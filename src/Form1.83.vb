@@ -60,12 +60,13 @@ Partial Public Class Form1
         B = New SolidBrush(Color.Red)
         ' Red is painted first so that a translucent pen colour (ColorSoftValue below 255) shows
         ' red through it.
-        picDrawOn.CreateGraphics().FillPath(B, path)
-        BrushType = Drawing2D.FillMode.Winding
+        Dim PG As Graphics = picDrawOn.CreateGraphics()
+        PG.FillPath(B, path)
+        B.Dispose() : BrushType = Drawing2D.FillMode.Winding
         newColor = Color.FromArgb(ColorSoftValue, PenColor)
         TempBrush = New SolidBrush(newColor)
-        picDrawOn.CreateGraphics().FillPath(TempBrush, path)
-        TempBrush.Dispose()
+        PG.FillPath(TempBrush, path)
+        TempBrush.Dispose() : PG.Dispose()
     End Sub
 
     Private Sub mnuShapesButterfly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShapesButterfly.Click
@@ -115,6 +116,7 @@ Partial Public Class Form1
         Dim LastPoint8 As PointF = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
         LastPoint5 = LastPoint8
         path.Reset()
+        LeftX = xx : RightX = xx : TopY = yy : BottomY = yy
         For iii = 1 To 400
 
             TempR = (iii * BrushSizeNumerator) * 3.14159265 / (400)
@@ -126,18 +128,18 @@ Partial Public Class Form1
             If Frame10ON Then P.Width = 3
             If Frame15ON Then P.Width = 5
             If Frame20ON Then P.Width = 10
-            G.DrawLine(P, MoveP.X + xx, MoveP.Y + yy, LastPoint5.X + xpos, LastPoint5.Y + ypos)
+            G.DrawLine(P, CSng(LastPoint5.X + xx), CSng(LastPoint5.Y + yy), CSng(r * Math.Sin(TempR) + xx), CSng(-r * Math.Cos(TempR) + yy))
             MoveP = LastPoint5
             Dim NewPoint5 As PointF = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
             LastPoint5 = NewPoint5
             path.AddLine(MoveP.X + xx, MoveP.Y + yy, LastPoint5.X + xx, LastPoint5.Y + yy)
             NumberOfPoints = NumberOfPoints + 1
-            ' Widens the running bounding box by 5 px past each point. The box starts from the
-            ' values set at the end of the previous click.
+            ' Widens the running bounding box by 5 px past each point. The box starts at the
+            ' click point.
             If ((MoveP.X + xx + 5) > RightX) Then RightX = (MoveP.X + xx + 5)
-            If (xx - MoveP.X) > LeftX Then LeftX = (MoveP.X + xx - (RightX - (MoveP.X + xx)))
+            If ((MoveP.X + xx - 5) < LeftX) Then LeftX = (MoveP.X + xx - 5)
             If ((MoveP.Y + yy + 5) > BottomY) Then BottomY = (MoveP.Y + yy + 5)
-            If (yy - MoveP.Y) > TopY Then TopY = (MoveP.Y + yy - (BottomY - (MoveP.Y + yy)))
+            If ((MoveP.Y + yy - 5) < TopY) Then TopY = (MoveP.Y + yy - 5)
         Next
         Cos1Result.Text = LeftX
         Cos2Result.Text = TopY
@@ -231,16 +233,21 @@ Partial Public Class Form1
         'PARTIAL COPY
         W = Pwidth : H = Pheight
 
-        picDrawOn.CreateGraphics().DrawRectangle(P, LeftX, TopY, Pwidth, Pheight)
+        Dim RectG As Graphics = picDrawOn.CreateGraphics()
+        RectG.DrawRectangle(P, LeftX, TopY, Pwidth, Pheight)
+        RectG.Dispose()
         ' A rectangle that reaches past the image makes Clone throw. On Error Resume Next then
-        ' carries on with the remaining lines.
+        ' carries on, and the missing clone skips the copy.
         Dim CheckPic2 As New Bitmap(picDrawOn.Image)
         Dim cloneRect2 As New RectangleF(LeftX, TopY, W, H)
         Dim format2 As PixelFormat
         format2 = CheckPic2.PixelFormat
         ' The clone keeps the source pixel format.
-        cloneBitmap = CheckPic2.Clone(cloneRect2, format2)
+        Dim NewClone As Bitmap = Nothing
+        NewClone = CheckPic2.Clone(cloneRect2, format2)
         CheckPic2.Dispose()
+        If NewClone Is Nothing Then GoTo NextTry
+        cloneBitmap = NewClone
         picHold.Width = W : picHold.Height = H
         picHold.Image = cloneBitmap
         CopyHold.Width = W : CopyHold.Height = H
