@@ -80,7 +80,8 @@ Partial Public Class Form1
                 P.Color = PenColor
                 P.Width = PenWidth
                 SetEnds()
-                picDrawOn.CreateGraphics.DrawLine(P, Xdown, Ydown, xx, yy)
+                Dim moveGfx As Graphics = picDrawOn.CreateGraphics
+                moveGfx.DrawLine(P, Xdown, Ydown, xx, yy)
                 If FirstSimpleCurve = True Then
                     FirstSimpleCurve = False
                 End If
@@ -133,16 +134,16 @@ Partial Public Class Form1
                     Y1 = (Ydown - yy) / 4
                     Y2 = (Ydown - yy) / 2
                     Y3 = (Ydown - yy) / 4
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - 3, Ydown - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - 3, Ydown - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, xx - 3, yy - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, xx - 3, yy - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - X1 - 3, Ydown - Y1 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - X1 - 3, Ydown - Y1 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - X2 - 3, Ydown - Y2 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - X2 - 3, Ydown - Y2 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - X3 - 3, yy + Y3 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - X3 - 3, yy + Y3 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - 3, Ydown - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - 3, Ydown - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, xx - 3, yy - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, xx - 3, yy - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - X1 - 3, Ydown - Y1 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - X1 - 3, Ydown - Y1 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - X2 - 3, Ydown - Y2 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - X2 - 3, Ydown - Y2 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - X3 - 3, yy + Y3 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - X3 - 3, yy + Y3 - 3, 4, 4)
                     SelPointSimple(0).X = Xdown
                     SelPointSimple(0).Y = Ydown
                     SelPointSimple(1).X = Xdown - X1
@@ -167,16 +168,16 @@ Partial Public Class Form1
                     Y1 = (Ydown - yy) / 4
                     Y2 = (Ydown - yy) / 2
                     Y3 = (Ydown - yy) / 4
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - 3, Ydown - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - 3, Ydown - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, xx - 3, yy - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, xx - 3, yy - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown + X1 - 3, Ydown - Y1 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown + X1 - 3, Ydown - Y1 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown + X2 - 3, Ydown - Y2 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown + X2 - 3, Ydown - Y2 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown + X3 - 3, yy + Y3 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown + X3 - 3, yy + Y3 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - 3, Ydown - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - 3, Ydown - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, xx - 3, yy - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, xx - 3, yy - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown + X1 - 3, Ydown - Y1 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown + X1 - 3, Ydown - Y1 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown + X2 - 3, Ydown - Y2 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown + X2 - 3, Ydown - Y2 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown + X3 - 3, yy + Y3 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown + X3 - 3, yy + Y3 - 3, 4, 4)
                     SelPointSimple(0).X = Xdown
                     SelPointSimple(0).Y = Ydown
                     SelPointSimple(1).X = Xdown + X1
@@ -197,16 +198,16 @@ Partial Public Class Form1
                     Y1 = (Ydown - yy) / 4
                     Y2 = (Ydown - yy) / 2
                     Y3 = (Ydown - yy) / 4
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - 3, Ydown - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - 3, Ydown - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, xx - 3, yy - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, xx - 3, yy - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown + X1 - 3, Ydown - Y1 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown + X1 - 3, Ydown - Y1 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown + X2 - 3, Ydown - Y2 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown + X2 - 3, Ydown - Y2 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown + X3 - 3, yy + Y3 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown + X3 - 3, yy + Y3 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - 3, Ydown - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - 3, Ydown - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, xx - 3, yy - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, xx - 3, yy - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown + X1 - 3, Ydown - Y1 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown + X1 - 3, Ydown - Y1 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown + X2 - 3, Ydown - Y2 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown + X2 - 3, Ydown - Y2 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown + X3 - 3, yy + Y3 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown + X3 - 3, yy + Y3 - 3, 4, 4)
                     SelPointSimple(0).X = Xdown
                     SelPointSimple(0).Y = Ydown
                     SelPointSimple(1).X = Xdown + X1
@@ -227,16 +228,16 @@ Partial Public Class Form1
                     Y1 = (Ydown - yy) / 4
                     Y2 = (Ydown - yy) / 2
                     Y3 = (Ydown - yy) / 4
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - 3, Ydown - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - 3, Ydown - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, xx - 3, yy - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, xx - 3, yy - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - X1 - 3, Ydown - Y1 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - X1 - 3, Ydown - Y1 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - X2 - 3, Ydown - Y2 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - X2 - 3, Ydown - Y2 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.FillRectangle(Brushes.Green, Xdown - X3 - 3, yy + Y3 - 3, 4, 4)
-                    picDrawOn.CreateGraphics.DrawRectangle(Pens.Black, Xdown - X3 - 3, yy + Y3 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - 3, Ydown - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - 3, Ydown - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, xx - 3, yy - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, xx - 3, yy - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - X1 - 3, Ydown - Y1 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - X1 - 3, Ydown - Y1 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - X2 - 3, Ydown - Y2 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - X2 - 3, Ydown - Y2 - 3, 4, 4)
+                    moveGfx.FillRectangle(Brushes.Green, Xdown - X3 - 3, yy + Y3 - 3, 4, 4)
+                    moveGfx.DrawRectangle(Pens.Black, Xdown - X3 - 3, yy + Y3 - 3, 4, 4)
                     SelPointSimple(0).X = Xdown
                     SelPointSimple(0).Y = Ydown
                     SelPointSimple(1).X = Xdown - X1
@@ -251,6 +252,7 @@ Partial Public Class Form1
                     PointIsSelected = False
                     NumberOfPointsSimple = 5
                 End If
+                moveGfx.Dispose()
             End If
 ' Both paths end here. The handle-drag path jumps here directly.
 ResetPoints:
