@@ -14,15 +14,16 @@ Partial Public Class Form1
             SetEnds()
             P.Width = PenWidth
             P.Color = PenColor
+            Dim g As System.Drawing.Graphics = picDrawOn.CreateGraphics()
             ' While more points are being picked, no curve is drawn, but the markers still are.
             If GetMorePoints = False Then
                 If MyClosedCurves = True Then
-                    picDrawOn.CreateGraphics.DrawClosedCurve(P, SelPoint, CCtension, System.Drawing.Drawing2D.FillMode.Alternate)
+                    g.DrawClosedCurve(P, SelPoint, CCtension, System.Drawing.Drawing2D.FillMode.Alternate)
                 End If
                 If MyOpenCurves = True Then
                     SetEnds()
 
-                    picDrawOn.CreateGraphics.DrawCurve(P, SelPoint, CCtension)
+                    g.DrawCurve(P, SelPoint, CCtension)
                 End If
             End If
             ReDim Preserve SelPoint(NumberOfPoints - 1)
@@ -30,35 +31,36 @@ Partial Public Class Form1
             If LargePoints = True Then
                 For I As Integer = 0 To NumberOfPoints - 1
                     If I = 0 Then
-                        picDrawOn.CreateGraphics().FillRectangle(System.Drawing.Brushes.Yellow, SelPoint(I).X - 3, SelPoint(I).Y - 3, 5, 5)
+                        g.FillRectangle(System.Drawing.Brushes.Yellow, SelPoint(I).X - 3, SelPoint(I).Y - 3, 5, 5)
                     End If
                     ' With a single point, the green fill is drawn over the yellow one.
                     If I = NumberOfPoints - 1 Then
-                        picDrawOn.CreateGraphics().FillRectangle(System.Drawing.Brushes.LawnGreen, SelPoint(I).X - 3, SelPoint(I).Y - 3, 5, 5)
+                        g.FillRectangle(System.Drawing.Brushes.LawnGreen, SelPoint(I).X - 3, SelPoint(I).Y - 3, 5, 5)
                     End If
                     If I <> NumberOfPoints - 1 And I <> 0 Then
-                        picDrawOn.CreateGraphics().FillRectangle(System.Drawing.Brushes.Magenta, SelPoint(I).X - 3, SelPoint(I).Y - 3, 5, 5)
+                        g.FillRectangle(System.Drawing.Brushes.Magenta, SelPoint(I).X - 3, SelPoint(I).Y - 3, 5, 5)
                     End If
                     ' The black outline is drawn after the fill so it stays visible on top.
-                    picDrawOn.CreateGraphics().DrawRectangle(System.Drawing.Pens.Black, SelPoint(I).X - 3, SelPoint(I).Y - 3, 5, 5)
+                    g.DrawRectangle(System.Drawing.Pens.Black, SelPoint(I).X - 3, SelPoint(I).Y - 3, 5, 5)
                 Next I
 
             End If
             If SmallPoints = True Then
                 For I As Integer = 0 To NumberOfPoints - 1
                     If I = 0 Then
-                        picDrawOn.CreateGraphics().FillRectangle(System.Drawing.Brushes.Yellow, SelPoint(I).X - 3, SelPoint(I).Y - 3, 3, 3)
+                        g.FillRectangle(System.Drawing.Brushes.Yellow, SelPoint(I).X - 3, SelPoint(I).Y - 3, 3, 3)
                     End If
                     If I = NumberOfPoints - 1 Then
-                        picDrawOn.CreateGraphics().FillRectangle(System.Drawing.Brushes.LawnGreen, SelPoint(I).X - 3, SelPoint(I).Y - 3, 3, 3)
+                        g.FillRectangle(System.Drawing.Brushes.LawnGreen, SelPoint(I).X - 3, SelPoint(I).Y - 3, 3, 3)
                     End If
                     If I <> NumberOfPoints - 1 And I <> 0 Then
-                        picDrawOn.CreateGraphics().FillRectangle(System.Drawing.Brushes.Magenta, SelPoint(I).X - 3, SelPoint(I).Y - 3, 3, 3)
+                        g.FillRectangle(System.Drawing.Brushes.Magenta, SelPoint(I).X - 3, SelPoint(I).Y - 3, 3, 3)
                     End If
-                    picDrawOn.CreateGraphics().DrawRectangle(System.Drawing.Pens.Black, SelPoint(I).X - 3, SelPoint(I).Y - 3, 3, 3)
+                    g.DrawRectangle(System.Drawing.Pens.Black, SelPoint(I).X - 3, SelPoint(I).Y - 3, 3, 3)
                 Next I
 
             End If
+            g.Dispose()
 
         End If
     End Sub
@@ -69,7 +71,7 @@ Partial Public Class Form1
     ''' skips all point reading.
     ''' </summary>
     Private Sub OpenTracePath(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        On Error Resume Next
+        On Error GoTo ReadFailed
         Dim savecp As String, myloop As Integer, TracePath As Pen, savedx As Integer, savedy As Integer, LineArray As String
         Dim myline As String, ListArray() As String, myitems As String, TagFirst As Integer, cntr2 As Integer, BufferSpace As Integer
         myline = ""
@@ -149,6 +151,9 @@ FinishRead:
         Form32.labPoints2.Text = CStr(NumOfPoints)
         FileClose(6)
         reDrawComplexCurve(sender, e)
+        Exit Sub
+ReadFailed:
+        FileClose(6)
     End Sub
 
     ''' <summary>
@@ -172,7 +177,7 @@ FinishRead:
         TopY = YResOriginal
 
 
-        For I As Integer = 0 To NumberOfPoints - 2
+        For I As Integer = 0 To NumberOfPoints - 1
             If SelPoint(I).X < LeftX Then LeftX = SelPoint(I).X
             If SelPoint(I).Y < TopY Then TopY = SelPoint(I).Y
         Next
