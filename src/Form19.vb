@@ -56,14 +56,18 @@ Public Class Form19
         OpenFileDialog1.InitialDirectory = FileNameIn
         OpenFileDialog1.Title = "             OPEN an Image File "
         OpenFileDialog1.Filter = "Images|*.GIF;*.TIF;*.JPG;*.BMP"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' An empty name means no file was chosen, so the size and picture stay as they were.
         If OpenFileDialog1.FileName = "" Then Exit Sub
         FileNameIn = OpenFileDialog1.FileName
         ' The window takes the image's pixel size so the picture shows at full scale.
-        Me.Width = Image.FromFile(OpenFileDialog1.FileName).Width
-        Me.Height = Image.FromFile(OpenFileDialog1.FileName).Height
-        Me.BackgroundImage = Image.FromFile(OpenFileDialog1.FileName)
+        Dim src As Image = Image.FromFile(OpenFileDialog1.FileName)
+        If src Is Nothing Then Exit Sub
+        Dim img As Image = New Bitmap(src)
+        src.Dispose()
+        Me.Width = img.Width
+        Me.Height = img.Height
+        Me.BackgroundImage = img
     End Sub
 
     Private Sub Form19_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
