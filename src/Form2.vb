@@ -51,7 +51,7 @@ Public Class Form2
 
     ''' <summary>
     ''' Help topics are chosen by list index: 11 is "My Notes", the only editable topic, and 2, 4,
-    ''' 5, 9 and 10 are blanks or separators. On Error Resume Next hides any failed load or save.
+    ''' 5, 9 and 10 are blanks or separators. Under On Error Resume Next a failed load or save is shown in a message box.
     ''' </summary>
     Private Sub ListBoxHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBoxHelp.Click
         On Error Resume Next
@@ -70,6 +70,10 @@ Public Class Form2
             If SaveB1 = 11 Then
                 Path = Directory & "\HelpFiles\MyNotes.rtf"
                 RichTextBox1.SaveFile(Path)
+                If Err.Number <> 0 Then
+                    MessageBox.Show(Err.Description)
+                    Err.Clear()
+                End If
             End If
             selectedHelpIndex = ListBoxHelp.SelectedIndex
             b1 = selectedHelpIndex
@@ -107,6 +111,18 @@ Public Class Form2
         End If
 
         RichTextBox1.LoadFile(Path)
+        If Err.Number <> 0 Then
+            If b1 = 11 And Not System.IO.File.Exists(Path) Then
+                Err.Clear()
+                RichTextBox1.Clear()
+            Else
+                MessageBox.Show(Err.Description)
+                Err.Clear()
+                RichTextBox1.ReadOnly = Not (SaveB1 = 11)
+                MyCopy = (SaveB1 = 11)
+                GoTo SkipIt
+            End If
+        End If
         RichTextBox1.Focus()
         SaveB1 = b1
 SkipIt:
@@ -132,7 +148,13 @@ SkipIt:
         Directory = System.IO.Directory.GetCurrentDirectory()
         If SaveB1 = 11 Then
             Path = Directory & "\HelpFiles\MyNotes.rtf"
-            RichTextBox1.SaveFile(Path)
+            Try
+                RichTextBox1.SaveFile(Path)
+            Catch ex As System.IO.IOException
+                MessageBox.Show(ex.Message)
+            Catch ex As UnauthorizedAccessException
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
 
