@@ -69,8 +69,8 @@ Public Class Form22
         Form1.picDrawOn2.Image = MyCopyHoldBitMap : Form1.picDrawOn2.Refresh()
         FromForm28 = True : FromForm30 = True
 
-        ' Only the read copy is disposed; MyCopyHoldBitMap stays shown in both picture boxes.
-        MyNEWmainPicBitMap.Dispose()
+        ' The read copy and the blank bitmap are disposed; MyCopyHoldBitMap stays shown in both picture boxes.
+        MyNEWmainPicBitMap.Dispose() : NewCopyHoldBitMap.Dispose()
     End Sub
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Refresh paints the busy label now, because the pixel loop blocks the UI thread until it
