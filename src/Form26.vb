@@ -25,9 +25,12 @@ Public Class Form26
         FromLoad = False
         For I = 1 To NumberRecents
             Dim VBpicture1 As Image = New Bitmap(Form1.picDrawOn2.Image, 50, 90)
+            VBpicture1.Dispose()
             Dim RecentsPath As String
             RecentsPath = RecentPaths(I)
-            Dim Bmp1 As Bitmap = CType(Image.FromFile(RecentPaths(I)), Bitmap)
+            Dim Bmp1 As Bitmap = Nothing
+            Bmp1 = CType(Image.FromFile(RecentPaths(I)), Bitmap)
+            If Bmp1 Is Nothing Then Bmp1 = New Bitmap(1, 1)
             AddFrameToList(Bmp1, -1)
         Next I
 
@@ -70,7 +73,7 @@ Public Class Form26
         If listBox1.Items.Count < 1 Then
             Exit Sub
         End If
-        e.Graphics.DrawImage(CType(listBox1.Items(e.Index), ImageItem).Image, e.Bounds, 0, 0, CType(listBox1.Items(e.Index), ImageItem).Image.Width, CType(listBox1.Items(e.Index), ImageItem).Image.Width, GraphicsUnit.Pixel)
+        e.Graphics.DrawImage(CType(listBox1.Items(e.Index), ImageItem).Image, e.Bounds, 0, 0, CType(listBox1.Items(e.Index), ImageItem).Image.Width, CType(listBox1.Items(e.Index), ImageItem).Image.Height, GraphicsUnit.Pixel)
     End Sub
 
     Private Sub ClearItems()
