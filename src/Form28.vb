@@ -73,11 +73,13 @@ Public Class Form28
         If FromLoad Then
             CurrentFileName = FileNameNewStartHold
             DoOpen(FileNameNewStartHold)
+            If listBox1.Items.Count = 0 Then Exit Sub
         Else
             Dim dlg As New OpenFileDialog
             dlg.Filter = "TIFF files|*.tif;*.tiff"
             If dlg.ShowDialog = DialogResult.OK Then
                 DoOpen(dlg.FileName)
+                If listBox1.Items.Count = 0 Then Exit Sub
 
                 CurrentFileName = dlg.FileName
 
@@ -146,6 +148,7 @@ Public Class Form28
 
         'one time only the first valid image in the list 
         'is handled as a special case
+        Err.Clear()
         If listBox1.Items.Count > 1 Then
 
             ' This branch needs two or more pages. A single page is written with a plain TIFF Save
@@ -183,6 +186,10 @@ Public Class Form28
 
         End If
 
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description)
+            Exit Sub
+        End If
         FileNameHold = DLG.FileName
         CurrentFileName = DLG.FileName
         Me.Text = CurrentFileName
@@ -211,6 +218,7 @@ Public Class Form28
         Dim ifile As Image       ' Current image file
         Dim iframeinfo As Image
 
+        Err.Clear()
         fstr = File.Open(filename, FileMode.Open, FileAccess.Read)
         Dim BMPHolder As Image
         ifile = Image.FromStream(fstr)
@@ -261,6 +269,11 @@ Public Class Form28
         fstr.Close()
         BMPHolder.Dispose()
 
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description)
+            ClearItems()
+            Exit Sub
+        End If
         FileNameHold = filename
     End Sub
     Private Sub ClearItems()
@@ -326,7 +339,9 @@ Public Class Form28
         RemoveThisLayer = True
         RemoveLayerNumber = listBox1.Items.Count + 1
 
+        Dim removedItem As ImageItem2 = DirectCast(listBox1.Items(numFrameNumber.Value), ImageItem2)
         listBox1.Items.RemoveAt(numFrameNumber.Value)
+        removedItem.Image.Dispose()
 
         ' Once the last page is removed, the page tools stay disabled until AddFrameToList enables
         ' them again.
@@ -537,6 +552,7 @@ Public Class Form28
         iframeinfo = New Bitmap(ifile2, bmwidth, newheight2)
 
         Dim CopyHolder As New Bitmap(iframeinfo)
+        iframeinfo.Dispose()
         MyCopyHoldBitMap = CopyHolder
 
 
