@@ -61,6 +61,7 @@ Public Class Form29
         Form1.picDrawOn2.Image = B
 
         G.Dispose()
+        IA.Dispose()
 
         newheight2 = img.Height
         FromForm28 = True
@@ -568,6 +569,8 @@ Public Class Form29
 
         Form1.picDrawOn2.Image = B
 
+        G.Dispose()
+
         newheight2 = img.Height
 
         Button3.Visible = True
@@ -596,6 +599,8 @@ Public Class Form29
             FromForm29 = True
 
         End If
+
+        IA.Dispose()
 
     End Sub
 
