@@ -155,7 +155,7 @@ Public Class Form3
     End Sub
 
     Private Sub Rscreensize_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rscreensize.CheckedChanged
-        If Rscreensize.Checked = True Then MyScreenWidth = XResOriginal : MyScreenHeight = YResOriginal : WidthBox.Text = 800 : HeightBox.Text = 553
+        If Rscreensize.Checked = True Then MyScreenWidth = XResOriginal : MyScreenHeight = YResOriginal : WidthBox.Text = XResOriginal : HeightBox.Text = YResOriginal
         CheckForOriginal()
     End Sub
 

@@ -105,6 +105,9 @@ Public Class ViewTests
             PaintRed(f)
             SayingNo(AddressOf f.mnuPicViewSetSize.PerformClick)
             Assert.True(frmScreen.Visible)
+            ' Use My Screen Size shows the size it applies.
+            frmScreen.Rscreensize.Checked = True
+            Assert.Equal({CStr(XResOriginal), CStr(YResOriginal)}, {frmScreen.WidthBox.Text, frmScreen.HeightBox.Text})
             frmScreen.R800.Checked = True
             frmScreen.ScreenWidthAccept.PerformClick()
             Mouse(f.picDrawOn, "MouseMove", 300, 300)
