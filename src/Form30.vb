@@ -38,8 +38,8 @@ Public Class Form30
         ' Pixels are read from this separate copy while writes go to MyCopyHoldBitMap, so a
         ' neighbour read never sees a pixel that was already embossed.
         p = New Bitmap(Form1.copyHold2.Image)
-        EndI = p.Width - 1
-        EndJ = p.Height - 1
+        EndI = p.Width - 2
+        EndJ = p.Height - 2
         Startpoint = 2
         ' Rows and columns 0 and 1 are never visited and keep their original pixels.
         For I = Startpoint To EndJ
@@ -60,24 +60,12 @@ Public Class Form30
                 rr = r - rt + LightConstant
                 gg = g - gt + LightConstant
                 bb = b - bt + LightConstant
-                If rr > 255 Then
-                    rr = 255
-                    If gg > 255 Then
-                        gg = 255
-                        If bb > 255 Then
-                            bb = 255
-                        End If
-                    End If
-                End If
-                If rr < 0 Then
-                    rr = 0
-                    If gg < 0 Then
-                        gg = 0
-                        If bb < 0 Then
-                            bb = 0
-                        End If
-                    End If
-                End If
+                If rr > 255 Then rr = 255
+                If gg > 255 Then gg = 255
+                If bb > 255 Then bb = 255
+                If rr < 0 Then rr = 0
+                If gg < 0 Then gg = 0
+                If bb < 0 Then bb = 0
                 If rr > 160 And rr < 170 And gg > 160 And gg < 170 And bb > 160 And bb < 170 Then
                     r = 170
                     g = 170
@@ -164,6 +152,7 @@ Public Class Form30
         Form1.picDrawOn2.Image = MyCopyHoldBitMap
         Form1.picDrawOn2.Refresh()
         TargetGraphics.Dispose()
+        backBitmap.Dispose()
         FromForm28 = True
         FromForm30 = True
         BitMapStart.Dispose()
