@@ -564,17 +564,20 @@ OpenIt:
             SaveRecentPaths()
 SkipConfusion:
             ' The file's own size becomes the Save As size.
-            MyScreenWidth = System.Drawing.Image.FromFile(OpenFileDialog1.FileName).Width
-            MyScreenHeight = System.Drawing.Image.FromFile(OpenFileDialog1.FileName).Height
+            Dim SizeImage As Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+            MyScreenWidth = SizeImage.Width
+            MyScreenHeight = SizeImage.Height
+            SizeImage.Dispose()
         End If
         If KMreopen = False Then CloseMovers()
 
 
         If (MyCopyHolding = True And MyClipBoard = False) Or MyTransNoClipBoard = True Then GoTo SkipClipBoard
 
-        CopyHold.Width = System.Drawing.Image.FromFile(OpenFileDialog1.FileName).Width
-        CopyHold.Height = System.Drawing.Image.FromFile(OpenFileDialog1.FileName).Height
-        CopyHold.Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+        Dim OpenedImage As Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+        CopyHold.Width = OpenedImage.Width
+        CopyHold.Height = OpenedImage.Height
+        CopyHold.Image = OpenedImage
 
         If MyClipBoard = True Then Clipboard.SetDataObject(CopyHold.Image) : FromFileRead = True : Fcopy = False : GoTo ContinueFromClipBoard
 
