@@ -488,7 +488,7 @@ Partial Public Class Form1
         MyGraphics.Dispose()
 
 
-        holdCurrentBitMap.Image = CType(MyBitMap.Clone(), Image)
+        holdCurrentBitMap.Image = MyBitMap
         holdCurrentBitMap.Refresh()
 
         ' ReHeartsAndStars crops holdCurrentBitMap.Image, so it must run after that image is set.
