@@ -286,13 +286,16 @@ Public Class Form32
         ' Activated fires every time this form regains focus, so the whole Load body runs again
         ' each time. Any handler that Load calls, and any flag it resets, is reapplied on every
         ' activation, not only the first.
+        Dim SavedGetMorePoints As Boolean = GetMorePoints
+        GetMorePoints = True
         Form32_Load(sender, e)
+        GetMorePoints = SavedGetMorePoints
     End Sub
 
     Private Sub butEnough_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butEnough.Click
         '*********************************************************************************************
         ShowNewCurve = True
-        ' Once this is False, each color click and each activation starts a redraw through the CC
+        ' Once this is False, each color click starts a redraw through the CC
         ' handlers.
         GetMorePoints = False
         labPoints.Text = NumberOfPoints
@@ -418,11 +421,11 @@ Public Class Form32
         'only after flipping thru images has happened
         '***********************************************************************************
         If ResumeForm32 = True OrElse (MyMoveNow = False AndAlso MouseIsInForm1 = False) Then
-            ' Me.Location is in screen coordinates but is compared with the picture box size.
-            ' Example: a form at X=50 gives XPos=49, one pixel left of the form. A form at X=0, or
-            ' past the picture width, sends the cursor one pixel past its right edge.
+            ' Me.Location and the picture's left edge are both in screen coordinates. A form that
+            ' starts right of that edge gets the cursor one pixel left of the form; otherwise the
+            ' cursor goes one pixel past the form's right edge.
             If Me.Location.X > 1 And _
-            Me.Location.X < Form1.picDrawOn2.Width Then
+            Me.Location.X > Form1.picDrawOn2.PointToScreen(Drawing.Point.Empty).X Then
                 XPos = Me.Location.X - 1
             Else
                 XPos = (Me.Location.X + Me.Width + 1)
@@ -501,14 +504,13 @@ Public Class Form32
         OpenFileDialog1.Filter = "Text documents (*.txt)|*.txt"
         '***********************************************************************************************
         If SaveOpenMove = True Then GoTo SkipThis
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         '***********************************************************************************************
 
         If OpenFileDialog1.FileNames.Length > 0 Then
             Dim strFilename As String
             ' FileNames holds at most one name here because Multiselect is left off. If the dialog
-            ' is cancelled the array is empty, OpenPathfilename keeps its old value, and
-            ' OpenPathNow is still raised below.
+            ' is cancelled the routine has already exited above.
             For Each strFilename In OpenFileDialog1.FileNames
                 OpenPathfilename = strFilename
             Next
@@ -552,6 +554,8 @@ SkipThis:
             If (Not (myStream) Is Nothing) Then
                 myStream.Close()
             End If
+        Else
+            Exit Sub
         End If
 SkipThis:
         '***********************************************************************************************
