@@ -22,27 +22,37 @@ Public Class Form9
         ' SaveCPath\TexturePictures\Clouds 1.gif.
         TextureFile = TextureName & ".gif"
         If TextureName = "Browse For My Textures" Then
-            ' This is set before the dialog opens, so it stays True even if no file is chosen.
-            Aug_17_2008.MyOwnTexture = True
+            ' This is set only after a file is chosen in the dialog.
             OpenFileDialog1.Filter = "Images|*.GIF;*.TIF;*.JPG;*.BMP"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             If OpenFileDialog1.FileName = "" Then Exit Sub
+            Aug_17_2008.MyOwnTexture = True
             TextureFile = OpenFileDialog1.FileName
             Dim i As Image = PictureBox1.Image
-            i = Image.FromFile(TextureFile)
+            i = LoadImageCopy(TextureFile)
+            Dim old As Image = PictureBox1.Image
             PictureBox1.Image() = i
+            If old IsNot Nothing AndAlso old IsNot i Then old.Dispose()
 
 
             PictureBox1.Refresh()
         Else
             Dim i As Image = PictureBox1.Image
             Dim FullFilePath As String = Aug_17_2008.SaveCPath & "/TexturePictures/" & TextureFile
-            i = Image.FromFile(FullFilePath)
+            i = LoadImageCopy(FullFilePath)
+            Dim old As Image = PictureBox1.Image
             PictureBox1.Image() = i
+            If old IsNot Nothing AndAlso old IsNot i Then old.Dispose()
             PictureBox1.Refresh()
         End If
 
     End Sub
+
+    Private Function LoadImageCopy(ByVal path As String) As Image
+        Using src As Image = Image.FromFile(path)
+            Return New Bitmap(src)
+        End Using
+    End Function
 
     Private Sub Form9_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Aug_17_2008.frmTexture.Hide()
