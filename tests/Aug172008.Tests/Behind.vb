@@ -80,6 +80,18 @@ Public Module Behind
         Return Answer(titlePart, Sub(w) DirectCast(All(w).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Text), Button).PerformClick(), Keep)
     End Function
 
+    ''' <summary>Answers the file dialog titled titlePart with this file name, or cancels it when Nothing.</summary>
+    Public Sub PickFile(ByVal titlePart As String, ByVal Name As String)
+        Answer(titlePart, Sub(w)
+                              For Each C In All(w)
+                                  If TypeOf C Is ComboBox AndAlso DirectCast(C, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then C.Text = Name
+                              Next
+                              For Each C In All(w)
+                                  If TypeOf C Is Button AndAlso (If(Name Is Nothing, C.Text = "Cancel", C.Text = "Open" Or C.Text = "Save")) Then DirectCast(C, Button).PerformClick() : Return
+                              Next
+                          End Sub)
+    End Sub
+
     ''' <summary>Every control on a window, nested ones included.</summary>
     Public Iterator Function All(ByVal Parent As Control) As IEnumerable(Of Control)
         For Each C As Control In Parent.Controls

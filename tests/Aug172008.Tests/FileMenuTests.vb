@@ -2,18 +2,6 @@ Imports System.IO
 
 Public Class FileMenuTests
 
-    ''' <summary>Answers the file dialog titled titlePart with this file name, or cancels it when Nothing.</summary>
-    Private Shared Sub PickFile(ByVal titlePart As String, ByVal Name As String)
-        Answer(titlePart, Sub(w)
-                              For Each C In All(w)
-                                  If TypeOf C Is ComboBox AndAlso DirectCast(C, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then C.Text = Name
-                              Next
-                              For Each C In All(w)
-                                  If TypeOf C Is Button AndAlso (If(Name Is Nothing, C.Text = "Cancel", C.Text = "Open" Or C.Text = "Save")) Then DirectCast(C, Button).PerformClick() : Return
-                              Next
-                          End Sub)
-    End Sub
-
     ''' <summary>Types into the InputBox titled titlePart and presses OK.</summary>
     Private Shared Sub TypeInto(ByVal titlePart As String, ByVal Text As String)
         Answer(titlePart, Sub(w)

@@ -175,6 +175,28 @@ Public Class ShapesTests
                 X("mousemove 720 720")
                 Assert.Equal(Keep, Painted(f, New Rectangle(800, 120, 420, 300)) > 50)
             Next
+            ' SAVE Path writes the curve to the file picked. A new curve's Save and Open, both
+            ' cancelled, leave that file and the new curve as they are; Accept Curve draws it.
+            Dim Saved = IO.Path.Combine(IO.Directory.GetCurrentDirectory(), "curve.txt")
+            PickFile("Save", Saved)
+            frmClosedCurves.mnuFile32SavePath.PerformClick()
+            X("mousemove 710 710")
+            Dim Written = IO.File.ReadAllText(Saved)
+            Press(frmClosedCurves, "butStartNew")
+            For Each Pt In {New Point(100, 850), New Point(200, 780), New Point(300, 900), New Point(400, 800), New Point(500, 930)}
+                Click(f, Pt)
+            Next
+            Press(frmClosedCurves, "butEnough")
+            For Each Item In {frmClosedCurves.mnuFile32SavePath, frmClosedCurves.mnuFile32OpenPath}
+                PickFile(If(Item Is frmClosedCurves.mnuFile32SavePath, "Save", "Open"), Nothing)
+                Item.PerformClick()
+                X("mousemove 700 700")
+                X("mousemove 710 710")
+            Next
+            Assert.Equal(Written, IO.File.ReadAllText(Saved))
+            Press(frmClosedCurves, "butFinalize")
+            X("mousemove 720 720")
+            Assert.True(Painted(f, New Rectangle(100, 760, 420, 200)) > 50)
             ' MOVE Path: a drag takes the curve to the pointer; Accept Curve draws it there.
             frmClosedCurves.mnuFile32MovePath.PerformClick()
             Drag(f, New Point(1000, 300), New Point(900, 400), New Point(800, 500), New Point(700, 600))
