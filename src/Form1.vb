@@ -7,6 +7,10 @@ Imports System.Drawing.Imaging
 Imports System.Drawing.Color
 Imports System.Drawing.Brush
 Imports System.Threading
+Imports System.Data.OleDb
+Imports System.Security.Cryptography
+Imports Microsoft.Win32.SafeHandles
+Imports CDImage = System.Drawing.Image
 
 
 Partial Public Class Form1
