@@ -672,17 +672,17 @@ Partial Public Class Form1
             ' With On Error Resume Next a failing step is skipped and the later steps still run,
             ' including the saves at the end.
             On Error Resume Next
-            ' YUNOFIX is 1 on both paths, so FullRect is the picture size before growing.
-            Dim YUNOFIX As Long = 1
+            ' SizeFactor is 1 on both paths, so FullRect is the picture size before growing.
+            Dim SizeFactor As Long = 1
             Dim FullRect As Rectangle
             If JustChangedResolution = True Then
-                YUNOFIX = 1
+                SizeFactor = 1
                 JustChangedResolution = False
             End If
 
 
             Dim picturecopy As Bitmap = New Bitmap(picDrawOn.Image)
-            FullRect = New Rectangle(0, 0, MyScreenWidth * YUNOFIX, MyScreenHeight * YUNOFIX)
+            FullRect = New Rectangle(0, 0, MyScreenWidth * SizeFactor, MyScreenHeight * SizeFactor)
 
             ' Each step grows the size by 10% with truncation. A width of 801 becomes 881, and
             ' shrinking 881 gives 800, so a grow and shrink pair can lose a pixel.
@@ -714,17 +714,17 @@ Partial Public Class Form1
         If mnuChangePicSize.Checked = False Then
         Else
             On Error Resume Next
-            Dim YUNOFIX As Long = 1
+            Dim SizeFactor As Long = 1
             Dim FullRect As Rectangle
             Dim SmallBitmap As Image
             If JustChangedResolution = True Then
-                YUNOFIX = 1
+                SizeFactor = 1
                 JustChangedResolution = False
             End If
 
-            ' With YUNOFIX at 1 these two lines leave the size unchanged.
-            picDrawOn.Width = Int(picDrawOn.Width / YUNOFIX)
-            picDrawOn.Height = Int(picDrawOn.Height / YUNOFIX)
+            ' With SizeFactor at 1 these two lines leave the size unchanged.
+            picDrawOn.Width = Int(picDrawOn.Width / SizeFactor)
+            picDrawOn.Height = Int(picDrawOn.Height / SizeFactor)
             MyScreenWidth = picDrawOn.Width
             MyScreenHeight = picDrawOn.Height
 
@@ -732,7 +732,7 @@ Partial Public Class Form1
             Dim picturecopy As Bitmap = New Bitmap(picDrawOn.Image)
             ' FullRect is taken before shrinking, so the copy is drawn back at its previous size,
             ' not scaled down.
-            FullRect = New Rectangle(0, 0, MyScreenWidth * YUNOFIX, MyScreenHeight * YUNOFIX)
+            FullRect = New Rectangle(0, 0, MyScreenWidth * SizeFactor, MyScreenHeight * SizeFactor)
 
             picDrawOn.Width = Int(picturecopy.Width / 1.1)
             picDrawOn.Height = Int(picturecopy.Height / 1.1)

@@ -157,26 +157,26 @@ Partial Public Class Form1
 					End If
 				Next Worky
 				
-				Dim Yellow As Integer
+				Dim offset As Integer
 				
 				' The rim is drawn only for the plain textured circle, at ColorSoftValue alpha
 				' just inside the lower edge.
 				If SmoothCircle = False And SmoothCircleII = False And SwirlCircle = False Then
 					
-					For Yellow = 1 To 4
+					For offset = 1 To 4
 						
-						MyColorBitMap.SetPixel(w + Workx - Yellow, w + z - 1, Color.FromArgb(ColorSoftValue, PrevColor))
-						MyColorBitMap.SetPixel(w + Workx - Yellow - 1, w + z - 1, Color.FromArgb(ColorSoftValue, PrevColor))
-						MyColorBitMap.SetPixel(w + Workx - Yellow - 2, w + z - 2, Color.FromArgb(ColorSoftValue, PrevColor))
-						MyColorBitMap.SetPixel(w + Workx - Yellow - 3, w + z - 3, Color.FromArgb(ColorSoftValue, WorkColor))
-						MyColorBitMap.SetPixel(w + Workx - Yellow - 4, w + z - 4, Color.FromArgb(ColorSoftValue, WorkColor))
+						MyColorBitMap.SetPixel(w + Workx - offset, w + z - 1, Color.FromArgb(ColorSoftValue, PrevColor))
+						MyColorBitMap.SetPixel(w + Workx - offset - 1, w + z - 1, Color.FromArgb(ColorSoftValue, PrevColor))
+						MyColorBitMap.SetPixel(w + Workx - offset - 2, w + z - 2, Color.FromArgb(ColorSoftValue, PrevColor))
+						MyColorBitMap.SetPixel(w + Workx - offset - 3, w + z - 3, Color.FromArgb(ColorSoftValue, WorkColor))
+						MyColorBitMap.SetPixel(w + Workx - offset - 4, w + z - 4, Color.FromArgb(ColorSoftValue, WorkColor))
 						
-						MyColorBitMap.SetPixel(w - Workx + Yellow, w + z - 1, Color.FromArgb(ColorSoftValue, PrevColor))
-						MyColorBitMap.SetPixel(w - Workx + Yellow + 1, w + z - 1, Color.FromArgb(ColorSoftValue, PrevColor))
-						MyColorBitMap.SetPixel(w - Workx + Yellow + 2, w + z - 2, Color.FromArgb(ColorSoftValue, PrevColor))
-						MyColorBitMap.SetPixel(w - Workx + Yellow + 3, w + z - 3, Color.FromArgb(ColorSoftValue, WorkColor))
-						MyColorBitMap.SetPixel(w - Workx + Yellow + 4, w + z - 4, Color.FromArgb(ColorSoftValue, WorkColor))
-					Next Yellow
+						MyColorBitMap.SetPixel(w - Workx + offset, w + z - 1, Color.FromArgb(ColorSoftValue, PrevColor))
+						MyColorBitMap.SetPixel(w - Workx + offset + 1, w + z - 1, Color.FromArgb(ColorSoftValue, PrevColor))
+						MyColorBitMap.SetPixel(w - Workx + offset + 2, w + z - 2, Color.FromArgb(ColorSoftValue, PrevColor))
+						MyColorBitMap.SetPixel(w - Workx + offset + 3, w + z - 3, Color.FromArgb(ColorSoftValue, WorkColor))
+						MyColorBitMap.SetPixel(w - Workx + offset + 4, w + z - 4, Color.FromArgb(ColorSoftValue, WorkColor))
+					Next offset
 					
 					' The image is repainted after each column, so the stamp shows as it builds.
 					CopyHold.Image = MyColorBitMap
@@ -570,13 +570,13 @@ Partial Public Class Form1
 				Next yy
 				' Row yy = w is always outside the circle, so y here is the random 0 to 254 from
 				' the outside branch. Times 1.2 it can reach 305, hence the cap.
-				Dim Yellow As Integer = Int(y * 1.2)
-				If Yellow > 255 Then Yellow = 255
-				For Grey As Integer = 1 To 4
+				Dim edgeAlpha As Integer = Int(y * 1.2)
+				If edgeAlpha > 255 Then edgeAlpha = 255
+				For offset As Integer = 1 To 4
 					' z is the last inside row of this column, so row w - z - 1 sits one pixel
 					' above the top edge. Four grey pixels to the right of w - xx outline it.
-					MyColorBitMap.SetPixel(w - xx + Grey, w - z - 1, Color.FromArgb(Yellow, Color.DarkSlateGray))
-				Next Grey
+					MyColorBitMap.SetPixel(w - xx + offset, w - z - 1, Color.FromArgb(edgeAlpha, Color.DarkSlateGray))
+				Next offset
 				
 				CopyHold.Image = MyColorBitMap
 				CopyHold.Refresh()

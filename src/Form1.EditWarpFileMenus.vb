@@ -334,15 +334,14 @@ Partial Public Class Form1
 
         If MyWidth Then
             Dim rateimage As Single
-            Dim newWidth As Integer
+            Dim newHeight As Integer
             ' The height follows the canvas aspect ratio, so a 1024x768 canvas saved at InputWidth
             ' 500 gives 500x375. The / operator is floating division, and the result is rounded
             ' when converted to Integer.
             rateimage = CSng(picDrawOn.Image.Height / picDrawOn.Image.Width)
             Dim rate As Single = 1
-            newWidth = CType(InputWidth * rateimage, Integer)
-            ' newWidth holds the scaled height.
-            MyImage = New Bitmap(picDrawOn.Image, InputWidth, newWidth)
+            newHeight = CType(InputWidth * rateimage, Integer)
+            MyImage = New Bitmap(picDrawOn.Image, InputWidth, newHeight)
         Else
             MyImage = New Bitmap(picDrawOn.Image, MyScreenWidth, MyScreenHeight) 'CopyHold.Image.Clone 'clones it so aspect ratio is proper and you can paste as a copy in all areas
         End If

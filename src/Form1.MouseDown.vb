@@ -739,28 +739,28 @@ Continue_MD:
 
             On Error Resume Next
             If MyGetColorPrev Then
-                Dim ddd As System.Drawing.Bitmap
-                ddd = New Bitmap(picDrawOn.Image)
-                Dim colour As Color = ddd.GetPixel(Xdown, Ydown)
+                Dim canvasCopy As System.Drawing.Bitmap
+                canvasCopy = New Bitmap(picDrawOn.Image)
+                Dim colour As Color = canvasCopy.GetPixel(Xdown, Ydown)
                 ' The picked pixel keeps its RGB and takes ColorSoftValue as its alpha.
                 PrevColor = FromArgb(ColorSoftValue, colour)
 
                 HoldPrevious = PrevColor
                 prevcolortemp = PrevColor
-                ddd.Dispose()
+                canvasCopy.Dispose()
                 ColorValChange = True
                 HardPrevColorValChange = True
             Else
 
-                Dim ddd As System.Drawing.Bitmap
-                ddd = New Bitmap(picDrawOn.Image)
-                Dim colour As Color = ddd.GetPixel(Xdown, Ydown)
+                Dim canvasCopy As System.Drawing.Bitmap
+                canvasCopy = New Bitmap(picDrawOn.Image)
+                Dim colour As Color = canvasCopy.GetPixel(Xdown, Ydown)
                 PenColor = FromArgb(ColorSoftValue, colour)
 
                 HoldColor = PenColor
                 pencolortemp = PenColor
                 ToneHoldColor = PenColor
-                ddd.Dispose()
+                canvasCopy.Dispose()
                 ColorValChange = True
                 HardCurColorValChange = True
             End If

@@ -471,9 +471,9 @@ dnnt:
                     ' Samples a copy of the image at the segment start. A point off the image
                     ' raises an error that On Error Resume Next passes over, leaving
                     ' TempTaperColor as it was.
-                    Dim xx1 As New System.Drawing.Bitmap(picDrawOn.Image)
-                    TempTaperColor = xx1.GetPixel(xpos, ypos)
-                    xx1.Dispose()
+                    Dim canvasCopy As New System.Drawing.Bitmap(picDrawOn.Image)
+                    TempTaperColor = canvasCopy.GetPixel(xpos, ypos)
+                    canvasCopy.Dispose()
                 Else
                     Dim xleft As Integer = xx - (PenWidth / 2)
                     Dim ytop As Integer = yy - (PenWidth / 2)
@@ -481,9 +481,9 @@ dnnt:
                     Dim R As New Rectangle(xleft, ytop, PenWidth, PenWidth)
                     G.FillRectangle(BR, R)
                     BR.Dispose()
-                    Dim xx1 As New System.Drawing.Bitmap(picDrawOn.Image)
-                    TempTaperColor = xx1.GetPixel(xleft, ytop)
-                    xx1.Dispose()
+                    Dim canvasCopy As New System.Drawing.Bitmap(picDrawOn.Image)
+                    TempTaperColor = canvasCopy.GetPixel(xleft, ytop)
+                    canvasCopy.Dispose()
                 End If
 
                 ' Restores the base width so every move divides by the same value, not by the
@@ -578,7 +578,7 @@ dnnt:
 
             ' All dots go into one copy of the image, which is drawn back whole through G after
             ' the loop.
-            Dim xxV3 As New System.Drawing.Bitmap(picDrawOn.Image)
+            Dim sprayCopy As New System.Drawing.Bitmap(picDrawOn.Image)
 
             ' 40 passes per move, or 1 at low volume.
             If PaintLowVolume = True Then
@@ -611,7 +611,7 @@ dnnt:
                     ' Offsets are subtracted, so these dots fall above and to the left of the
                     ' pointer, within 0 to PenWidth. A dot off the bitmap raises an error that On
                     ' Error Resume Next skips, so it is not painted.
-                    xxV3.SetPixel(xx - xmod, yy - ymod, CurrentSprayTemp)
+                    sprayCopy.SetPixel(xx - xmod, yy - ymod, CurrentSprayTemp)
                 End If
 
                 If mnuPaintingKnife90.Checked = True Or mnuPaintingKnife290.Checked = True Then
@@ -623,7 +623,7 @@ dnnt:
                 End If
 
                 If mnuPaintingSpray2Fine.Checked = False And mnuPaintingSprayFine.Checked = False Then
-                    xxV3.SetPixel(xx - xmod, yy - ymod, CurrentSprayTemp)
+                    sprayCopy.SetPixel(xx - xmod, yy - ymod, CurrentSprayTemp)
                 End If
 
                 Dim xColor As Color = PenColor
@@ -673,8 +673,8 @@ dnnt:
                         xmod = Rnd() * PenWidth / 2
                         ymod = Rnd() * PenWidth / 2
 
-                        xxV3.SetPixel(xx - xmod, yy - ymod, xColor)
-                        xxV3.SetPixel(xx + xmod, yy - ymod, PrevSprayTemp)
+                        sprayCopy.SetPixel(xx - xmod, yy - ymod, xColor)
+                        sprayCopy.SetPixel(xx + xmod, yy - ymod, PrevSprayTemp)
 
                         If mnuPaintingKnife290.Checked = True Then
                             xmod = Rnd() * PenWidth
@@ -688,8 +688,8 @@ dnnt:
 
                         If mnuPaintingSpray2Fine.Checked = True Or mnuPaintingSprayFine.Checked = True Then ymod = Rnd() * PenWidth / 2
 
-                        If mnuPaintingSpray2Fine.Checked = True Or mnuPaintingSprayFine.Checked = True Then xxV3.SetPixel(xx - xmod, yy - ymod, PrevSprayTemp)
-                        If mnuPaintingSpray2Fine.Checked = True Or mnuPaintingSprayFine.Checked = True Then xxV3.SetPixel(xx + xmod, yy - ymod, xColor)
+                        If mnuPaintingSpray2Fine.Checked = True Or mnuPaintingSprayFine.Checked = True Then sprayCopy.SetPixel(xx - xmod, yy - ymod, PrevSprayTemp)
+                        If mnuPaintingSpray2Fine.Checked = True Or mnuPaintingSprayFine.Checked = True Then sprayCopy.SetPixel(xx + xmod, yy - ymod, xColor)
 
                     End If
                 End With
@@ -697,9 +697,9 @@ dnnt:
             Next
 
             ' Writes the whole copy back at full size before the refresh.
-            G.DrawImage(xxV3, 0, 0, xxV3.Width, xxV3.Height)
+            G.DrawImage(sprayCopy, 0, 0, sprayCopy.Width, sprayCopy.Height)
             picDrawOn.Refresh()
-            xxV3.Dispose()
+            sprayCopy.Dispose()
 
         End If
 

@@ -304,14 +304,14 @@ Partial Public Class Form1
                     Cursor.Current = Cursors.UpArrow
                     ShowCursor()
                     ' Random alpha 1 to 253, since the upper bound of Next is exclusive.
-                    csv = rndd.Next(1, 254)
-                    P.Color = Color.FromArgb(csv, PenColor)
+                    waveAlpha = rndd.Next(1, 254)
+                    P.Color = Color.FromArgb(waveAlpha, PenColor)
                     P.Width = PenWidth
                     LDWI = CurrentWidthIndex : LDWW = PenWidth : LDWCC = PenColor : LDWPC = PrevColor : LDWT = ColorSoftValue
                     If ColorFade = True Then LDWT = ColorFadeTrans : LDWCC = ColorFadeColor : LDWPC = ColorFadePrevious
                     If I > 7 Then I = 0
                     I = I + 1
-                    If I = 5 Then P.Color = Color.FromArgb(csv, PrevColor)
+                    If I = 5 Then P.Color = Color.FromArgb(waveAlpha, PrevColor)
                     Dim recti, rectj As Integer
                     ' recti is the arc height and rectj the left offset of the first arc. If no
                     ' wave size is set, both stay 0 and no arc branch runs.

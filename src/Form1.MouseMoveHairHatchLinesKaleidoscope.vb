@@ -206,10 +206,10 @@ nomore3:
                 PenColor = Color.FromArgb(ColorSoftValue, PenColor)
             End If
 
-            Dim xxxxx As Integer = CInt(Int(250 * Rnd()))
+            Dim randomAlpha As Integer = CInt(Int(250 * Rnd()))
             ' This replaces the alpha set above with a value from 0 to 249. PenColor itself is
             ' overwritten, so the last random colour stays as the pen colour after the stroke.
-            PenColor = Color.FromArgb(xxxxx, PenColor)
+            PenColor = Color.FromArgb(randomAlpha, PenColor)
 
             TpenWidth = PenWidth
             If PenWidth > 10 Then
@@ -236,7 +236,7 @@ nomore3:
 nomore5:
         End If
     End Sub
-    Private Function RotatePoint11(ByVal p As Point, ByVal angle As Double) As Point
+    Private Function RotateAboutOrigin(ByVal p As Point, ByVal angle As Double) As Point
         ' This rotates about the origin, with angle in radians. For example, (10,0) at Pi/2
         ' becomes (0,-10), which is upward on screen.
         Dim NewX As Integer = CInt(p.X * Cos(angle) + p.Y * Sin(angle))

@@ -106,20 +106,20 @@ Partial Public Class Form1
                 Dim myX As Integer = CInt(diffx / 2)
                 Dim myY As Integer = CInt(diffy / 2)
                 Dim MyTrace2 As Drawing2D.PathGradientBrush
-                Dim Vr01 As Double
-                Vr01 = 0
+                Dim LineAngle As Double
+                LineAngle = 0
                 ' Absolute differences keep this in 0–π/2. The branches negate it when both ends
                 ' differ in the same direction, so the long side follows the line.
-                Vr01 = System.Math.Atan2(diffy, diffx)
+                LineAngle = System.Math.Atan2(diffy, diffx)
                 ' A rectangle dist long and PenWidth wide is built around the origin, rotated,
                 ' then moved to the line's midpoint, (15,20) for (0,0) to (30,40). On a horizontal
                 ' or vertical line several conditions hold and the first wins, with equal offsets.
                 If xx <= Xdown And yy <= Ydown Then
-                    Vr01 = -Vr01
-                    Dim Pin0 As Point = RotatePoint11(New Point((-dist) / 2, PenWidth / 2), Vr01)
-                    Dim Pin1 As Point = RotatePoint11(New Point((-dist) / 2, -(PenWidth) / 2), Vr01)
-                    Dim Pin2 As Point = RotatePoint11(New Point(dist / 2, -(PenWidth) / 2), Vr01)
-                    Dim Pin3 As Point = RotatePoint11(New Point(dist / 2, PenWidth / 2), Vr01)
+                    LineAngle = -LineAngle
+                    Dim Pin0 As Point = RotateAboutOrigin(New Point((-dist) / 2, PenWidth / 2), LineAngle)
+                    Dim Pin1 As Point = RotateAboutOrigin(New Point((-dist) / 2, -(PenWidth) / 2), LineAngle)
+                    Dim Pin2 As Point = RotateAboutOrigin(New Point(dist / 2, -(PenWidth) / 2), LineAngle)
+                    Dim Pin3 As Point = RotateAboutOrigin(New Point(dist / 2, PenWidth / 2), LineAngle)
                     Pin1.Offset(Xdown - diffx / 2, Ydown - diffy / 2)
                     Pin2.Offset(Xdown - diffx / 2, Ydown - diffy / 2)
                     Pin0.Offset(Xdown - diffx / 2, Ydown - diffy / 2)
@@ -130,10 +130,10 @@ Partial Public Class Form1
                     MyTracePath.AddLine(Pin1, Pin0)
                     MyTracePath.AddLine(Pin0, Pin3)
                 ElseIf xx >= Xdown And yy <= Ydown Then
-                    Dim Pin0 As Point = RotatePoint11(New Point((-dist) / 2, PenWidth / 2), Vr01)
-                    Dim Pin1 As Point = RotatePoint11(New Point((-dist) / 2, -(PenWidth) / 2), Vr01)
-                    Dim Pin2 As Point = RotatePoint11(New Point(dist / 2, -(PenWidth) / 2), Vr01)
-                    Dim Pin3 As Point = RotatePoint11(New Point(dist / 2, PenWidth / 2), Vr01)
+                    Dim Pin0 As Point = RotateAboutOrigin(New Point((-dist) / 2, PenWidth / 2), LineAngle)
+                    Dim Pin1 As Point = RotateAboutOrigin(New Point((-dist) / 2, -(PenWidth) / 2), LineAngle)
+                    Dim Pin2 As Point = RotateAboutOrigin(New Point(dist / 2, -(PenWidth) / 2), LineAngle)
+                    Dim Pin3 As Point = RotateAboutOrigin(New Point(dist / 2, PenWidth / 2), LineAngle)
 
                     Pin1.Offset(Xdown + diffx / 2, Ydown - diffy / 2)
                     Pin2.Offset(Xdown + diffx / 2, Ydown - diffy / 2)
@@ -145,11 +145,11 @@ Partial Public Class Form1
                     MyTracePath.AddLine(Pin1, Pin0)
                     MyTracePath.AddLine(Pin0, Pin3)
                 ElseIf xx >= Xdown And yy >= Ydown Then
-                    Vr01 = -Vr01
-                    Dim Pin0 As Point = RotatePoint11(New Point((-dist) / 2, PenWidth / 2), Vr01)
-                    Dim Pin1 As Point = RotatePoint11(New Point((-dist) / 2, -(PenWidth) / 2), Vr01)
-                    Dim Pin2 As Point = RotatePoint11(New Point(dist / 2, -(PenWidth) / 2), Vr01)
-                    Dim Pin3 As Point = RotatePoint11(New Point(dist / 2, PenWidth / 2), Vr01)
+                    LineAngle = -LineAngle
+                    Dim Pin0 As Point = RotateAboutOrigin(New Point((-dist) / 2, PenWidth / 2), LineAngle)
+                    Dim Pin1 As Point = RotateAboutOrigin(New Point((-dist) / 2, -(PenWidth) / 2), LineAngle)
+                    Dim Pin2 As Point = RotateAboutOrigin(New Point(dist / 2, -(PenWidth) / 2), LineAngle)
+                    Dim Pin3 As Point = RotateAboutOrigin(New Point(dist / 2, PenWidth / 2), LineAngle)
                     Pin1.Offset(Xdown + diffx / 2, Ydown + diffy / 2)
                     Pin2.Offset(Xdown + diffx / 2, Ydown + diffy / 2)
                     Pin0.Offset(Xdown + diffx / 2, Ydown + diffy / 2)
@@ -160,10 +160,10 @@ Partial Public Class Form1
                     MyTracePath.AddLine(Pin1, Pin0)
                     MyTracePath.AddLine(Pin0, Pin3)
                 ElseIf xx <= Xdown And yy >= Ydown Then
-                    Dim Pin0 As Point = RotatePoint11(New Point((-dist) / 2, PenWidth / 2), Vr01)
-                    Dim Pin1 As Point = RotatePoint11(New Point((-dist) / 2, -(PenWidth) / 2), Vr01)
-                    Dim Pin2 As Point = RotatePoint11(New Point(dist / 2, -(PenWidth) / 2), Vr01)
-                    Dim Pin3 As Point = RotatePoint11(New Point(dist / 2, PenWidth / 2), Vr01)
+                    Dim Pin0 As Point = RotateAboutOrigin(New Point((-dist) / 2, PenWidth / 2), LineAngle)
+                    Dim Pin1 As Point = RotateAboutOrigin(New Point((-dist) / 2, -(PenWidth) / 2), LineAngle)
+                    Dim Pin2 As Point = RotateAboutOrigin(New Point(dist / 2, -(PenWidth) / 2), LineAngle)
+                    Dim Pin3 As Point = RotateAboutOrigin(New Point(dist / 2, PenWidth / 2), LineAngle)
                     Pin1.Offset(Xdown - diffx / 2, Ydown + diffy / 2)
                     Pin2.Offset(Xdown - diffx / 2, Ydown + diffy / 2)
                     Pin0.Offset(Xdown - diffx / 2, Ydown + diffy / 2)

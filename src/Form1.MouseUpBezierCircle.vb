@@ -465,7 +465,7 @@ Partial Public Class Form1
                             Dim Rad As Integer
                             Rad = Math.Abs((xx - Xdown) / 2)
 
-                            Dim Maintainer As Integer
+                            Dim ellipseYOffset As Integer
                             ' The circle's y offsets are scaled by height over width, turning the
                             ' circle into an ellipse. An 80-wide, 40-tall drag gives slope 0.5, so
                             ' Rad 40 yields a largest y offset of 20. When xx equals Xdown, this
@@ -474,13 +474,13 @@ Partial Public Class Form1
                             Dim MidYslope As Double = Math.Abs((yy - Ydown) / (xx - Xdown))
 
                             If MidYslope < 1 Then
-                                Maintainer = (-1 * Rad) / 2
+                                ellipseYOffset = (-1 * Rad) / 2
                             Else
-                                Maintainer = -2 * Rad
+                                ellipseYOffset = -2 * Rad
                             End If
 
                             If xx > Xdown Then xmod = Rad Else xmod = -1 * Rad
-                            If yy > Ydown Then ymod = Maintainer Else ymod = -1 * Maintainer
+                            If yy > Ydown Then ymod = ellipseYOffset Else ymod = -1 * ellipseYOffset
 
                             ' One of these two tests is always true, so ymod here always comes
                             ' from Pheight. Pheight 40 gives a centre 20 pixels above yy when the

@@ -204,12 +204,12 @@ Partial Public Class Form1
                 If MySolid = True Then
                     G.FillPath(HoldBrush, MyTracePath)
                 ElseIf MyTwoColor = True Then
-                    Dim g1 As Color, g2 As Color, outpen As New Drawing2D.LinearGradientBrush(New Rectangle(smallx, smally, newwidth, newheight), PenColor, PrevColor, MyLGM)
+                    Dim g1 As Color, g2 As Color, outBrush As New Drawing2D.LinearGradientBrush(New Rectangle(smallx, smally, newwidth, newheight), PenColor, PrevColor, MyLGM)
 
                     g1 = PenColor : g2 = PrevColor
 
-                    G.FillPath(outpen, MyTracePath)
-                    outpen.Dispose()
+                    G.FillPath(outBrush, MyTracePath)
+                    outBrush.Dispose()
                     PenColor = g1 : PrevColor = g2
                     picDrawOn.Refresh() : GoTo NoData
 
@@ -221,11 +221,11 @@ Partial Public Class Form1
                             ' A LinearGradientBrush repeats its gradient beyond its rectangle, so
                             ' a StripeSizeValue square gives stripes of that width across the
                             ' shape.
-                            Dim g1 As Color, g2 As Color, outpen As New Drawing2D.LinearGradientBrush(New Rectangle(xx, yy, StripeSizeValue, StripeSizeValue), PenColor, PrevColor, MyLGM)
+                            Dim g1 As Color, g2 As Color, outBrush As New Drawing2D.LinearGradientBrush(New Rectangle(xx, yy, StripeSizeValue, StripeSizeValue), PenColor, PrevColor, MyLGM)
 
                             g1 = PenColor : g2 = PrevColor
-                            G.FillPath(outpen, MyTracePath)
-                            outpen.Dispose()
+                            G.FillPath(outBrush, MyTracePath)
+                            outBrush.Dispose()
                             MyTracePath.Reset()
                             PenColor = g1 : PrevColor = g2
                             picDrawOn.Refresh()

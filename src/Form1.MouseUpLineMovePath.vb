@@ -127,10 +127,10 @@ Partial Public Class Form1
                     ' Corners of a diameter by PenWidth rectangle centred on the origin, rotated
                     ' and then moved to the midpoint. For diameter 50 and PenWidth 10 the x values
                     ' are -25 and 25 and the y values are 5 and -5.
-                    p0 = RotatePoint11(New Point(-diameter / 2, PenWidth / 2), LineAngle)
-                    p1 = RotatePoint11(New Point(-diameter / 2, -PenWidth / 2), LineAngle)
-                    p2 = RotatePoint11(New Point(diameter / 2, -PenWidth / 2), LineAngle)
-                    p3 = RotatePoint11(New Point(diameter / 2, PenWidth / 2), LineAngle)
+                    p0 = RotateAboutOrigin(New Point(-diameter / 2, PenWidth / 2), LineAngle)
+                    p1 = RotateAboutOrigin(New Point(-diameter / 2, -PenWidth / 2), LineAngle)
+                    p2 = RotateAboutOrigin(New Point(diameter / 2, -PenWidth / 2), LineAngle)
+                    p3 = RotateAboutOrigin(New Point(diameter / 2, PenWidth / 2), LineAngle)
 
                     ' Xdown - PenW / 2 and Ydown - PenH / 2 give the line's midpoint: for (0,0) to
                     ' (30,40) that is (15,20). Each branch offsets to the same midpoint from its
@@ -148,10 +148,10 @@ Partial Public Class Form1
                     MyTracePath.AddLine(p0, p3)
 
                 ElseIf (xx >= Xdown And yy <= Ydown) Then
-                    p4 = RotatePoint11(New Point(-diameter / 2, PenWidth / 2), LineAngle)
-                    p5 = RotatePoint11(New Point(-diameter / 2, -PenWidth / 2), LineAngle)
-                    p6 = RotatePoint11(New Point((diameter) / 2, -PenWidth / 2), LineAngle)
-                    p7 = RotatePoint11(New Point(diameter / 2, PenWidth / 2), LineAngle)
+                    p4 = RotateAboutOrigin(New Point(-diameter / 2, PenWidth / 2), LineAngle)
+                    p5 = RotateAboutOrigin(New Point(-diameter / 2, -PenWidth / 2), LineAngle)
+                    p6 = RotateAboutOrigin(New Point((diameter) / 2, -PenWidth / 2), LineAngle)
+                    p7 = RotateAboutOrigin(New Point(diameter / 2, PenWidth / 2), LineAngle)
 
                     p5.Offset(Xdown + PenW / 2, Ydown - PenH / 2)
                     p6.Offset(Xdown + PenW / 2, Ydown - PenH / 2)
@@ -164,10 +164,10 @@ Partial Public Class Form1
                     MyTracePath.AddLine(p4, p7)
                 ElseIf (xx >= Xdown And yy >= Ydown) Then
                     LineAngle = -LineAngle
-                    p8 = RotatePoint11(New Point(-diameter / 2, PenWidth / 2), LineAngle)
-                    p9 = RotatePoint11(New Point(-diameter / 2, -PenWidth / 2), LineAngle)
-                    p10 = RotatePoint11(New Point((diameter) / 2, -PenWidth / 2), LineAngle)
-                    p11 = RotatePoint11(New Point(diameter / 2, PenWidth / 2), LineAngle)
+                    p8 = RotateAboutOrigin(New Point(-diameter / 2, PenWidth / 2), LineAngle)
+                    p9 = RotateAboutOrigin(New Point(-diameter / 2, -PenWidth / 2), LineAngle)
+                    p10 = RotateAboutOrigin(New Point((diameter) / 2, -PenWidth / 2), LineAngle)
+                    p11 = RotateAboutOrigin(New Point(diameter / 2, PenWidth / 2), LineAngle)
 
                     p9.Offset(Xdown + PenW / 2, Ydown + PenH / 2)
                     p10.Offset(Xdown + PenW / 2, Ydown + PenH / 2)
@@ -180,10 +180,10 @@ Partial Public Class Form1
                     MyTracePath.AddLine(p8, p11)
 
                 ElseIf (xx <= Xdown And yy >= Ydown) Then
-                    p12 = RotatePoint11(New Point(-diameter / 2, PenWidth / 2), LineAngle)
-                    p13 = RotatePoint11(New Point(-diameter / 2, -PenWidth / 2), LineAngle)
-                    p14 = RotatePoint11(New Point((diameter) / 2, -PenWidth / 2), LineAngle)
-                    p15 = RotatePoint11(New Point(diameter / 2, PenWidth / 2), LineAngle)
+                    p12 = RotateAboutOrigin(New Point(-diameter / 2, PenWidth / 2), LineAngle)
+                    p13 = RotateAboutOrigin(New Point(-diameter / 2, -PenWidth / 2), LineAngle)
+                    p14 = RotateAboutOrigin(New Point((diameter) / 2, -PenWidth / 2), LineAngle)
+                    p15 = RotateAboutOrigin(New Point(diameter / 2, PenWidth / 2), LineAngle)
 
                     p13.Offset(Xdown - PenW / 2, Ydown + PenH / 2)
                     p14.Offset(Xdown - PenW / 2, Ydown + PenH / 2)

@@ -542,8 +542,8 @@ Partial Public Class Form1
             holdCurrentBitMap.Refresh()
             MU_PathOneColor()
             MyTracePath.Reset()
-            ' Re sets CopyHold.Image, so it must run before the clipboard copy below.
-            Call Re()
+            ' CropTracedAreaToCopyHold sets CopyHold.Image, so it must run before the clipboard copy below.
+            Call CropTracedAreaToCopyHold()
 
             Clipboard.SetDataObject(CType(CopyHold.Image.Clone, Bitmap), True)
             FromPathCopy = True   'TURN ON PASTE ABILITY
@@ -581,7 +581,7 @@ Partial Public Class Form1
     ''' holdCurrentBitMap. For example LeftX 100 and RightX 250 give a width of 150. A zero width or
     ''' height makes Clone throw, and On Error Resume Next swallows it.
     ''' </summary>
-    Private Sub Re()
+    Private Sub CropTracedAreaToCopyHold()
         On Error Resume Next
         Dim cloneRectHold As Rectangle
         Dim R4Width, R4Height As Integer

@@ -558,10 +558,10 @@ jumpHere:
 
         Dim HeadingFont As New Font("** TEXTURED DRAWING  TOOLS **", 8, FontStyle.Bold)
         'Draws the back of the item
-        Dim itemBkgndBrush As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         'Draw the item
-        e.Graphics.FillRectangle(Brushes.LightYellow, itemBkgndBrush)
-        e.Graphics.DrawString("** TEXTURED DRAWING  TOOLS **", HeadingFont, Brushes.Red, itemBkgndBrush)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("** TEXTURED DRAWING  TOOLS **", HeadingFont, Brushes.Red, rec)
         HeadingFont.Dispose()
 
     End Sub
@@ -585,10 +585,10 @@ jumpHere:
 
         Dim HeadingFont As New Font("** SPECIALIZED DRAWING TOOLS **", 8, FontStyle.Bold)
         'Draws the back of the item
-        Dim itemBkgndBrush As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         'Draw the item
-        e.Graphics.FillRectangle(Brushes.LightYellow, itemBkgndBrush)
-        e.Graphics.DrawString("** SPECIALIZED DRAWING TOOLS **", HeadingFont, Brushes.Red, itemBkgndBrush)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("** SPECIALIZED DRAWING TOOLS **", HeadingFont, Brushes.Red, rec)
         HeadingFont.Dispose()
 
     End Sub

@@ -32,14 +32,14 @@ Partial Public Class Form1
         ' A layout rectangle rather than a point makes DrawString wrap and clip the text inside
         ' the row. Text that doesn't fit on one line is cut off at the bottom edge instead of
         ' spilling into the next item.
-        Dim backBrsh As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         ' The band must be filled before the text is drawn. Filling afterwards would paint over
         ' the text. Brushes.LightYellow and Brushes.Red are shared system brushes, so they must
         ' not be disposed here.
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
         ' This string must match the one in the MeasureItem above character for character,
         ' including spaces. Otherwise the row is sized for different text than it shows.
-        e.Graphics.DrawString("*** MOVE MOUSE TO PRINT ***", f, Brushes.Red, backBrsh)
+        e.Graphics.DrawString("*** MOVE MOUSE TO PRINT ***", f, Brushes.Red, rec)
         f.Dispose()
     End Sub
 
@@ -53,9 +53,9 @@ Partial Public Class Form1
 
     Private Sub mnuPrintDrawHeading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuPrintDrawHeading.DrawItem
         Dim f As New Font("*** MAKE YOUR OWN BRUSHES ***", 8, FontStyle.Bold)
-        Dim backBrsh As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh)
-        e.Graphics.DrawString("*** MAKE YOUR OWN BRUSHES ***", f, Brushes.Red, backBrsh)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("*** MAKE YOUR OWN BRUSHES ***", f, Brushes.Red, rec)
         f.Dispose()
     End Sub
 
@@ -69,9 +69,9 @@ Partial Public Class Form1
 
     Private Sub mnuPrintFontHeading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuPrintFontHeading.DrawItem
         Dim f As New Font("*** CALLS STANDARD FONT FORMS ***", 8, FontStyle.Bold)
-        Dim backBrsh As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh)
-        e.Graphics.DrawString("*** CALLS STANDARD FONT FORMS ***", f, Brushes.Red, backBrsh)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("*** CALLS STANDARD FONT FORMS ***", f, Brushes.Red, rec)
         f.Dispose()
     End Sub
 
@@ -85,9 +85,9 @@ Partial Public Class Form1
 
     Private Sub mnuPrintWidthHeading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuPrintWidthHeading.DrawItem
         Dim f As New Font("*** CHANGE PEN WIDTH FIRST ***", 8, FontStyle.Bold)
-        Dim backBrsh As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh)
-        e.Graphics.DrawString("*** CHANGE PEN WIDTH FIRST ***", f, Brushes.Red, backBrsh)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("*** CHANGE PEN WIDTH FIRST ***", f, Brushes.Red, rec)
         f.Dispose()
     End Sub
 
@@ -118,9 +118,9 @@ Partial Public Class Form1
 
     Private Sub mnuFillTot1Heading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuFillTot1Heading.DrawItem
         Dim TDfont2 As New Font(" ***  Screen and BackGround Are ***", 8, FontStyle.Bold)
-        Dim backBrsh1 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh1)
-        e.Graphics.DrawString(" ***  Screen and BackGround Are ***", TDfont2, Brushes.Red, backBrsh1)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString(" ***  Screen and BackGround Are ***", TDfont2, Brushes.Red, rec)
         TDfont2.Dispose()
     End Sub
 
@@ -138,9 +138,9 @@ Partial Public Class Form1
 
     Private Sub mnuFillTot2Heading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuFillTot2Heading.DrawItem
         Dim TDfont4 As New Font("** Changed To The  Current Color**", 8, FontStyle.Bold)
-        Dim backBrsh3 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh3)
-        e.Graphics.DrawString("** Changed To The  Current Color**", TDfont4, Brushes.Red, backBrsh3)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("** Changed To The  Current Color**", TDfont4, Brushes.Red, rec)
         TDfont4.Dispose()
     End Sub
 
@@ -158,9 +158,9 @@ Partial Public Class Form1
 
     Private Sub mnuFillTot3Heading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuFillTot3Heading.DrawItem
         Dim TDfont5 As New Font(" * CLICK  Anywhere On The Screen*", 8, FontStyle.Bold)
-        Dim backBrsh4 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh4)
-        e.Graphics.DrawString(" * CLICK  Anywhere On The Screen*", TDfont5, Brushes.Red, backBrsh4)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString(" * CLICK  Anywhere On The Screen*", TDfont5, Brushes.Red, rec)
         TDfont5.Dispose()
     End Sub
 
@@ -176,9 +176,9 @@ Partial Public Class Form1
 
     Private Sub mnuFillSome2Heading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuFillSome2Heading.DrawItem
         Dim TDfont2 As New Font("  ** Change Color Clicked To Current Colpr**", 8, FontStyle.Bold)
-        Dim backBrsh1 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh1)
-        e.Graphics.DrawString("  ** Change Color Clicked To Current Colpr**", TDfont2, Brushes.Red, backBrsh1)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("  ** Change Color Clicked To Current Colpr**", TDfont2, Brushes.Red, rec)
         TDfont2.Dispose()
     End Sub
 
@@ -192,9 +192,9 @@ Partial Public Class Form1
 
     Private Sub mnuFillPath1Heading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuFillPath1Heading.DrawItem
         Dim TDfont2 As New Font("*** Trace Path To Fill With Current Color ***", 8, FontStyle.Bold)
-        Dim backBrsh1 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh1)
-        e.Graphics.DrawString("*** Trace Path To Fill With Current Color ***", TDfont2, Brushes.Red, backBrsh1)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("*** Trace Path To Fill With Current Color ***", TDfont2, Brushes.Red, rec)
         TDfont2.Dispose()
     End Sub
 
@@ -210,9 +210,9 @@ Partial Public Class Form1
 
     Private Sub mnuFillPath2Heading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuFillPath2Heading.DrawItem
         Dim TDfont3 As New Font("                 ** Fill Closed Area**", 8, FontStyle.Bold)
-        Dim backBrsh2 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh2)
-        e.Graphics.DrawString("                 ** Fill Closed Area**", TDfont3, Brushes.Red, backBrsh2)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("                 ** Fill Closed Area**", TDfont3, Brushes.Red, rec)
         TDfont3.Dispose()
     End Sub
 
@@ -226,9 +226,9 @@ Partial Public Class Form1
 
     Private Sub mnuEditAlterHeading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEditAlterHeading.DrawItem
         Dim TDfont5 As New Font("***ALTER/SHOW HOLD AREA IMAGE***", 8, FontStyle.Bold)
-        Dim backBrsh4 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh4)
-        e.Graphics.DrawString("***ALTER/SHOW HOLD AREA IMAGE***", TDfont5, Brushes.Red, backBrsh4)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("***ALTER/SHOW HOLD AREA IMAGE***", TDfont5, Brushes.Red, rec)
         TDfont5.Dispose()
     End Sub
 
@@ -242,9 +242,9 @@ Partial Public Class Form1
 
     Private Sub mnuEditSpinHeading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEditSpinHeading.DrawItem
         Dim TDfont9 As New Font("*** For Precise Positioning ***", 8, FontStyle.Bold)
-        Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
-        e.Graphics.DrawString("*** For Precise Positioning ***", TDfont9, Brushes.Red, backBrsh8)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("*** For Precise Positioning ***", TDfont9, Brushes.Red, rec)
         TDfont9.Dispose()
     End Sub
 
@@ -258,9 +258,9 @@ Partial Public Class Form1
 
     Private Sub mnuEditSpinHeading2_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEditSpinHeading2.DrawItem
         Dim TDfont9 As New Font("*** SPINS Just For Fun ***", 8, FontStyle.Bold)
-        Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
-        e.Graphics.DrawString("*** SPINS Just For Fun ***", TDfont9, Brushes.Red, backBrsh8)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("*** SPINS Just For Fun ***", TDfont9, Brushes.Red, rec)
         TDfont9.Dispose()
     End Sub
 
@@ -277,9 +277,9 @@ Partial Public Class Form1
 
     Private Sub mnuTraceHeading1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuTraceHeading1.DrawItem
         Dim TDfont6 As New Font("***SCREEN BECOMES TRANSPARENT AND***", 8, FontStyle.Bold)
-        Dim backBrsh5 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh5)
-        e.Graphics.DrawString("***SCREEN BECOMES TRANSPARENT AND***", TDfont6, Brushes.Red, backBrsh5)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("***SCREEN BECOMES TRANSPARENT AND***", TDfont6, Brushes.Red, rec)
         TDfont6.Dispose()
     End Sub
 
@@ -297,9 +297,9 @@ Partial Public Class Form1
 
     Private Sub mnuTraceHeading2_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuTraceHeading2.DrawItem
         Dim TDfont7 As New Font("   **PICTURE BENEATH CAN BE TRACED**", 8, FontStyle.Bold)
-        Dim backBrsh6 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh6)
-        e.Graphics.DrawString("   **PICTURE BENEATH CAN BE TRACED**", TDfont7, Brushes.Red, backBrsh6)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("   **PICTURE BENEATH CAN BE TRACED**", TDfont7, Brushes.Red, rec)
         TDfont7.Dispose()
     End Sub
 
@@ -315,9 +315,9 @@ Partial Public Class Form1
 
     Private Sub mnuTraceHeading3_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuTraceHeading3.DrawItem
         Dim TDfont8 As New Font("***USE TO OBTAIN ACCESS TO TRACE IMAGE***", 8, FontStyle.Bold)
-        Dim backBrsh7 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh7)
-        e.Graphics.DrawString("***USE TO OBTAIN ACCESS TO TRACE IMAGE***", TDfont8, Brushes.Red, backBrsh7)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("***USE TO OBTAIN ACCESS TO TRACE IMAGE***", TDfont8, Brushes.Red, rec)
         TDfont8.Dispose()
     End Sub
 
@@ -331,9 +331,9 @@ Partial Public Class Form1
 
     Private Sub mnuTraceHeading32_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuTraceHeading32.DrawItem
         Dim TDfont89 As New Font("**CHANGE IMAGE SEEN BEHIND TRACE IMAGE**", 8, FontStyle.Bold)
-        Dim backBrsh89 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh89)
-        e.Graphics.DrawString("**CHANGE IMAGE SEEN BEHIND TRACE IMAGE**", TDfont89, Brushes.Red, backBrsh89)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("**CHANGE IMAGE SEEN BEHIND TRACE IMAGE**", TDfont89, Brushes.Red, rec)
         TDfont89.Dispose()
     End Sub
 
@@ -349,9 +349,9 @@ Partial Public Class Form1
 
     Private Sub mnuTraceHeading4_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuTraceHeading4.DrawItem
         Dim TDfont89 As New Font("**RETURN    TO   REGULAR   SCREEN   DRAWING**", 8, FontStyle.Bold)
-        Dim backBrsh89 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh89)
-        e.Graphics.DrawString("**RETURN    TO   REGULAR   SCREEN   DRAWING**", TDfont89, Brushes.Red, backBrsh89)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("**RETURN    TO   REGULAR   SCREEN   DRAWING**", TDfont89, Brushes.Red, rec)
         TDfont89.Dispose()
     End Sub
 
@@ -365,9 +365,9 @@ Partial Public Class Form1
 
     Private Sub mnuPicSeeThroughHeading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuPicSeeThroughHeading.DrawItem
         Dim TDfont89 As New Font("***ADJUST OPACITY FOR TRACING***", 8, FontStyle.Bold)
-        Dim backBrsh89 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh89)
-        e.Graphics.DrawString("***ADJUST OPACITY FOR TRACING***", TDfont89, Brushes.Red, backBrsh89)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("***ADJUST OPACITY FOR TRACING***", TDfont89, Brushes.Red, rec)
         TDfont89.Dispose()
     End Sub
     ''' <summary>
@@ -378,9 +378,9 @@ Partial Public Class Form1
         ' The leading spaces indent the text and are counted in the width measured below. Keep
         ' both strings identical.
         Dim TDfont9 As New Font("         *** Select Image To Change ***", 8, FontStyle.Bold)
-        Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
-        e.Graphics.DrawString("         *** Select Image To Change ***", TDfont9, Brushes.Red, backBrsh8)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("         *** Select Image To Change ***", TDfont9, Brushes.Red, rec)
         TDfont9.Dispose()
 
     End Sub
@@ -407,9 +407,9 @@ Partial Public Class Form1
 
     Private Sub mnuEditBlurHeading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEditBlurHeading.DrawItem
         Dim TDfont9 As New Font("         *** BLUR The Focus of the Image***", 8, FontStyle.Bold)
-        Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
-        e.Graphics.DrawString("         *** BLUR The Focus of the Image***", TDfont9, Brushes.Red, backBrsh8)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("         *** BLUR The Focus of the Image***", TDfont9, Brushes.Red, rec)
         TDfont9.Dispose()
 
     End Sub
@@ -420,9 +420,9 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub mnuEffectsBrightHeading_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEffectsBrightHeading.DrawItem
         Dim TDfont9 As New Font("         *** Brighten / Darken the Image***", 8, FontStyle.Bold)
-        Dim backBrsh8 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, backBrsh8)
-        e.Graphics.DrawString("         *** Brighten / Darken the Image***", TDfont9, Brushes.Red, backBrsh8)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("         *** Brighten / Darken the Image***", TDfont9, Brushes.Red, rec)
         TDfont9.Dispose()
 
     End Sub

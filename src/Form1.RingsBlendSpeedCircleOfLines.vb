@@ -310,24 +310,24 @@ Partial Public Class Form1
 
 
                 If MyDecorationsII = True Then
-                    Dim R, O, H As Object
+                    Dim redPart, greenPart, bluePart As Object
 
-                    R = PenColorTwinkle.R
-                    O = PenColorTwinkle.G
-                    H = PenColorTwinkle.B
+                    redPart = PenColorTwinkle.R
+                    greenPart = PenColorTwinkle.G
+                    bluePart = PenColorTwinkle.B
                     ' Each pass replaces green in the pen copy and red in the previous copy, and
                     ' sets alpha to ColorSoftValue. The other channels carry over from the last
                     ' pass.
                     gg = Int(256 * Rnd())
 
-                    PenColorTwinkle = Color.FromArgb(ColorSoftValue, R, gg, H)
+                    PenColorTwinkle = Color.FromArgb(ColorSoftValue, redPart, gg, bluePart)
 
-                    R = PrevColorTwinkle.R
-                    O = PrevColorTwinkle.G
-                    H = PrevColorTwinkle.B
+                    redPart = PrevColorTwinkle.R
+                    greenPart = PrevColorTwinkle.G
+                    bluePart = PrevColorTwinkle.B
                     rr = Int(256 * Rnd())
 
-                    PrevColorTwinkle = Color.FromArgb(ColorSoftValue, rr, O, H)
+                    PrevColorTwinkle = Color.FromArgb(ColorSoftValue, rr, greenPart, bluePart)
                 End If
 
                 ' flip is a field, so the colour alternation carries across calls as well as

@@ -10,7 +10,7 @@ Partial Public Class Form1
 	''' red headings.
 	''' </summary>
 	Private Sub mnuOptionsForm_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuOptionsForm.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("+ GLOBAL OPTIONS FORM +", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("+ GLOBAL OPTIONS FORM +", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		' The fill must come before the text, or it would paint over it. It covers all of
@@ -20,8 +20,8 @@ Partial Public Class Form1
         ' DrawString with a layout rectangle wraps at the rectangle's width and clips anything
         ' outside it. If the bounds come out narrower than the measured text, for example after
         ' rounding down, the last word can move to a second line that is cut off.
-        e.Graphics.DrawString("+ GLOBAL OPTIONS FORM +", mcolor, Brushes.Black, rec)
-        mcolor.Dispose()
+        e.Graphics.DrawString("+ GLOBAL OPTIONS FORM +", myFont, Brushes.Black, rec)
+        myFont.Dispose()
 		
 	End Sub
 	''' <summary>
@@ -29,12 +29,12 @@ Partial Public Class Form1
 	''' and font must match those in mnuShapesLinesCurves_DrawItem.
 	''' </summary>
 	Private Sub mnuShapesLinesCurves_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("+ LINES/CURVES  FORM +", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("+ LINES/CURVES  FORM +", 8, FontStyle.Bold)
 		
 		' controlsSize is shared by every MeasureItem handler in this class, and each call
 		' overwrites it. After a menu is measured, it holds only the size of the last label
 		' measured, not any particular heading.
-		controlsSize = e.Graphics.MeasureString("+ LINES/CURVES  FORM +", mcolor)
+		controlsSize = e.Graphics.MeasureString("+ LINES/CURVES  FORM +", myFont)
 		
 		' ItemHeight and ItemWidth are Integer but the measured size is Single. With Option Strict
 		' Off, VB rounds to the nearest whole number and sends halves to the even one. So a width
@@ -51,11 +51,11 @@ Partial Public Class Form1
 	''' headings.
 	''' </summary>
 	Private Sub mnuShapesLinesCurves_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("+ LINES/CURVES  FORM +", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("+ LINES/CURVES  FORM +", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.Bisque, rec)
-        e.Graphics.DrawString("+ LINES/CURVES  FORM +", mcolor, Brushes.Black, rec)
+        e.Graphics.DrawString("+ LINES/CURVES  FORM +", myFont, Brushes.Black, rec)
 		
 	End Sub
 	''' <summary>
@@ -63,9 +63,9 @@ Partial Public Class Form1
 	''' doubled spaces inside the label are measured, so they widen the row.
 	''' </summary>
 	Private Sub mnuShapesFixedShapes_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("+  FIXED SHAPES  FORM +", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("+  FIXED SHAPES  FORM +", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("+  FIXED SHAPES  FORM +", mcolor)
+		controlsSize = e.Graphics.MeasureString("+  FIXED SHAPES  FORM +", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -77,11 +77,11 @@ Partial Public Class Form1
 	''' must stay the same string as the one measured in mnuShapesFixedShapes_MeasureItem.
 	''' </summary>
 	Private Sub mnuShapesFixedShapes_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("+  FIXED SHAPES  FORM +", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("+  FIXED SHAPES  FORM +", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.Bisque, rec)
-        e.Graphics.DrawString("+  FIXED SHAPES  FORM +", mcolor, Brushes.Black, rec)
+        e.Graphics.DrawString("+  FIXED SHAPES  FORM +", myFont, Brushes.Black, rec)
 	End Sub
 	
 	''' <summary>
@@ -91,10 +91,10 @@ Partial Public Class Form1
 	''' not fit the measured row.
 	''' </summary>
 	Private Sub mnuBrushHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuBrushHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  PAINT  BRUSHES ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  PAINT  BRUSHES ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("***  PAINT  BRUSHES ***", mcolor)
-		mcolor.Dispose()
+		controlsSize = e.Graphics.MeasureString("***  PAINT  BRUSHES ***", myFont)
+		myFont.Dispose()
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -105,67 +105,67 @@ Partial Public Class Form1
 	''' wider. Filling e.Bounds rather than controlsSize colours the whole row across the menu.
 	''' </summary>
 	Private Sub mnuBrushHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuBrushHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  PAINT  BRUSHES ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  PAINT  BRUSHES ***", 8, FontStyle.Bold)
 		
 		' e.Bounds holds integer values, so copying them into a RectangleF loses nothing.
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("***  PAINT  BRUSHES ***", mcolor, Brushes.Red, rec)
-        mcolor.Dispose()
+        e.Graphics.DrawString("***  PAINT  BRUSHES ***", myFont, Brushes.Red, rec)
+        myFont.Dispose()
 	End Sub
 	Private Sub mnuSprayHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuSprayHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*** SPRAY  PAINTS ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*** SPRAY  PAINTS ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("*** SPRAY  PAINTS ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("*** SPRAY  PAINTS ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
 	End Sub
 	
 	Private Sub mnuSprayHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuSprayHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*** SPRAY  PAINTS ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*** SPRAY  PAINTS ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("*** SPRAY  PAINTS ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("*** SPRAY  PAINTS ***", myFont, Brushes.Red, rec)
 	End Sub
 	
 	Private Sub mnuEffectsHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEffectsHeading.DrawItem
         ' This DrawItem handler comes before its MeasureItem handler in the file. The order of the
         ' handlers does not matter, because each is bound by its Handles clause.
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*** EFFECTS ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*** EFFECTS ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("*** EFFECTS ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("*** EFFECTS ***", myFont, Brushes.Red, rec)
 		
 	End Sub
 	Private Sub mnuEffectsHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEffectsHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*** EFFECTS ***", 8, FontStyle.Bold)
-		controlsSize = e.Graphics.MeasureString("*** EFFECTS ***", mcolor)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*** EFFECTS ***", 8, FontStyle.Bold)
+		controlsSize = e.Graphics.MeasureString("*** EFFECTS ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
 	End Sub
 	Private Sub mnuObjectHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuObjectHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  UNCOVER IMAGE ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  UNCOVER IMAGE ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("***  UNCOVER IMAGE ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("***  UNCOVER IMAGE ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
 	End Sub
 	Private Sub mnuObjectHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuObjectHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  UNCOVER IMAGE ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  UNCOVER IMAGE ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("***  UNCOVER IMAGE ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("***  UNCOVER IMAGE ***", myFont, Brushes.Red, rec)
 	End Sub
 	Private Sub mnuSizeableHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuSizeableHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*  DRAG MOUSE TO SIZE *", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*  DRAG MOUSE TO SIZE *", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("*  DRAG MOUSE TO SIZE *", mcolor)
+		controlsSize = e.Graphics.MeasureString("*  DRAG MOUSE TO SIZE *", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -173,19 +173,19 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuSizeableHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuSizeableHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*  DRAG MOUSE TO SIZE *", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*  DRAG MOUSE TO SIZE *", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("*  DRAG MOUSE TO SIZE *", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("*  DRAG MOUSE TO SIZE *", myFont, Brushes.Red, rec)
 	End Sub
 	
 	Private Sub mnuShapesCurvesHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuShapesCurvesHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("* New - COMPLEX  CURVES *", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("* New - COMPLEX  CURVES *", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("* New - COMPLEX  CURVES *", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("* New - COMPLEX  CURVES *", myFont, Brushes.Red, rec)
 	End Sub
 	
 	''' <summary>
@@ -193,49 +193,49 @@ Partial Public Class Form1
 	''' mnuShapesCurvesHeading_DrawItem.
 	''' </summary>
 	Private Sub mnuShapesCurvesHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuShapesCurvesHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("* New - COMPLEX  CURVES *", 8, FontStyle.Bold)
-		controlsSize = e.Graphics.MeasureString("* New - COMPLEX  CURVES *", mcolor)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("* New - COMPLEX  CURVES *", 8, FontStyle.Bold)
+		controlsSize = e.Graphics.MeasureString("* New - COMPLEX  CURVES *", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
 	End Sub
 	
 	Private Sub mnuDecorativeHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuDecorativeHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*  DECORATIVE  SHAPES *", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*  DECORATIVE  SHAPES *", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("*  DECORATIVE  SHAPES *", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("*  DECORATIVE  SHAPES *", myFont, Brushes.Red, rec)
 	End Sub
 	Private Sub mnuDecorativeHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuDecorativeHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*  DECORATIVE  SHAPES *", 8, FontStyle.Bold)
-		controlsSize = e.Graphics.MeasureString("*  DECORATIVE  SHAPES *", mcolor)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*  DECORATIVE  SHAPES *", 8, FontStyle.Bold)
+		controlsSize = e.Graphics.MeasureString("*  DECORATIVE  SHAPES *", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
 	End Sub
 	
 	Private Sub mnuLinesHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuLinesHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("* LINES / ENDS / CURVES *", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("* LINES / ENDS / CURVES *", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("* LINES / ENDS / CURVES *", mcolor)
+		controlsSize = e.Graphics.MeasureString("* LINES / ENDS / CURVES *", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
 	End Sub
 	
 	Private Sub mnuLinesHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuLinesHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("* LINES / ENDS / CURVES *", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("* LINES / ENDS / CURVES *", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("* LINES / ENDS / CURVES *", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("* LINES / ENDS / CURVES *", myFont, Brushes.Red, rec)
 	End Sub
 	
 	Private Sub mnuFixedHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFixedHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  REPEATABLE  SHAPES ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  REPEATABLE  SHAPES ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("***  REPEATABLE  SHAPES ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("***  REPEATABLE  SHAPES ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -243,19 +243,19 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuFixedHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuFixedHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  REPEATABLE  SHAPES ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  REPEATABLE  SHAPES ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("***  REPEATABLE  SHAPES ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("***  REPEATABLE  SHAPES ***", myFont, Brushes.Red, rec)
 	End Sub
 	
 	Private Sub mnuSidesHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuSidesHeading.MeasureItem
         ' Lowercase letters are measured at their own widths, so this label keeps its mixed case
         ' in both handlers to size the row correctly.
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  Draw or Click 2 Sides ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  Draw or Click 2 Sides ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("***  Draw or Click 2 Sides ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("***  Draw or Click 2 Sides ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -263,16 +263,16 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuSidesHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuSidesHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  Draw or Click 2 Sides ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  Draw or Click 2 Sides ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("***  Draw or Click 2 Sides ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("***  Draw or Click 2 Sides ***", myFont, Brushes.Red, rec)
 	End Sub
 	Private Sub mnuClickLineHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuClickLineHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  Draw/Click Next Line ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  Draw/Click Next Line ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("***  Draw/Click Next Line ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("***  Draw/Click Next Line ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -280,16 +280,16 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuClickLineHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuClickLineHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  Draw/Click Next Line ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  Draw/Click Next Line ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("***  Draw/Click Next Line ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("***  Draw/Click Next Line ***", myFont, Brushes.Red, rec)
 	End Sub
 	Private Sub mnuKidsPicHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuKidsPicHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  KIDS  PICTURE  MENUS ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  KIDS  PICTURE  MENUS ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("***  KIDS  PICTURE  MENUS ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("***  KIDS  PICTURE  MENUS ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -297,17 +297,17 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuKidsPicHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuKidsPicHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  KIDS  PICTURE  MENUS ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  KIDS  PICTURE  MENUS ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("***  KIDS  PICTURE  MENUS ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("***  KIDS  PICTURE  MENUS ***", myFont, Brushes.Red, rec)
 	End Sub
 	
 	Private Sub mnuKidsMoreHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuKidsMoreHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  MORE  KIDS  STUFF ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  MORE  KIDS  STUFF ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("***  MORE  KIDS  STUFF ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("***  MORE  KIDS  STUFF ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -315,19 +315,19 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuKidsMoreHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuKidsMoreHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("***  MORE  KIDS  STUFF ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("***  MORE  KIDS  STUFF ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("***  MORE  KIDS  STUFF ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("***  MORE  KIDS  STUFF ***", myFont, Brushes.Red, rec)
 	End Sub
 	
 	Private Sub mnuKidsMenu1_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuKidsMenu1.MeasureItem
         ' The run of spaces before "(MENU 1)" is measured like any other character. Changing it
         ' changes this row's width, and the DrawItem handler must use the same string.
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("1.  FILE / EDIT          (MENU 1)", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("1.  FILE / EDIT          (MENU 1)", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("1.  FILE / EDIT          (MENU 1)", mcolor)
+		controlsSize = e.Graphics.MeasureString("1.  FILE / EDIT          (MENU 1)", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -335,19 +335,19 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuKidsMenu1_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuKidsMenu1.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("1.  FILE / EDIT          (MENU 1)", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("1.  FILE / EDIT          (MENU 1)", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		' AntiqueWhite and Navy set the kids menu entries apart from the LightYellow and Red
 		' headings. mnuKidsMenu2 and mnuKidsMenu3 use the same pair.
 		e.Graphics.FillRectangle(Brushes.AntiqueWhite, rec)
-        e.Graphics.DrawString("1.  FILE / EDIT          (MENU 1)", mcolor, Brushes.Navy, rec)
+        e.Graphics.DrawString("1.  FILE / EDIT          (MENU 1)", myFont, Brushes.Navy, rec)
 	End Sub
 	
 	Private Sub mnuKidsMenu2_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuKidsMenu2.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("2.  DRAW / PAINT    (MENU 2)", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("2.  DRAW / PAINT    (MENU 2)", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("2.  DRAW / PAINT    (MENU 2)", mcolor)
+		controlsSize = e.Graphics.MeasureString("2.  DRAW / PAINT    (MENU 2)", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -355,17 +355,17 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuKidsMenu2_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuKidsMenu2.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("2.  DRAW / PAINT    (MENU 2)", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("2.  DRAW / PAINT    (MENU 2)", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.AntiqueWhite, rec)
-        e.Graphics.DrawString("2.  DRAW / PAINT    (MENU 2)", mcolor, Brushes.Navy, rec)
+        e.Graphics.DrawString("2.  DRAW / PAINT    (MENU 2)", myFont, Brushes.Navy, rec)
 	End Sub
 	
 	Private Sub mnuKidsMenu3_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuKidsMenu3.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("3.  BUILD  SHAPES    (MENU 3)", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("3.  BUILD  SHAPES    (MENU 3)", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("3.  BUILD  SHAPES    (MENU 3)", mcolor)
+		controlsSize = e.Graphics.MeasureString("3.  BUILD  SHAPES    (MENU 3)", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -373,18 +373,18 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuKidsMenu3_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuKidsMenu3.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("3.  BUILD  SHAPES    (MENU 3)", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("3.  BUILD  SHAPES    (MENU 3)", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.AntiqueWhite, rec)
-        e.Graphics.DrawString("3.  BUILD  SHAPES    (MENU 3)", mcolor, Brushes.Navy, rec)
+        e.Graphics.DrawString("3.  BUILD  SHAPES    (MENU 3)", myFont, Brushes.Navy, rec)
 	End Sub
 	
 	Private Sub mnuCopyHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuCopyHeading.MeasureItem
         ' This is one of the longest labels, so its row is among the widest.
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("** COPY to ClipBoard and  HOLD AREA **", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("** COPY to ClipBoard and  HOLD AREA **", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("** COPY to ClipBoard and  HOLD AREA **", mcolor)
+		controlsSize = e.Graphics.MeasureString("** COPY to ClipBoard and  HOLD AREA **", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -392,16 +392,16 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuCopyHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuCopyHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("** COPY to ClipBoard and  HOLD AREA **", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("** COPY to ClipBoard and  HOLD AREA **", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("** COPY to ClipBoard and  HOLD AREA **", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("** COPY to ClipBoard and  HOLD AREA **", myFont, Brushes.Red, rec)
 	End Sub
 	Private Sub mnuEditChangeHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditChangeHeading.MeasureItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*** CHANGE HOLD AREA IMAGE ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*** CHANGE HOLD AREA IMAGE ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("*** CHANGE HOLD AREA IMAGE ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("*** CHANGE HOLD AREA IMAGE ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -409,20 +409,20 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuEditChangeHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEditChangeHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("*** CHANGE HOLD AREA IMAGE ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("*** CHANGE HOLD AREA IMAGE ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("*** CHANGE HOLD AREA IMAGE ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("*** CHANGE HOLD AREA IMAGE ***", myFont, Brushes.Red, rec)
 	End Sub
 	
 	Private Sub mnuEditShowHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditShowHeading.MeasureItem
         ' MeasureString counts leading spaces but, by default, not trailing ones. The five leading
         ' spaces widen the row and push the label right, and the same string drawn below keeps
         ' that indent.
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("     *** SHOW HOLD AREA IMAGE ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("     *** SHOW HOLD AREA IMAGE ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("     *** SHOW HOLD AREA IMAGE ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("     *** SHOW HOLD AREA IMAGE ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -430,20 +430,20 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuEditShowHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEditShowHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("     *** SHOW HOLD AREA IMAGE ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("     *** SHOW HOLD AREA IMAGE ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("     *** SHOW HOLD AREA IMAGE ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("     *** SHOW HOLD AREA IMAGE ***", myFont, Brushes.Red, rec)
 	End Sub
 	
 	Private Sub mnuPicClearHeading_MeasureItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuPicClearHeading.MeasureItem
         ' The six leading spaces are measured and drawn, so they indent the label and add to the
         ' row width. Removing them here but not in the DrawItem handler would let the text overrun
         ' the row.
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("      ***  CLEAR  SCREEN ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("      ***  CLEAR  SCREEN ***", 8, FontStyle.Bold)
 		
-		controlsSize = e.Graphics.MeasureString("      ***  CLEAR  SCREEN ***", mcolor)
+		controlsSize = e.Graphics.MeasureString("      ***  CLEAR  SCREEN ***", myFont)
 		
 		e.ItemHeight = controlsSize.Height
 		e.ItemWidth = controlsSize.Width
@@ -451,10 +451,10 @@ Partial Public Class Form1
 	End Sub
 	
 	Private Sub mnuPicClearHeading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuPicClearHeading.DrawItem
-        Dim mcolor As System.Drawing.Font = New System.Drawing.Font("      ***  CLEAR  SCREEN ***", 8, FontStyle.Bold)
+        Dim myFont As System.Drawing.Font = New System.Drawing.Font("      ***  CLEAR  SCREEN ***", 8, FontStyle.Bold)
 		
 		Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 		e.Graphics.FillRectangle(Brushes.LightYellow, rec)
-        e.Graphics.DrawString("      ***  CLEAR  SCREEN ***", mcolor, Brushes.Red, rec)
+        e.Graphics.DrawString("      ***  CLEAR  SCREEN ***", myFont, Brushes.Red, rec)
 	End Sub
 End Class

@@ -220,9 +220,9 @@ Partial Public Class Form1
         Dim fnt As New Font("*** MOVE LAST SAVED COPY  PATH ***", 8, FontStyle.Bold)
         ' The Rectangle in e.Bounds is copied into a RectangleF, so DrawString lays the text out
         ' and clips it within the item's box.
-        Dim GHPath2 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, GHPath2)
-        e.Graphics.DrawString("*** MOVE LAST SAVED COPY  PATH ***", fnt, Brushes.Red, GHPath2)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("*** MOVE LAST SAVED COPY  PATH ***", fnt, Brushes.Red, rec)
     End Sub
 
     Private Sub mnuEditSavePathHeading_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditSavePathHeading.MeasureItem
@@ -237,9 +237,9 @@ Partial Public Class Form1
     Private Sub mnuEditCursorHeading_DrawItem1(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEditCursorHeading.DrawItem
         '  Problem is:  The e.GetBounds returns a bounds.  You need x, y, width and height for GraphHPath.
         Dim fnt As New Font("***  USEFUL FOR PRECISE TRACING ***", 8, FontStyle.Bold)
-        Dim GHPath2 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.LightYellow, GHPath2)
-        e.Graphics.DrawString("***  USEFUL FOR PRECISE TRACING ***", fnt, Brushes.Red, GHPath2)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.LightYellow, rec)
+        e.Graphics.DrawString("***  USEFUL FOR PRECISE TRACING ***", fnt, Brushes.Red, rec)
     End Sub
 
     Private Sub mnuEditCursorHeading_MeasureItem1(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEditCursorHeading.MeasureItem
@@ -282,9 +282,9 @@ Partial Public Class Form1
 
     Private Sub mnuEraserNote_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuEraserNote.DrawItem
         Dim fnt As New Font("* ERASERS / Undo,  ReDo,  Etc. *", 8, FontStyle.Bold)
-        Dim GHPath2 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.GhostWhite, GHPath2)
-        e.Graphics.DrawString("* ERASERS / Undo,  ReDo,  Etc. *", fnt, Brushes.Blue, GHPath2)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.GhostWhite, rec)
+        e.Graphics.DrawString("* ERASERS / Undo,  ReDo,  Etc. *", fnt, Brushes.Blue, rec)
     End Sub
 
     Private Sub mnuEraserNote_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuEraserNote.MeasureItem
@@ -296,9 +296,9 @@ Partial Public Class Form1
 
     Private Sub mnuViewJustClick_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles mnuViewJustClick.DrawItem
         Dim fnt As New Font("    * Or Just Right Click Screen *", 8, FontStyle.Bold)
-        Dim GHPath2 As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
-        e.Graphics.FillRectangle(Brushes.GhostWhite, GHPath2)
-        e.Graphics.DrawString("    * Or Just Right Click Screen *", fnt, Brushes.Blue, GHPath2)
+        Dim rec As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
+        e.Graphics.FillRectangle(Brushes.GhostWhite, rec)
+        e.Graphics.DrawString("    * Or Just Right Click Screen *", fnt, Brushes.Blue, rec)
     End Sub
 
     Private Sub mnuViewJustClick_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuViewJustClick.MeasureItem

@@ -144,15 +144,15 @@ Partial Public Class Form1
                 ' skipped.
                 If (dx * dx + dy * dy) < (MidPt * MidPt) Then
 
-                    Dim workpen As Color
+                    Dim twinkleColor As Color
                     ' flip is a field, so the colour alternation carries on from one call to the
                     ' next.
                     If flip Then
                         flip = False
-                        workpen = PrevColorTwinkle
+                        twinkleColor = PrevColorTwinkle
                     Else
                         flip = True
-                        workpen = PenColorTwinkle
+                        twinkleColor = PenColorTwinkle
                     End If
 
                     Dim halfw As Int32 = Int(PenWidth / 2)
@@ -161,13 +161,13 @@ Partial Public Class Form1
                     ' nearer the centre keep alpha 200.
                     If dy > MidPt - Int(MidPt / 4) Or dx > MidPt - Int(MidPt / 5) Then
                         Dim Tr As Int32 = Int(ColorSoftValue / 5)
-                        workpen = Color.FromArgb(Tr, workpen)
+                        twinkleColor = Color.FromArgb(Tr, twinkleColor)
                     ElseIf dy <= MidPt - Int(MidPt / 4) And dy >= MidPt - Int(MidPt / 2) Then
                         Dim Tr As Int32 = Int(ColorSoftValue / 3)
-                        workpen = Color.FromArgb(Tr, workpen)
+                        twinkleColor = Color.FromArgb(Tr, twinkleColor)
                     ElseIf dx <= MidPt - Int(MidPt / 4) And dx >= MidPt - Int(MidPt / 2) Then
                         Dim Tr As Int32 = Int(ColorSoftValue / 3)
-                        workpen = Color.FromArgb(Tr, workpen)
+                        twinkleColor = Color.FromArgb(Tr, twinkleColor)
                     End If
 
                     ' These checks run in order and later ones win. A brush's own width replaces
@@ -209,9 +209,9 @@ Partial Public Class Form1
                         If ColorSoftValue > 11 And ColorSoftValue < 37 Then
                             Temp = ColorSoftValue
                         End If
-                        workpen = Color.FromArgb(Temp, workpen)
+                        twinkleColor = Color.FromArgb(Temp, twinkleColor)
                     End If
-                    P.Color = workpen
+                    P.Color = twinkleColor
 
                     Dim rn As Int32
                     ' Next(1, 5) returns 1 to 4. Each value mirrors the offset into one quadrant,

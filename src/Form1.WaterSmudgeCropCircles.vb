@@ -467,12 +467,12 @@ SkipVal:
 
                     ' Dashed stripes of the new sample over the previous one give the dragged
                     ' look.
-                    Dim RandomScale As New HatchBrush(hatchit, PenColor, PrevColor)
+                    Dim myHatchBrush As New HatchBrush(hatchit, PenColor, PrevColor)
 
                     xmod = (PenWidth / 2)
                     ymod = (PenWidth / 2)
-                    G.FillEllipse(RandomScale, xx - xmod, yy - ymod, PenWidth, PenWidth)
-                    RandomScale.Dispose()
+                    G.FillEllipse(myHatchBrush, xx - xmod, yy - ymod, PenWidth, PenWidth)
+                    myHatchBrush.Dispose()
                     picDrawOn.Refresh()
                 End If
             End If

@@ -1277,7 +1277,7 @@ Partial Public Class Form1
 
     Dim MyWaves, UpSmallWaves, UpMediumWaves, UpLargeWaves, SmoothWaves As Boolean
 
-    Dim csv As Integer
+    Dim waveAlpha As Integer
 
     Dim MyRipples As Boolean
     Dim MyTube, MyBlobs, MyOilBlobs As Boolean

@@ -19,9 +19,9 @@ Public Class Form10
         Dim NewColor As Color
         Dim nc2 As String
         Dim lengthofcolor As Integer
-        Dim lengthmaybe1 As String
-        lengthmaybe1 = lboxNamedColors.SelectedItem
-        lengthofcolor = Len(lengthmaybe1)
+        Dim selectedColorName As String
+        selectedColorName = lboxNamedColors.SelectedItem
+        lengthofcolor = Len(selectedColorName)
         ' The blank list entries, and a click with no item selected, give a length of 0 and do
         ' nothing.
         If lengthofcolor < 1 Then
@@ -29,7 +29,7 @@ Public Class Form10
         Else
             ' Each color name in the list ends in two spaces, so these are trimmed before lookup,
             ' e.g. "Aqua  " (6 characters) becomes "Aqua".
-            nc2 = Strings.Left(lengthmaybe1, lengthofcolor - 2)
+            nc2 = Strings.Left(selectedColorName, lengthofcolor - 2)
             NewColor = Color.FromName(nc2)
             rr = NewColor.R
             gg = NewColor.G
@@ -64,13 +64,13 @@ Public Class Form10
         Dim NewColor As Color
         Dim nc As String
         Dim lengthofcolor As Integer
-        Dim lengthmaybe As String
-        lengthmaybe = lboxNamedColors.SelectedItem
-        lengthofcolor = Len(lengthmaybe)
+        Dim selectedColorName As String
+        selectedColorName = lboxNamedColors.SelectedItem
+        lengthofcolor = Len(selectedColorName)
         If lengthofcolor < 1 Then
             Exit Sub
         Else
-            nc = Strings.Left(lengthmaybe, lengthofcolor - 2)
+            nc = Strings.Left(selectedColorName, lengthofcolor - 2)
             NewColor = Color.FromName(nc)
             rr = NewColor.R
             gg = NewColor.G

@@ -211,13 +211,13 @@ Public Class form31
     End Sub
     Private Sub PictureBox1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseUp
         MMdown = False
-        Dim ok43 As Boolean = False
+        Dim onWheel As Boolean = False
         ' Only points at least 6 px inside the wheel image are sampled: 6..252 by 6..221 for the
         ' large wheel, and 6..104 by 6..94 for the small one. The colour is read at xpos and ypos
         ' from the last MouseMove.
-        If WheelSizeSmall = False And (e.X > 5 And e.X < 253) And (e.Y > 5 And e.Y < 222) Then ok43 = True
-        If WheelSizeSmall = True And (e.X > 5 And e.X < 105) And (e.Y > 5 And e.Y < 95) Then ok43 = True
-        If ok43 = True Then
+        If WheelSizeSmall = False And (e.X > 5 And e.X < 253) And (e.Y > 5 And e.Y < 222) Then onWheel = True
+        If WheelSizeSmall = True And (e.X > 5 And e.X < 105) And (e.Y > 5 And e.Y < 95) Then onWheel = True
+        If onWheel = True Then
             ' GetPixel reads from a copy of the shown image. The PictureBox keeps its default size
             ' mode, so the mouse coordinate is also the image pixel coordinate.
             Dim newBitmap As New Bitmap(PictureBox1.Image)
@@ -237,12 +237,12 @@ Public Class form31
         If MMdown = True Then
             On Error Resume Next
 
-            Dim ok43 As Boolean = False
+            Dim onWheel As Boolean = False
 
-            If WheelSizeSmall = False And (e.X > 5 And e.X < 253) And (e.Y > 5 And e.Y < 222) Then ok43 = True
+            If WheelSizeSmall = False And (e.X > 5 And e.X < 253) And (e.Y > 5 And e.Y < 222) Then onWheel = True
 
-            If WheelSizeSmall = True And (e.X > 5 And e.X < 105) And (e.Y > 5 And e.Y < 95) Then ok43 = True
-            If ok43 = True Then
+            If WheelSizeSmall = True And (e.X > 5 And e.X < 105) And (e.Y > 5 And e.Y < 95) Then onWheel = True
+            If onWheel = True Then
                 Dim newBitmap As New Bitmap(PictureBox1.Image)
                 pixelColor = newBitmap.GetPixel(xpos, ypos)
                 newBitmap.Dispose()
@@ -251,7 +251,7 @@ Public Class form31
                 lblColorPreview.BackColor = Color.Beige
                 lblColorPreview.Text = "   Drag Mouse On Color Wheel/Bars Or  Click To Select"
             End If
-            ok43 = False
+            onWheel = False
             showCurrentwTrans.BackColor = showCurrent.BackColor
             showCurrentwTrans.Refresh()
 
