@@ -128,7 +128,7 @@ Partial Public Class Form1
             If Frame10ON Then P.Width = 3
             If Frame15ON Then P.Width = 5
             If Frame20ON Then P.Width = 10
-            G.DrawLine(P, CSng(LastPoint5.X + xx), CSng(LastPoint5.Y + yy), CSng(r * Math.Sin(TempR) + xx), CSng(-r * Math.Cos(TempR) + yy))
+            G.DrawLine(P, LastPoint5.X + xx, LastPoint5.Y + yy, CSng(r * Math.Sin(TempR) + xx), CSng(-r * Math.Cos(TempR) + yy))
             MoveP = LastPoint5
             Dim NewPoint5 As PointF = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
             LastPoint5 = NewPoint5
@@ -205,7 +205,7 @@ Partial Public Class Form1
         If PenWidth >= 9 Then X0 = 3 : X1 = 6 Else X0 = 1 : X1 = 2
 
 
-        G.FillEllipse(TempBrush, (xx - X0), CInt(yy), CInt(X1), CInt(cc5))
+        G.FillEllipse(TempBrush, (xx - X0), yy, X1, cc5)
 
         'Mustash
         TempBrush.Color = Color.FromArgb(ColorSoftValue, PenColor)

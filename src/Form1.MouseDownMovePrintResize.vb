@@ -146,9 +146,9 @@ Partial Public Class Form1
                 banner(2) = New Point(CInt(Xdown - (13.0! * MySize * PicHoldX)), CInt(Ydown + (23.0! * MySize * PicHoldY)))
 
                 Dim gSize As Graphics = picDrawOn.CreateGraphics
-                gSize.DrawImage(picHold.Image, CType(banner, Point()))
+                gSize.DrawImage(picHold.Image, banner)
                 picDrawOn.Refresh()
-                gSize.DrawImage(picHold.Image, CType(banner, Point()))
+                gSize.DrawImage(picHold.Image, banner)
                 gSize.Dispose()
                 MouseDidMove = True
                 xx = Xdown

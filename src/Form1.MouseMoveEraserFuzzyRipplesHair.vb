@@ -92,16 +92,16 @@ Partial Public Class Form1
             ' Each offset is converted to Integer on assignment, so xmod lies in 0 to PenWidth and
             ' ymod in 0 to 2 * PenWidth; they are subtracted from yy, so dots scatter up to 2 *
             ' PenWidth above the pointer and PenWidth to either side.
-            xmod = CSng(PenWidth * Rnd())
-            ymod = CSng(2 * PenWidth * Rnd())
-            xmod2 = CSng(PenWidth * Rnd())
-            ymod2 = CSng(2 * PenWidth * Rnd())
-            Move3 = CSng(PenWidth * Rnd())
-            Move4 = CSng(2 * PenWidth * Rnd())
-            Move1 = CSng(PenWidth * Rnd())
-            Move2 = CSng(2 * PenWidth * Rnd())
-            MouseMove1 = CSng(PenWidth * Rnd())
-            MouseMove2 = CSng(2 * PenWidth * Rnd())
+            xmod = PenWidth * Rnd()
+            ymod = 2 * PenWidth * Rnd()
+            xmod2 = PenWidth * Rnd()
+            ymod2 = 2 * PenWidth * Rnd()
+            Move3 = PenWidth * Rnd()
+            Move4 = 2 * PenWidth * Rnd()
+            Move1 = PenWidth * Rnd()
+            Move2 = 2 * PenWidth * Rnd()
+            MouseMove1 = PenWidth * Rnd()
+            MouseMove2 = 2 * PenWidth * Rnd()
             c = PenWidth
 
             'random it if its more than 5 thickness
@@ -243,10 +243,10 @@ Partial Public Class Form1
                 Randomize()
                 ' Xpos1 lies in 0 to PenWidth, Ypos1 in 5 to PenWidth + 5, Xpos2 and Ypos2 in 0 to
                 ' about PenWidth / 4, so the side lines reach about 2.5 * PenWidth out.
-                Xpos1 = CSng(PenWidth * Rnd())
-                Ypos1 = CSng(PenWidth * Rnd() + 5)
-                Xpos2 = CSng(PenWidth * Rnd() / 4)
-                Ypos2 = CSng(PenWidth * Rnd() / 4)
+                Xpos1 = PenWidth * Rnd()
+                Ypos1 = PenWidth * Rnd() + 5
+                Xpos2 = PenWidth * Rnd() / 4
+                Ypos2 = PenWidth * Rnd() / 4
                 P.Color = PrevColor
                 P.Width = 1
 
@@ -343,16 +343,16 @@ Partial Public Class Form1
             LWRI = CurrentWidthIndex
 
             Randomize()
-            xmod = CSng(PenWidth * Rnd())
-            ymod = CSng(2 * PenWidth * Rnd())
-            xmod2 = CSng(PenWidth * Rnd())
-            ymod2 = CSng(2 * PenWidth * Rnd())
-            Move1 = CSng(PenWidth * Rnd())
-            Move2 = CSng(2 * PenWidth * Rnd())
-            MouseMove1 = CSng(PenWidth * Rnd())
-            MouseMove2 = CSng(2 * PenWidth * Rnd())
-            Move3 = CSng(PenWidth * Rnd())
-            Move4 = CSng(2 * PenWidth * Rnd())
+            xmod = PenWidth * Rnd()
+            ymod = 2 * PenWidth * Rnd()
+            xmod2 = PenWidth * Rnd()
+            ymod2 = 2 * PenWidth * Rnd()
+            Move1 = PenWidth * Rnd()
+            Move2 = 2 * PenWidth * Rnd()
+            MouseMove1 = PenWidth * Rnd()
+            MouseMove2 = 2 * PenWidth * Rnd()
+            Move3 = PenWidth * Rnd()
+            Move4 = 2 * PenWidth * Rnd()
 
             jj = PenWidth
             'random it if its more than 5 thickness
@@ -378,10 +378,10 @@ Partial Public Class Form1
             ' later pass would draw rightward.
             For I = 1 To 1 'MAX ripples
                 Randomize()
-                Xpos1 = CSng(PenWidth * Rnd())
-                Ypos1 = CSng(PenWidth * Rnd() + 5)
-                Xpos2 = CSng(PenWidth * Rnd() / 5)
-                Ypos2 = CSng(PenWidth * Rnd() / 3)
+                Xpos1 = PenWidth * Rnd()
+                Ypos1 = PenWidth * Rnd() + 5
+                Xpos2 = PenWidth * Rnd() / 5
+                Ypos2 = PenWidth * Rnd() / 3
                 P.Color = PenColor
                 If j > 5 Then j = 1
                 P.Width = 2

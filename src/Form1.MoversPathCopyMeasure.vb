@@ -433,26 +433,26 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
 
-        If e.KeyCode = 96 Then
-            MyStringWidth = MyStringWidth & CStr("0")
-        ElseIf e.KeyCode = 97 Then
-            MyStringWidth = MyStringWidth & CStr("1")
-        ElseIf e.KeyCode = 98 Then
-            MyStringWidth = MyStringWidth & CStr("2")
-        ElseIf e.KeyCode = 99 Then
-            MyStringWidth = MyStringWidth & CStr("3")
-        ElseIf e.KeyCode = 100 Then
-            MyStringWidth = MyStringWidth & CStr("4")
-        ElseIf e.KeyCode = 101 Then
-            MyStringWidth = MyStringWidth & CStr("5")
-        ElseIf e.KeyCode = 102 Then
-            MyStringWidth = MyStringWidth & CStr("6")
-        ElseIf e.KeyCode = 103 Then
-            MyStringWidth = MyStringWidth & CStr("7")
-        ElseIf e.KeyCode = 104 Then
-            MyStringWidth = MyStringWidth & CStr("8")
-        ElseIf e.KeyCode = 105 Then
-            MyStringWidth = MyStringWidth & CStr("9")
+        If e.KeyCode = Keys.NumPad0 Then
+            MyStringWidth = MyStringWidth & "0"
+        ElseIf e.KeyCode = Keys.NumPad1 Then
+            MyStringWidth = MyStringWidth & "1"
+        ElseIf e.KeyCode = Keys.NumPad2 Then
+            MyStringWidth = MyStringWidth & "2"
+        ElseIf e.KeyCode = Keys.NumPad3 Then
+            MyStringWidth = MyStringWidth & "3"
+        ElseIf e.KeyCode = Keys.NumPad4 Then
+            MyStringWidth = MyStringWidth & "4"
+        ElseIf e.KeyCode = Keys.NumPad5 Then
+            MyStringWidth = MyStringWidth & "5"
+        ElseIf e.KeyCode = Keys.NumPad6 Then
+            MyStringWidth = MyStringWidth & "6"
+        ElseIf e.KeyCode = Keys.NumPad7 Then
+            MyStringWidth = MyStringWidth & "7"
+        ElseIf e.KeyCode = Keys.NumPad8 Then
+            MyStringWidth = MyStringWidth & "8"
+        ElseIf e.KeyCode = Keys.NumPad9 Then
+            MyStringWidth = MyStringWidth & "9"
         Else
             ' A stops Timer1. Because A is not Enter, the width buffer is also cleared below.
             If e.KeyCode = Keys.A Then

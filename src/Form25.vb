@@ -864,7 +864,7 @@ Public Class Form25
             If bb < 255 Then
                 bb = bb + 4
             End If
-            HoldColor = System.Drawing.Color.FromArgb(255, CInt(rr), CInt(gg), CInt(bb))
+            HoldColor = System.Drawing.Color.FromArgb(255, rr, gg, bb)
             P.Color = HoldColor
             P.Width = 2
             ' When the sample came from the bar itself (FromColorBar), the bar is not redrawn.
@@ -893,7 +893,7 @@ Public Class Form25
             If bb > 0 Then
                 bb = bb - 4
             End If
-            HoldColor = System.Drawing.Color.FromArgb(255, CInt(rr), CInt(gg), CInt(bb))
+            HoldColor = System.Drawing.Color.FromArgb(255, rr, gg, bb)
             P.Color = HoldColor
             P.Width = 2
             If FromColorBar = False Then G25G.DrawLine(P, startX, startY, EndX, EndY)
@@ -1559,7 +1559,7 @@ Public Class Form25
                 bb = bb + 4
             End If
 
-            HoldColor = System.Drawing.Color.FromArgb(255, CInt(rr), CInt(gg), CInt(bb))
+            HoldColor = System.Drawing.Color.FromArgb(255, rr, gg, bb)
             P.Color = HoldColor
             P.Width = 2
             HoldHardColorCur = PenColor
@@ -1585,7 +1585,7 @@ Public Class Form25
                 bb = bb - 4
             End If
 
-            HoldColor = System.Drawing.Color.FromArgb(255, CInt(rr), CInt(gg), CInt(bb))
+            HoldColor = System.Drawing.Color.FromArgb(255, rr, gg, bb)
             P.Color = HoldColor
             P.Width = 2
             HoldHardColorCur = PenColor
@@ -1638,7 +1638,7 @@ Public Class Form25
         PenWidth = lboxWidth2.Value
         CurrentWidthIndex = 43
         lboxWidth.Items.RemoveAt(43)
-        lboxWidth.Items.Insert(43, CInt(PenWidth))
+        lboxWidth.Items.Insert(43, PenWidth)
         lboxWidth.SelectedIndex = 43
         WidthMsg = "  Width = " & CStr(PenWidth)
         TPW2 = PenWidth
@@ -1657,7 +1657,7 @@ Public Class Form25
         PenWidth = lboxWidth2.Value
         CurrentWidthIndex = 43
         lboxWidth.Items.RemoveAt(43)
-        lboxWidth.Items.Insert(43, CInt(PenWidth))
+        lboxWidth.Items.Insert(43, PenWidth)
         lboxWidth.SelectedIndex = 43
         WidthMsg = "  Width = " & CStr(PenWidth)
         TPW2 = PenWidth

@@ -191,7 +191,7 @@ Public Class Form29
                 MyColor = MyBitMap.GetPixel(J + J1, I + I1)
                 bb = MyColor.B
 
-                MyCopyHoldBitMap.SetPixel(J, I, Color.FromArgb(CInt(rr), CInt(gg), CInt(bb)))
+                MyCopyHoldBitMap.SetPixel(J, I, Color.FromArgb(rr, gg, bb))
             Next J
 
             If I Mod 5 = 0 Then
@@ -281,7 +281,7 @@ Public Class Form29
                 BBDiff = Int(MyColor.B - Int(MyBitMap.GetPixel(J - 1, I - 1).B)) * 0.5
                 bb = BBAvg + BBDiff
 
-                MyCopyHoldBitMap.SetPixel(J, I, Color.FromArgb(CInt(rr), CInt(gg), CInt(bb)))
+                MyCopyHoldBitMap.SetPixel(J, I, Color.FromArgb(rr, gg, bb))
             Next J
 
             If I Mod 5 = 0 Then
@@ -433,7 +433,7 @@ Public Class Form29
                 Bb2 = 0
                 bb = Bb3Blend
 
-                MyCopyHoldBitMap.SetPixel(J, I, Color.FromArgb(CInt(rr), CInt(gg), CInt(bb)))
+                MyCopyHoldBitMap.SetPixel(J, I, Color.FromArgb(rr, gg, bb))
 
             Next J
 
