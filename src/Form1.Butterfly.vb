@@ -36,8 +36,7 @@ Partial Public Class Form1
         ' Polar curve scaled by PenWidth. At angle 0 it is (e - 2.1) * PenWidth, about 15.5 px for
         ' width 25, placed straight above the click because Y grows downward.
         r = (Math.Exp(Math.Cos(TempR)) - 2.1 * Math.Cos(4 * TempR) - (Math.Sin(TempR / 15) ^ 15)) * PenWidth
-        Dim LastPoint8 As PointF = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
-        LastPoint5 = LastPoint8
+        LastPoint5 = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
         path.Reset()
         ' Clears the previous preview, which is drawn straight onto the control surface and never
         ' into the image.
@@ -48,8 +47,7 @@ Partial Public Class Form1
             TempR = (iii * BrushSizeNumerator) * 3.14159265 / 100
             r = (Math.Exp(Math.Cos(TempR)) - 2.1 * Math.Cos(4 * TempR) - (Math.Sin(TempR / 15) ^ 15)) * PenWidth
             MoveP = LastPoint5
-            Dim NewPoint5 As PointF = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
-            LastPoint5 = NewPoint5
+            LastPoint5 = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
             path.AddLine(MoveP.X + xx, MoveP.Y + yy, LastPoint5.X + xx, LastPoint5.Y + yy)
             NumberOfPoints = NumberOfPoints + 1
         Next
@@ -113,8 +111,7 @@ Partial Public Class Form1
         'Butterflly
         TempR = 0
         r = (Math.Exp(Math.Cos(TempR)) - 2.1 * Math.Cos(4 * TempR) - (Math.Sin(TempR / 15) ^ 15)) * PenWidth
-        Dim LastPoint8 As PointF = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
-        LastPoint5 = LastPoint8
+        LastPoint5 = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
         path.Reset()
         LeftX = xx : RightX = xx : TopY = yy : BottomY = yy
         For iii = 1 To 400
@@ -130,8 +127,7 @@ Partial Public Class Form1
             If Frame20ON Then P.Width = 10
             G.DrawLine(P, LastPoint5.X + xx, LastPoint5.Y + yy, CSng(r * Math.Sin(TempR) + xx), CSng(-r * Math.Cos(TempR) + yy))
             MoveP = LastPoint5
-            Dim NewPoint5 As PointF = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
-            LastPoint5 = NewPoint5
+            LastPoint5 = New PointF(r * Math.Sin(TempR), -r * Math.Cos(TempR))
             path.AddLine(MoveP.X + xx, MoveP.Y + yy, LastPoint5.X + xx, LastPoint5.Y + yy)
             NumberOfPoints = NumberOfPoints + 1
             ' Widens the running bounding box by 5 px past each point. The box starts at the

@@ -571,7 +571,6 @@ End Sub
     Public Function GetGRaphicsObject(ByVal PBox As System.Windows.Forms.PictureBox) As System.Drawing.Graphics
         Dim BoxBitmap As New System.Drawing.Bitmap(PBox.Width, PBox.Height)
         PBox.Image = BoxBitmap
-        Dim BoxGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(BoxBitmap)
-        Return BoxGraphics
+        Return System.Drawing.Graphics.FromImage(BoxBitmap)
     End Function
 End Class

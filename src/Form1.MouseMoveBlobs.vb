@@ -316,8 +316,7 @@ Partial Public Class Form1
                 End If
             End If
 
-            Dim ci As Color = Color.FromArgb(ColorSoftValue, rr, gg, bb)
-            BlobColor = Color.FromArgb(ColorSoftValue, ci)
+            BlobColor = Color.FromArgb(ColorSoftValue, rr, gg, bb)
             P.StartCap = Drawing2D.LineCap.Round
             P.EndCap = Drawing2D.LineCap.Round
             P.Color = BlobColor

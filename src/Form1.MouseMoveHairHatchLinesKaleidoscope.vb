@@ -215,8 +215,7 @@ nomore3:
             If PenWidth > 10 Then
                 ' The jitter is Int(PenWidth*Rnd()), from 0 to PenWidth-1, so widths above 10
                 ' become 3 to PenWidth+2. For example, 20 gives 3 to 22.
-                Dim xx3x As Integer = CInt(Math.Abs((PenWidth + 2) - Int(PenWidth * Rnd())))
-                PenWidth = xx3x
+                PenWidth = CInt(Math.Abs((PenWidth + 2) - Int(PenWidth * Rnd())))
             End If
             P.Color = PenColor
             P.Width = PenWidth

@@ -384,8 +384,7 @@ Partial Public Class Form1
 				If RectangleCut Then
 					Dim OtherSB As New SolidBrush(PrevColor)
 					Dim myRectangle As New Rectangle(Xdown, Ydown, FirstCopyW, FirstCopyH)
-					Dim r2 As Rectangle = myRectangle
-					G.FillRectangle(OtherSB, r2)
+					G.FillRectangle(OtherSB, myRectangle)
 					OtherSB.Dispose()
 					picDrawOn.Refresh()
 				End If

@@ -470,11 +470,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub mnuPicWhite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicWhite.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropWhite.gif"
         ' Image.FromFile keeps the GIF file locked while the image is in use, and it throws if the
         ' file is missing under SaveCPath.
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropWhite.gif")
         ' All backdrop checks are cleared first and this item is checked after, so exactly one
         ' colour stays checked.
         SetForm21ChecksOFF()
@@ -482,58 +480,42 @@ Partial Public Class Form1
 
     End Sub
     Private Sub mnuPicBlack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicBlack.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropBlack.gif"
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropBlack.gif")
         SetForm21ChecksOFF()
         mnuPicBlack.Checked = True
     End Sub
     Private Sub mnuPicBlue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicBlue.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropBlue.gif"
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropBlue.gif")
         SetForm21ChecksOFF()
         mnuPicBlue.Checked = True
     End Sub
     Private Sub mnuPicBrown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicBrown.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropBrown.gif"
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropBrown.gif")
         SetForm21ChecksOFF()
         mnuPicBrown.Checked = True
     End Sub
     Private Sub mnuPicChocolate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicChocolate.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropChocolate.gif"
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropChocolate.gif")
         SetForm21ChecksOFF()
         mnuPicChocolate.Checked = True
     End Sub
     Private Sub mnuPicGray_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicGray.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropGray.gif"
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropGray.gif")
         SetForm21ChecksOFF()
         mnuPicGray.Checked = True
     End Sub
     Private Sub mnuPicTan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicTan.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropTan.gif"
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropTan.gif")
         SetForm21ChecksOFF()
         mnuPicTan.Checked = True
     End Sub
     Private Sub mnuPicTeal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicTeal.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropTeal.gif"
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropTeal.gif")
         SetForm21ChecksOFF()
         mnuPicTeal.Checked = True
     End Sub
     Private Sub mnuPicTomato_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPicTomato.Click
-        Dim a1 As String = SaveCPath
-        Dim b1 As String = a1 + "/NetDrawWorkFiles/BackDropTomato.gif"
-        frmBackStop.BackgroundImage = Image.FromFile(b1)
+        frmBackStop.BackgroundImage = Image.FromFile(SaveCPath + "/NetDrawWorkFiles/BackDropTomato.gif")
         SetForm21ChecksOFF()
         mnuPicTomato.Checked = True
     End Sub

@@ -163,8 +163,7 @@ Partial Public Class Form1
     Private Sub mnuPrintingSize_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPrintingSize.Click
         ' The new size is PenWidth in points, with family and style kept; for example, PenWidth 24
         ' gives a 24 point font. Font throws if PenWidth is zero or negative.
-        Dim LPF_temp As Drawing.Font = New Font(picDrawOn.Font.FontFamily, PenWidth, picDrawOn.Font.Style)
-        picDrawOn.Font = LPF_temp
+        picDrawOn.Font = New Font(picDrawOn.Font.FontFamily, PenWidth, picDrawOn.Font.Style)
         ' The font is stored in LPF so the size survives later printing mode switches.
         LPF = picDrawOn.Font
         WidthMsg = "  Font = " & CStr(PenWidth)

@@ -292,8 +292,7 @@ Public Class Form25
         On Error Resume Next
         Dim TgtMap As New Bitmap(PBox.Width, PBox.Height)
         PBox.Image = TgtMap
-        Dim PBoxG As Graphics = Graphics.FromImage(TgtMap)
-        Return PBoxG
+        Return Graphics.FromImage(TgtMap)
     End Function
 
     Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown

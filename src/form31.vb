@@ -197,8 +197,7 @@ Public Class form31
         ' box is replaced.
         Dim bmp As New Bitmap(PBox.Width, PBox.Height)
         PBox.Image = bmp
-        Dim g As Graphics = Graphics.FromImage(bmp)
-        Return g
+        Return Graphics.FromImage(bmp)
     End Function
     Private Sub PictureBox1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
         Xdown = e.X
