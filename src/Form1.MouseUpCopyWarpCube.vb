@@ -347,14 +347,15 @@ Partial Public Class Form1
 				' The for copying, moving and cutting
 				' Set up the copy
 				Dim FirstCopyW, FirstCopyH As Integer
-				FirstCopyW = (xx - Xdown) + 0
-				FirstCopyH = (yy - Ydown) + 0
+				FirstCopyW = Math.Abs(xx - Xdown)
+				FirstCopyH = Math.Abs(yy - Ydown)
 				' The clone is taken from a copy of the picture, so the copy can be disposed
 				' straight after without touching picDrawOn.
 				Dim myBitmap As New Bitmap(picDrawOn.Image)
-				' Clone needs a positive size inside the bitmap. If it fails, On Error Resume Next
+				' Clone needs a positive size inside the bitmap, so the rectangle starts at the
+				' smaller corner, as the dragged outline does. If it fails, On Error Resume Next
 				' skips it and cloneBitmap keeps its earlier image.
-				Dim cloneRect As New RectangleF(Xdown, Ydown, FirstCopyW, FirstCopyH)
+				Dim cloneRect As New RectangleF(Math.Min(Xdown, xx), Math.Min(Ydown, yy), FirstCopyW, FirstCopyH)
 				Dim format As System.Drawing.Imaging.PixelFormat = myBitmap.PixelFormat
 				cloneBitmap = myBitmap.Clone(cloneRect, format)
 				myBitmap.Dispose()
@@ -383,7 +384,7 @@ Partial Public Class Form1
 				' A cut covers the source area with PrevColor after the copy has been taken.
 				If RectangleCut Then
 					Dim OtherSB As New SolidBrush(PrevColor)
-					Dim myRectangle As New Rectangle(Xdown, Ydown, FirstCopyW, FirstCopyH)
+					Dim myRectangle As New Rectangle(Math.Min(Xdown, xx), Math.Min(Ydown, yy), FirstCopyW, FirstCopyH)
 					G.FillRectangle(OtherSB, myRectangle)
 					OtherSB.Dispose()
 					picDrawOn.Refresh()

@@ -46,6 +46,11 @@ Public Class EditTests
             Assert.Equal(Color.Red.ToArgb(), Held().GetPixel(0, 0).ToArgb())
             Assert.Equal(New Size(80, 60), f.CopyHold.Image.Size)
             Assert.True(f.mnuEditMove.Checked)
+            ' Dragged upward and leftward, the copy is the same rectangle as the outline shown.
+            f.mnuEditSelectCopy.PerformClick()
+            Drag(f, New Point(230, 190), New Point(140, 130))
+            Assert.Equal(New Size(90, 60), Held().Size)
+            Assert.Equal(Color.Red.ToArgb(), Held().GetPixel(0, 0).ToArgb())
             f.mnuEditEllipseCopy.PerformClick()
             Drag(f, New Point(120, 120), New Point(220, 180))
             Assert.Equal(New Size(100, 60), Held().Size)
