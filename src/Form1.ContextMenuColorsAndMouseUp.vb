@@ -126,7 +126,7 @@ Partial Public Class Form1
         PreviousNamedColor = False
         frm5Controls.Visible = False
 
-        If frmColors Is Nothing Then Dim X As New Form10
+        If frmColors Is Nothing OrElse frmColors.IsDisposed Then frmColors = New Form10
         frmColors.Activate()
         SeeForm10 = True
         SeeForm5 = False

@@ -527,7 +527,7 @@ MM_THERE:
             frmTexture.Activate()
         End If
         If SeeForm10 = True Then
-            If frmColors Is Nothing Then Dim f As New Form10
+            If frmColors Is Nothing OrElse frmColors.IsDisposed Then frmColors = New Form10
             frmColors.Activate()
         End If
         If SeeForm11 = True Then

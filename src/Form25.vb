@@ -844,10 +844,10 @@ Public Class Form25
         Dim EndX As Single = 0
         Dim EndY As Single = 25
 
-        ' Right half of the bar runs x = 128 to 254 in 2-pixel strips, 64 strips in all. Each
-        ' strip lightens every channel by 4 toward white. A channel starting at 128 reads 132 at x
-        ' = 128 and 136 at x = 130. A channel already at 255 stays there because the < 255 check
-        ' skips it.
+        ' Right half of the bar runs x = 128 to 254 in 2-pixel strips, 64 strips in all. Each strip
+        ' lightens every channel by 4 toward white, stopping at 255. A channel starting at 128 reads
+        ' 132 at x = 128 and 136 at x = 130. A channel already at 255 stays there because the < 255
+        ' check skips it.
         For startX = 128 To 255 Step 2
             EndX = 0
             startY = 0
@@ -855,13 +855,13 @@ Public Class Form25
             EndX = startX
 
             If rr < 255 Then
-                rr = rr + 4
+                rr = Math.Min(rr + 4, 255)
             End If
             If gg < 255 Then
-                gg = gg + 4
+                gg = Math.Min(gg + 4, 255)
             End If
             If bb < 255 Then
-                bb = bb + 4
+                bb = Math.Min(bb + 4, 255)
             End If
             HoldColor = System.Drawing.Color.FromArgb(255, rr, gg, bb)
             P.Color = HoldColor
@@ -875,8 +875,8 @@ Public Class Form25
         gg = hg
         bb = hb
         ' Left half runs x = 127 down to 1 and darkens from the same base by 4 per strip toward
-        ' black, so the picked color sits at the centre of the bar. A channel at 128 reads 124 at
-        ' x = 127 and 120 at x = 125.
+        ' black, stopping at 0, so the picked color sits at the centre of the bar. A channel at 128
+        ' reads 124 at x = 127 and 120 at x = 125.
         For startX = 127 To 0 Step -2
             EndX = 0
             startY = 0
@@ -884,13 +884,13 @@ Public Class Form25
             EndX = startX
 
             If rr > 0 Then
-                rr = rr - 4
+                rr = Math.Max(rr - 4, 0)
             End If
             If gg > 0 Then
-                gg = gg - 4
+                gg = Math.Max(gg - 4, 0)
             End If
             If bb > 0 Then
-                bb = bb - 4
+                bb = Math.Max(bb - 4, 0)
             End If
             HoldColor = System.Drawing.Color.FromArgb(255, rr, gg, bb)
             P.Color = HoldColor
@@ -1070,8 +1070,8 @@ Public Class Form25
         CurrentNamedColor = True
         PreviousNamedColor = False
         frmWheel.Visible = False
-        If frmColors Is Nothing Then
-            Dim frmNewColors As New Form10
+        If frmColors Is Nothing OrElse frmColors.IsDisposed Then
+            frmColors = New Form10
         End If
         frmColors.Activate()
         SeeForm5 = False
@@ -1549,13 +1549,13 @@ Public Class Form25
             EndX = startX
 
             If rr < 255 Then
-                rr = rr + 4
+                rr = Math.Min(rr + 4, 255)
             End If
             If gg < 255 Then
-                gg = gg + 4
+                gg = Math.Min(gg + 4, 255)
             End If
             If bb < 255 Then
-                bb = bb + 4
+                bb = Math.Min(bb + 4, 255)
             End If
 
             HoldColor = System.Drawing.Color.FromArgb(255, rr, gg, bb)
@@ -1575,13 +1575,13 @@ Public Class Form25
             EndX = startX
 
             If rr > 0 Then
-                rr = rr - 4
+                rr = Math.Max(rr - 4, 0)
             End If
             If gg > 0 Then
-                gg = gg - 4
+                gg = Math.Max(gg - 4, 0)
             End If
             If bb > 0 Then
-                bb = bb - 4
+                bb = Math.Max(bb - 4, 0)
             End If
 
             HoldColor = System.Drawing.Color.FromArgb(255, rr, gg, bb)

@@ -291,7 +291,7 @@ Public Class Form5
         CurrentNamedColor = True
         PreviousNamedColor = False
         frm5Controls.Visible = False
-        If frmColors Is Nothing Then Dim Form10 As New Form10
+        If frmColors Is Nothing OrElse frmColors.IsDisposed Then frmColors = New Form10
         frmColors.Activate()
         SeeForm5 = False
         SeeForm6 = False

@@ -535,8 +535,8 @@ Public Class form31
 
 
         ' The lighter half is 64 lines at x 128, 130 … 254, each 2 px wide. Each line adds 4 to
-        ' every channel still below 255. Starting from (100,100,100), the line at x 128 is
-        ' (104,104,104) and the line at x 140 is (128,128,128).
+        ' every channel still below 255, stopping at 255. Starting from (100,100,100), the line at x
+        ' 128 is (104,104,104) and the line at x 140 is (128,128,128).
         For X = 128 To 255 Step 2
 
             y1 = 0
@@ -544,13 +544,13 @@ Public Class form31
 
             x2 = X
             If rr < 255 Then
-                rr = rr + 4
+                rr = Math.Min(rr + 4, 255)
             End If
             If gg < 255 Then
-                gg = gg + 4
+                gg = Math.Min(gg + 4, 255)
             End If
             If bb < 255 Then
-                bb = bb + 4
+                bb = Math.Min(bb + 4, 255)
             End If
 
             ' HoldColor is reused for every bar line. When DoBar returns, it holds the colour of
@@ -572,8 +572,8 @@ Public Class form31
         bb = bcolor
 
         ' The darker half is built the same way, working outward from the centre. Lines at x 127,
-        ' 125 … 1 each take 4 off every channel above 0, so the picked colour itself falls between
-        ' x 127 and x 128.
+        ' 125 … 1 each take 4 off every channel above 0, stopping at 0, so the picked colour itself
+        ' falls between x 127 and x 128.
         For X = 127 To 0 Step -2
             y1 = 0
             y2 = 24
@@ -581,13 +581,13 @@ Public Class form31
             x2 = X
 
             If rr > 0 Then
-                rr = rr - 4
+                rr = Math.Max(rr - 4, 0)
             End If
             If gg > 0 Then
-                gg = gg - 4
+                gg = Math.Max(gg - 4, 0)
             End If
             If bb > 0 Then
-                bb = bb - 4
+                bb = Math.Max(bb - 4, 0)
             End If
 
             HoldColor = Color.FromArgb(255, rr, gg, bb)
@@ -807,13 +807,13 @@ System.Windows.Forms.MouseEventArgs) Handles picColorBar.MouseDown
 
             x2 = X
             If rr < 255 Then
-                rr = rr + 4
+                rr = Math.Min(rr + 4, 255)
             End If
             If gg < 255 Then
-                gg = gg + 4
+                gg = Math.Min(gg + 4, 255)
             End If
             If bb < 255 Then
-                bb = bb + 4
+                bb = Math.Min(bb + 4, 255)
             End If
 
             HoldColor = Color.FromArgb(255, rr, gg, bb)
@@ -840,13 +840,13 @@ System.Windows.Forms.MouseEventArgs) Handles picColorBar.MouseDown
             x2 = X
 
             If rr > 0 Then
-                rr = rr - 4
+                rr = Math.Max(rr - 4, 0)
             End If
             If gg > 0 Then
-                gg = gg - 4
+                gg = Math.Max(gg - 4, 0)
             End If
             If bb > 0 Then
-                bb = bb - 4
+                bb = Math.Max(bb - 4, 0)
             End If
 
             HoldColor = Color.FromArgb(255, rr, gg, bb)
@@ -1186,9 +1186,9 @@ System.Windows.Forms.MouseEventArgs) Handles picColorBar.MouseDown
         CurrentNamedColor = True
         PreviousNamedColor = False
         frmWheel.Visible = False
-        ' The named-colour window is created on first use and reused after that. The SeeForm flags
-        ' then mark it as the visible one among these tool windows.
-        If frmColors Is Nothing Then
+        ' The named-colour window is made again once it has been closed, and reused until then. The
+        ' SeeForm flags then mark it as the visible one among these tool windows.
+        If frmColors Is Nothing OrElse frmColors.IsDisposed Then
             frmColors = New Form10()
         End If
         frmColors.Activate()

@@ -172,6 +172,16 @@ Public Class TextFillColourHelpTests
         End Try
     End Sub
 
+    ''' <summary>Picks a grey from a colour wheel's picture and returns the shade bar built around it.</summary>
+    Private Shared Function ShadeBar(ByVal Picture As PictureBox, ByVal Bar As PictureBox) As Bitmap
+        Using W = Graphics.FromImage(Picture.Image)
+            W.FillRectangle(New SolidBrush(Color.FromArgb(130, 130, 130)), 25, 95, 10, 10)
+        End Using
+        Mouse(Picture, "MouseMove", 30, 100)
+        Mouse(Picture, "MouseUp", 30, 100, MouseButtons.Left)
+        Return New Bitmap(Bar.Image)
+    End Function
+
     <Fact>
     Public Sub ColourControlsSetTheColourWidthAndTransparency()
         NewWorkFolder()
@@ -200,6 +210,10 @@ Public Class TextFillColourHelpTests
             Assert.True(frm5Controls.Visible)
             f.mnuCgetNamedCurrent.PerformClick()
             Assert.True(frmColors.Visible)
+            ' Closed with its title bar's close box, the named colours window opens again.
+            frmColors.Close()
+            f.mnuCgetNamedCurrent.PerformClick()
+            Assert.True(frmColors.Visible And Not frmColors.IsDisposed)
             f.mnuCgetColorWheel.PerformClick()
             Assert.True(frmWheel.Visible)
             Mouse(frmWheel.PictureBox1, "MouseMove", 30, 100)
@@ -208,6 +222,15 @@ Public Class TextFillColourHelpTests
             Assert.NotEqual(Color.White.ToArgb() And &HFFFFFF, PenColor.ToArgb() And &HFFFFFF)
             f.mnuCgetColorWheelVertical.PerformClick()
             Assert.True(frmWheelVertical.Visible)
+            ' The bar runs from black to white even when the grey's steps of 4 pass 0 and 255.
+            For Each Bar In {ShadeBar(frmWheel.PictureBox1, frmWheel.picColorBar), ShadeBar(frmWheelVertical.PictureBox1, frmWheelVertical.picColorBar)}
+                Assert.Equal(Color.Black.ToArgb(), Bar.GetPixel(1, 10).ToArgb())
+                Assert.Equal(Color.White.ToArgb(), Bar.GetPixel(254, 10).ToArgb())
+            Next
+            frmColors.Close()
+            f.mnuCgetColorWheel.PerformClick()
+            frmWheel.butNamedColors.PerformClick()
+            Assert.True(frmColors.Visible And Not frmColors.IsDisposed)
         Finally
             f.Dispose()
         End Try
