@@ -105,8 +105,9 @@ Partial Public Class Form1
     ''' settings for the square and five-star tools.
     ''' </summary>
     Private Sub MM_PreSizedShapes()
-        Dim p2 As Integer
-        Dim py As Integer
+        ' The six-point star's apex and second base offsets, as J and E in MU_PreSizedShapes.
+        Dim p2 As Integer = Int(PenWidth / 2)
+        Dim py As Integer = Int(PenWidth / 3)
         ' Under Option Strict Off, And on Booleans evaluates both sides; there is no
         ' short-circuit.
         If (MyPreSized Or MyStarCopy) And MMdown Then

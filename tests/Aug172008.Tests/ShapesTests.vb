@@ -99,6 +99,17 @@ Public Class ShapesTests
                 Drag(f, New Point(100 + I * 250, 200), New Point(105 + I * 250, 205), New Point(220 + I * 250, 320))
                 Assert.True(Painted(f, New Rectangle(I * 250, 50, 250, 400)) > 500, Items(I).Text)
             Next
+            ' While the button is held, the six-point star's outline shows on the screen with both
+            ' triangles: the second base runs a third of the width below the first.
+            f.mnuShapesStar6Sized.PerformClick()
+            f.mnuShapesSetOutline.PerformClick()
+            Mouse(f.picDrawOn, "MouseDown", 600, 300, MouseButtons.Left)
+            Mouse(f.picDrawOn, "MouseMove", 700, 300, MouseButtons.Left)
+            Using Shot As New Bitmap(1, 1), Screen = Graphics.FromImage(Shot)
+                Screen.CopyFromScreen(f.picDrawOn.PointToScreen(New Point(725, 316)), Point.Empty, Shot.Size)
+                Assert.False(IsWhite(Shot.GetPixel(0, 0)))
+            End Using
+            Mouse(f.picDrawOn, "MouseUp", 700, 300, MouseButtons.Left)
             ' An outline heart with the thinnest frame, then with the thickest, then a solid one.
             f.mnuShapesHearts.PerformClick()
             f.mnuPlayingSetOutline.PerformClick()
