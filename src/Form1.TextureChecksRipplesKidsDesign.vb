@@ -40,7 +40,7 @@ Partial Public Class Form1
                 xmod = PenWidth / 2 'Used to center the pisture on the pointer
                 ymod = PenWidth / 2 '"
             End If
-            Dim br As New Drawing.TextureBrush(New Bitmap(holdCurrentBitMap.Image))
+            Dim br As New Drawing.TextureBrush(holdCurrentBitMap.Image)
             If MyTransTexture Then
                 ' ia and cm are declared As Object, so SetColorMatrix and Matrix33 are bound late,
                 ' at run time.
@@ -51,8 +51,9 @@ Partial Public Class Form1
                 Dim Value As Integer = System.Math.Abs(ColorSoftValue - 255) '<-  Text box entry subtracted from 255
                 If Value = 0 Then Value = 1
                 If Value = 255 Then Value = 250
-                ' Matrix33 is the colour matrix entry that scales the alpha channel.
-                cm.Matrix33 = Value '  But line-drawing is jerky
+                ' Matrix33 is the colour matrix entry that scales the alpha channel, as a
+                ' fraction of 1.
+                cm.Matrix33 = Value / 255 '  But line-drawing is jerky
                 ia.SetColorMatrix(cm)
                 ' The source rectangle uses the same coordinates as the destination. The stamp
                 ' therefore shows the part of the picture lying under the pointer, so the picture

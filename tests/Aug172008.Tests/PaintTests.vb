@@ -187,6 +187,23 @@ Public Class PaintTests
             Dim Picture = DirectCast(frmTexture.PictureBox1.Image, Bitmap).GetPixel(1, 1).ToArgb()
             Drag(f, 500, 400, 900, 400)
             Assert.True(Ink(f, 340, 460).FindAll(Function(C) C.ToArgb() = Picture).Count > 5000)
+            ' The see-through objects blend the part of the user's picture under the pointer into
+            ' the canvas by the transparency value (a plain blue picture as large as the canvas
+            ' here: libgdiplus draws no indexed GIF through a colour matrix).
+            Dim Own = IO.Path.Combine(IO.Directory.GetCurrentDirectory(), "blue.bmp")
+            Using Plain As New Bitmap(1000, 800, Imaging.PixelFormat.Format24bppRgb), Gb = Graphics.FromImage(Plain)
+                Gb.Clear(Color.Blue)
+                Plain.Save(Own, Imaging.ImageFormat.Bmp)
+            End Using
+            f.mnuPaintingTransObjects.PerformClick()
+            ColorSoftValue = 200
+            PickFile("Open", Own)
+            frmTexture.lBoxTexture.SelectedIndex = 0
+            Mouse(frmTexture.lBoxTexture, "Click", 0, 0)
+            Drag(f, 500, 600, 900, 600)
+            Dim Blended = Ink(f, 540, 660)
+            Assert.True(Blended.Count > 5000)
+            Assert.Empty(Blended.FindAll(Function(C) C.B = 255 And C.R < 40))
         Finally
             Unsaved.Stop()
             frmTexture.Hide()
