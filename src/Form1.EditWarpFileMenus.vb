@@ -368,7 +368,17 @@ Partial Public Class Form1
                     ElseIf .FilterIndex = 2 Then
                         MyImage.Save(.FileName, ImageFormat.Gif)
                     ElseIf .FilterIndex = 4 Then
-                        MyImage.Save(.FileName, ImageFormat.Icon)
+                        ' GDI+ has no icon encoder. An icon file may hold its picture as PNG data, so
+                        ' the PNG goes behind a one-picture icon header, whose size bytes are 0 for
+                        ' 256 pixels or more.
+                        Dim IconPicture As New System.IO.MemoryStream
+                        MyImage.Save(IconPicture, ImageFormat.Png)
+                        Using IconFile As New System.IO.BinaryWriter(System.IO.File.Create(.FileName))
+                            IconFile.Write(New Byte() {0, 0, 1, 0, 1, 0, CByte(If(MyImage.Width < 256, MyImage.Width, 0)), CByte(If(MyImage.Height < 256, MyImage.Height, 0)), 0, 0, 1, 0, 32, 0})
+                            IconFile.Write(CInt(IconPicture.Length))
+                            IconFile.Write(22)
+                            IconFile.Write(IconPicture.ToArray())
+                        End Using
                     Else
                         MyImage.Save(.FileName, ImageFormat.Jpeg)
                     End If

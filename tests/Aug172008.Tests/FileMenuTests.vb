@@ -188,6 +188,21 @@ Public Class FileMenuTests
                 Assert.True(Written.GetPixel(10, 10).B > 200 And Written.GetPixel(10, 10).R < 60)
             End Using
             Assert.True(f.mnuFileSaveNewSize.Checked)
+            ' ICO, picked in the dialog, writes an icon header and then the picture as PNG.
+            Dim Icon = Path.Combine(Folder, "red.ico")
+            Answer("Save As", Sub(w)
+                                  DirectCast(All(w).First(Function(C) TypeOf C Is ComboBox AndAlso DirectCast(C, ComboBox).Items.Cast(Of Object).Any(Function(I) I.ToString().Contains("ICO"))), ComboBox).SelectedIndex = 3
+                                  All(w).First(Function(C) TypeOf C Is ComboBox AndAlso DirectCast(C, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = Icon
+                                  DirectCast(All(w).First(Function(C) TypeOf C Is Button AndAlso C.Text = "Save"), Button).PerformClick()
+                              End Sub)
+            Press("red.ico", "OK")
+            f.mnuFileSaveAs.PerformClick()
+            Dim IconBytes = File.ReadAllBytes(Icon)
+            Assert.Equal({0, 0, 1, 0, 1, 0}, IconBytes.Take(6).Select(Function(B) CInt(B)))
+            Using Written As New Bitmap(New MemoryStream(IconBytes, 22, IconBytes.Length - 22))
+                Assert.Equal(New Size(300, 200), Written.Size)
+                Assert.Equal(Color.Red.ToArgb(), Written.GetPixel(150, 100).ToArgb())
+            End Using
         Finally
             f.Dispose()
         End Try
