@@ -703,7 +703,9 @@ AccessTest2:
         CurrentDirHold = SaveCPath
         ' The file read has the form <dir>/TempUndo/TempN.bmp, where N is the new picNumber.
         Dim FName As String = CurrentDirHold & "/TempUndo/" & TempName & ".bmp"
-        Dim MyBitMap As New Bitmap(System.Drawing.Image.FromFile(FName), System.Drawing.Image.FromFile(FName).Width, System.Drawing.Image.FromFile(FName).Height)
+        Dim UndoPicture As Image = System.Drawing.Image.FromFile(FName)
+        Dim MyBitMap As New Bitmap(UndoPicture, UndoPicture.Width, UndoPicture.Height)
+        UndoPicture.Dispose()
         Dim MyRectangle As New Rectangle(0, 0, MyBitMap.Width, MyBitMap.Height)
         ' The canvas takes the saved bitmap's size before drawing, so undo also restores an
         ' earlier canvas size.
@@ -711,6 +713,7 @@ AccessTest2:
         picDrawOn.Height = MyBitMap.Height
         G = GetGRaphicsObject(picDrawOn)
         G.DrawImage(MyBitMap, MyRectangle)
+        MyBitMap.Dispose()
     End Sub
     Private Sub mnuEditReDo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         On Error Resume Next
@@ -732,12 +735,15 @@ AccessTest2:
         End If
 
         Dim FName As String = CurrentDirHold & "/TempUndo/" & TempName & ".bmp"
-        Dim MyBitMap As New Bitmap(System.Drawing.Image.FromFile(FName), System.Drawing.Image.FromFile(FName).Width, System.Drawing.Image.FromFile(FName).Height)
+        Dim UndoPicture As Image = System.Drawing.Image.FromFile(FName)
+        Dim MyBitMap As New Bitmap(UndoPicture, UndoPicture.Width, UndoPicture.Height)
+        UndoPicture.Dispose()
         Dim MyRectangle As New Rectangle(0, 0, MyBitMap.Width, MyBitMap.Height)
         picDrawOn.Width = MyBitMap.Width
         picDrawOn.Height = MyBitMap.Height
         G = GetGRaphicsObject(picDrawOn)
         G.DrawImage(MyBitMap, MyRectangle)
+        MyBitMap.Dispose()
     End Sub
 
 End Class

@@ -598,6 +598,7 @@ SkipClipBoard:
 
         MyImageIn = Image.FromFile(OpenFileDialog1.FileName)
         MyImage = New Bitmap(MyImageIn)
+        MyImageIn.Dispose()
         Dim aRect As New Rectangle(0, 0, MyImage.Width, MyImage.Height)
 
         'THIS BELOW SIZES THE WINDOW TO THE PICTURE

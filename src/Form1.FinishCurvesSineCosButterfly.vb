@@ -239,6 +239,7 @@ Partial Public Class Form1
                     ' This is reached whenever closed-curve mode is off, including right after an
                     ' open curve was drawn above. So the point markers, the undo save and the copy
                     ' step below run only for closed curves.
+                    MyPen.Dispose()
                     CurveGraphics.Dispose()
                     Exit Sub
 
